@@ -1,0 +1,57 @@
+Partial Class FormaMenuPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ConfiguraciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultarFicherosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarElCatalogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DevolverPréstamosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RenovarPréstamosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ProcesoRápidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents PRUEBAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PréstamosPorAulaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PréstamosPorFechaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LibroDeRegistroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CatálogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrestamosAUnSocioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IncorporacionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReservasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesiderataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ListadoDeLaCDUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CDUToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MateriaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SociosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlfabéticoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConPréstamosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RenovarCuotaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CumpleañosDelMesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MantenimientoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EstadísticasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReclamacionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HerramientasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CatalogarCtrlCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModificarCatálogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MaestroDeReferenciasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CursosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GénerosCinematográficosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GénerosLiterariosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GénerosMusicalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FormátosGráficosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IdiomasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PublicacionesPeriódicasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PersonasAdecuadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+End Class
