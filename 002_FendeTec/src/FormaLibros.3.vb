@@ -6,9 +6,6 @@ Partial Public Class FormaLibros
 
 #Region "Variables globales"
 
-    Public Property tipo As Integer
-    Public Property bsLibros As BindingSource
-    Public Property Nuli As Double
 
 #End Region
 

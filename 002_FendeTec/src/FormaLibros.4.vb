@@ -3,7 +3,7 @@ Imports Servicios.dataAccessHandler
 Imports System.Reflection
 
 Partial Public Class FormaLibros
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Private Sub quitarBindingSource()
         For Each tb As TabPage In tabLibros.Controls

@@ -770,7 +770,7 @@ Public Class FormaLibrosDuplicar
         If Len(Refe) > 0 Then
             dtgReferencias.DataSource = REFEMATERIAL.listaREFERENC(Refe)
         Else
-            Dim listacliente As ICollection(Of REFERENC) = REFEMATERIAL.listaREFERENC()
+            Dim listacliente As ICollection(Of custom.REFERENC) = REFEMATERIAL.listaREFERENC()
             dtgReferencias.DataSource = listacliente
         End If
     End Sub

@@ -188,6 +188,9 @@ Module rutinasComunes
     Enum tipoLicencia
         evaluacion = 0
         personal = 1
+        preciomás2usuarios = 2
+        preciomás5usuarios = 3
+        preciomás10usuarios = 4
         cincomil = 5
         dosmil = 6
         ilimitada = 7
@@ -1105,7 +1108,7 @@ Module rutinasComunes
         Return True
     End Function
 
-    Public Sub limpiar(ByVal forma As Form, ByVal bindingSource As BindingSource)
+    Public Sub limpiar(ByVal forma As System.Windows.Forms.Form, ByVal bindingSource As BindingSource)
 
         For Each ctl As Control In forma.Controls
             If TypeOf ctl Is TextBox Then
