@@ -12,3 +12,6 @@ if [ -n "$faltan" ]; then
     apt-get update -qq
     apt-get install -y -qq $faltan >/dev/null
 fi
+
+# The database: MariaDB with its settings, the program's login and the database loaded from the seed.
+bash scripts/setup-db.sh
