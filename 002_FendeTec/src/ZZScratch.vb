@@ -194,26 +194,6 @@ Public Class Formprueba
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class Rater
- Inherits System.Windows.Forms.Control
- Implements System.ComponentModel.ISupportInitialize
- Public Enum eLabelType
-  [Text]
- End Enum
- Public Property CurrentRating As Object
- Public Property RadiusOuter As Object
- Public Property RadiusInner As Object
- Public Property LabelTextItems As Object
- Public Property LabelText As Object
- Public Property LabelShow As Object
- Public Property LabelAlignment As Object
- Public Property ShapeColorHover As Object
- Public Property LabelTypeHover As Object
- Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
- End Sub
- Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
- End Sub
-End Class
 Public Class CRPrueba
  Inherits CrystalDecisions.CrystalReports.Engine.ReportDocument
 End Class
