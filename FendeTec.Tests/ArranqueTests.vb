@@ -4,6 +4,7 @@ Imports System.Threading
 Public Class ArranqueTests
 
     Private ReadOnly vistas As New List(Of String)
+    Private fallo As Exception
 
     ' The program's start, as FendeTec.exe runs it: the evaluation notice, then the login. A
     ' cancelled login ends the program before the main window is made.
@@ -13,6 +14,7 @@ Public Class ArranqueTests
         hilo.SetApartmentState(ApartmentState.STA)
         hilo.Start()
         Assert.True(hilo.Join(60000), "el programa no terminó al cancelar el login")
+        Assert.Null(fallo)
         Assert.Equal(New String() {"FormaInicio", "FormaLogin"}, vistas.ToArray())
     End Sub
 
@@ -22,7 +24,11 @@ Public Class ArranqueTests
         Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler vigia.Tick, AddressOf cerrarLoQueSeAbre
         vigia.Start()
-        tipo.GetMethod("Run", BindingFlags.Public Or BindingFlags.Instance).Invoke(app, New Object() {New String() {}})
+        Try
+            tipo.GetMethod("Run", BindingFlags.Public Or BindingFlags.Instance).Invoke(app, New Object() {New String() {}})
+        Catch ex As Exception
+            fallo = ex
+        End Try
     End Sub
 
     Private Sub cerrarLoQueSeAbre(sender As Object, e As EventArgs)
