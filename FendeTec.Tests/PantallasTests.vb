@@ -1,0 +1,126 @@
+Imports System.Reflection
+Imports System.Threading
+
+Public Class PantallasTests
+
+    Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+    Private ReadOnly mensajes As New List(Of String)
+
+    ' Every form and user control of the program is created (its InitializeComponent loads its
+    ' .resx); none may throw.
+    <Fact>
+    Public Sub TodasLasPantallasSePuedenCrear()
+        Dim fallos As New List(Of String)
+        Dim creadas As Integer = 0
+        enHilo(Sub()
+                   For Each tipo As Type In GetType(FendeTec.FormaLibros).Assembly.GetTypes()
+                       If tipo.IsAbstract OrElse Not (GetType(System.Windows.Forms.Form).IsAssignableFrom(tipo) OrElse GetType(UserControl).IsAssignableFrom(tipo)) Then Continue For
+                       If tipo.GetConstructor(Type.EmptyTypes) Is Nothing Then Continue For
+                       Try
+                           CType(Activator.CreateInstance(tipo), Control).Dispose()
+                           creadas += 1
+                       Catch ex As TargetInvocationException
+                           fallos.Add(tipo.Name & ": " & ex.InnerException.ToString())
+                       End Try
+                   Next
+               End Sub)
+        Assert.Empty(fallos)
+        Assert.True(creadas > 40)
+    End Sub
+
+    ' FormaLibros: a click on the third star of the rating puts 3 in the valuation box (VALO).
+    <Fact>
+    Public Sub ClickEnLaTerceraEstrellaPone3EnValoracion()
+        Dim valoracion As String = Nothing
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaLibros()
+                       Dim estrellas As FendeTec.Rater = miembro(forma, "Rater1")
+                       Dim x As Integer = CInt(5 * estrellas.RadiusOuter)
+                       GetType(Control).GetMethod("OnClick", privado).Invoke(estrellas, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, estrellas.Height \ 2, 0)})
+                       valoracion = CType(miembro(forma, "txtValo"), TextBox).Text
+                       Assert.Equal(3, estrellas.CurrentRating)
+                   End Using
+               End Sub)
+        Assert.Equal("3", valoracion)
+    End Sub
+
+    ' Herramientas > Seleccionar Impresora: the printer chosen in the dialog is saved in the user
+    ' settings and read back from them.
+    <Fact>
+    Public Sub LaImpresoraElegidaQuedaGuardada()
+        Dim programa As Assembly = GetType(FendeTec.FormaLibros).Assembly
+        Dim rutinas As Type = programa.GetType("FendeTec.rutinasComunes")
+        Dim ajustes As Configuration.ApplicationSettingsBase = programa.GetType("FendeTec.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim antes As String = ajustes("defaultPrinter")
+        Dim elegida As String = Nothing
+        Try
+            enHilo(Sub() elegida = rutinas.GetMethod("seleccionarImpresoraporDefecto").Invoke(Nothing, Nothing))
+            Assert.False(String.IsNullOrEmpty(elegida))
+            ajustes("defaultPrinter") = "otra"
+            ajustes.Reload()
+            Assert.Equal(elegida, rutinas.GetProperty("impresoraPorDefecto").GetValue(Nothing))
+        Finally
+            ajustes("defaultPrinter") = antes
+            ajustes.Save()
+        End Try
+    End Sub
+
+    ' Registering the product: the licence component accepts no key, so any key is refused.
+    <Fact>
+    Public Sub RegistrarConCualquierClaveEsRechazado()
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaRegistrarProducto()
+                       For i As Integer = 1 To 7
+                           CType(miembro(forma, "txtKey" & i), TextBox).Text = "ABCD"
+                       Next
+                       CType(miembro(forma, "txtUsuario"), TextBox).Text = "Ana"
+                       CType(miembro(forma, "txtEmpresa"), TextBox).Text = "Escuela"
+                       CType(miembro(forma, "txtLicencia"), TextBox).Text = "1"
+                       CType(miembro(forma, "txtSerial"), TextBox).Text = "1"
+                       forma.GetType().GetMethod("btnActivar_Click", privado).Invoke(forma, New Object() {Nothing, EventArgs.Empty})
+                       Assert.False(CType(miembro(forma, "btnActivar"), Button).Enabled)
+                   End Using
+               End Sub)
+        Assert.Equal(New String() {"Licencia no valida"}, mensajes.ToArray())
+    End Sub
+
+    Private Function miembro(forma As Object, nombre As String) As Object
+        Return forma.GetType().GetProperty(nombre, privado).GetValue(forma)
+    End Function
+
+    ' Runs the test body on an STA thread of its own; message boxes and the print dialog that it
+    ' opens are answered (OK) and their texts kept in mensajes.
+    Private Sub enHilo(cuerpo As Action)
+        Dim fallo As Exception = Nothing
+        Dim hilo As New Thread(Sub()
+                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
+                                   AddHandler vigia.Tick, AddressOf responder
+                                   vigia.Start()
+                                   Try
+                                       cuerpo()
+                                   Catch ex As Exception
+                                       fallo = ex
+                                   End Try
+                                   vigia.Dispose()
+                               End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
+        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
+    End Sub
+
+    Private Sub responder(sender As Object, e As EventArgs)
+        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+            If f.DialogResult <> DialogResult.None Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
+                f.DialogResult = DialogResult.OK
+            ElseIf f.GetType().Name = "DialogForm" Then
+                For Each b As Button In f.Controls.OfType(Of Button)()
+                    If b.Text = "OK" Then b.PerformClick()
+                Next
+            End If
+        Next
+    End Sub
+
+End Class
