@@ -1482,12 +1482,12 @@ Module rutinasComunes
     ''' <returns>Boolean</returns>
     ''' <remarks></remarks>
     Function existeConexion() As Boolean
-        Dim cn As New SqlClient.SqlConnection
+        Dim cn As New MySql.Data.MySqlClient.MySqlConnection
         Try
             Dim dal As New dataAccessHandler.DALPARAMETROSBD
             cn.ConnectionString = dal.StringDeConexionBD
             cn.Open()
-            Dim cm As New SqlClient.SqlCommand("select * from parametros", cn)
+            Dim cm As New MySql.Data.MySqlClient.MySqlCommand("select * from parametros", cn)
             cm.ExecuteNonQuery()
         Catch ex As Exception
             Return False
