@@ -66,8 +66,8 @@ GRANT ALL PRIVILEGES ON *.* TO '$USUARIO'@'127.0.0.1';
 DROP DATABASE IF EXISTS \`$BD\`;
 CREATE DATABASE \`$BD\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 SQL
-mariadb -uroot "$BD" < 001_datos/src/syverex.sql
+mariadb -uroot --default-character-set=utf8mb4 "$BD" < 001_datos/src/syverex.sql
 if [ -f 001_datos/src/procedimientos.sql ]; then
-    mariadb -uroot "$BD" < 001_datos/src/procedimientos.sql
+    mariadb -uroot --default-character-set=utf8mb4 "$BD" < 001_datos/src/procedimientos.sql
 fi
 echo "Base de datos $BD lista (usuario $USUARIO en 127.0.0.1:3306)"

@@ -606,3 +606,5 @@ INSERT INTO permisosusuario (Idusuario, Idmenu, permitir) SELECT 1, Idmenu, 1 FR
 -- ---------------------------------------------------------------------------------------------
 -- Procedimientos almacenados
 -- ---------------------------------------------------------------------------------------------
+-- (Mientras tanto están en 001_datos/src/procedimientos.sql, que scripts/setup-db.sh carga
+-- después de este archivo.)
