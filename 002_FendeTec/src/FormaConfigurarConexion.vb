@@ -128,7 +128,7 @@ Public Class FormaConfigurarConexion
     ''' </summary>
     Private Sub respaldarBD()
         Dim pathDestino As String = "c:\misrespaldos"
-        Dim conn As New SqlConnection()
+        Dim conn As New MySqlConnection()
         Dim ctx As New syverexEntities
         Dim connection As New EntityConnection("name=syverexEntities")
 
@@ -178,7 +178,7 @@ Public Class FormaConfigurarConexion
     Private Sub cambiarConexion()
         Dim ctx As New syverexEntities
         Dim connection As New EntityConnection("name=syverexEntities")
-        Dim strp As New SqlConnectionStringBuilder(connection.StoreConnection.ConnectionString)
+        Dim strp As New MySqlConnectionStringBuilder(connection.StoreConnection.ConnectionString)
         Dim strConnection As String
         Dim strEntityConnection As String
         Dim cfg As Configuration
@@ -189,12 +189,12 @@ Public Class FormaConfigurarConexion
             strp.UserID = txtUsuario.Text
             strp.Password = txtClave.Text
         Else
-            strp.IntegratedSecurity = True
+            rutinasComunes.usarLoginGuardado(strp)
         End If
-        strp.DataSource = cmbServers.Text
-        strp.InitialCatalog = cmbBD.Text
+        strp.Server = cmbServers.Text
+        strp.Database = cmbBD.Text
         strConnection = strp.ToString
-        strEntityConnection = "system.Data.SqlClient"
+        strEntityConnection = "MySql.Data.MySqlClient"
         Dim entCon As New EntityConnectionStringBuilder
         entCon.Provider = strEntityConnection
         entCon.ProviderConnectionString = strConnection
@@ -335,21 +335,12 @@ Public Class FormaConfigurarConexion
     End Function
 
     ''' <summary>
-    ''' Runs three statements in order, each on its own connection to master with Windows
-    ''' authentication, whatever login the user entered. The backup history goes first. Then
-    ''' SINGLE_USER WITH ROLLBACK IMMEDIATE disconnects other sessions and rolls back their open
-    ''' transactions, because DROP DATABASE fails while other connections are open. A failure at any
-    ''' step returns False after a message, and earlier steps stay done.
+    ''' Drops the database on its own connection to the server with the saved login, whatever login
+    ''' the user entered. A failure returns False after a message.
     ''' </summary>
     Private Function eliminarBD(ByVal databaseName As String, ByVal servername As String) As Boolean
         Try
             Dim que As String
-            que = " EXEC msdb.dbo.sp_delete_database_backuphistory @database_name = N'" + textoSQL(databaseName) + "'"
-            query(que, servername)
-            RichTextBox1.Text &= ". Se eliminó historial de BD " & databaseName & vbCrLf
-            que = "ALTER DATABASE " & nombreSQL(databaseName) & " SET  SINGLE_USER WITH ROLLBACK IMMEDIATE"
-            query(que, servername)
-            RichTextBox1.Text &= ". Se alteró configuracion a un usuario " & databaseName & vbCrLf
             que = "DROP DATABASE " & nombreSQL(databaseName)
             query(que, servername)
             RichTextBox1.Text &= ". Se eliminó base de datos " & databaseName & vbCrLf
@@ -386,10 +377,10 @@ Public Class FormaConfigurarConexion
 
     Public Sub query(ByVal que As String, ByVal servername As String)
 
-        Dim conn As SqlConnection      'this section execute your sql script query and check for error wrong sql syntax
+        Dim conn As MySqlConnection      'this section execute your sql script query and check for error wrong sql syntax
         Try
-            conn = New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database = Master")
-            Dim cmd As New SqlCommand(que, conn)
+            conn = New MySqlConnection(rutinasComunes.stringDeConexion(servername, "mysql", True, Nothing, Nothing))
+            Dim cmd As New MySqlCommand(que, conn)
             conn.Open()
             cmd.ExecuteNonQuery()
         Catch ex As Exception
@@ -402,20 +393,13 @@ Public Class FormaConfigurarConexion
     End Sub
 
     ''' <summary>
-    ''' The logical names syverex_Data and syverex_Log are fixed whatever bdName is. For "syverex" under
-    ''' "C:\datos" the data file is C:\datos\syverex.mdf, starting at 10MB and capped at 100MB, and the
-    ''' log starts at 5MB and is capped at 15MB, both growing by 10%. Errors are shown but not
-    ''' rethrown, so the wizard carries on.
+    ''' MariaDB keeps its files where the server says, so pathMDF and pathLDF are not used. Errors
+    ''' are shown but not rethrown, so the wizard carries on.
     ''' </summary>
     Private Sub crearBaseDeDatos(ByVal servername As String, ByVal bdName As String, ByVal pathMDF As String, ByVal pathLDF As String)
-        Dim conn As New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database = Master")
-        Dim que As String = "CREATE DATABASE " + nombreSQL(bdName) + " On PRIMARY " + "(NAME = syverex_Data, " + " FILENAME = '" + textoSQL(pathMDF) + "\" + textoSQL(bdName) + ".mdf', " + " SIZE = 10MB, " +
-         " MAXSIZE = 100MB, " + " FILEGROWTH = 10%) " + " LOG ON (NAME = syverex_Log, " +
-         " FILENAME = '" + textoSQL(pathLDF) + "\" + textoSQL(bdName) + ".Ldf', " +
-         " SIZE = 5MB, " +
-         " MAXSIZE = 15MB, " +
-         " FILEGROWTH = 10%) "
-        Dim cmd As New SqlCommand(que, conn)
+        Dim conn As New MySqlConnection(rutinasComunes.stringDeConexion(servername, "mysql", True, Nothing, Nothing))
+        Dim que As String = "CREATE DATABASE " + nombreSQL(bdName)
+        Dim cmd As New MySqlCommand(que, conn)
 
         Try
             conn.Open()
@@ -498,9 +482,7 @@ Public Class FormaConfigurarConexion
         If cmbServers.Items.Count > 0 Then Return
         Dim serverName As String
         serverName = String.Empty
-        Dim instance As System.Data.Sql.SqlDataSourceEnumerator
-        instance = System.Data.Sql.SqlDataSourceEnumerator.Instance
-        Dim rowTable As System.Data.DataTable = instance.GetDataSources()
+        Dim rowTable As System.Data.DataTable = rutinasComunes.servidoresDisponibles()
         cmbServers.Items.Clear()
         For Each row As DataRow In rowTable.Rows
             serverName = String.Empty
@@ -593,8 +575,8 @@ Public Class FormaConfigurarConexion
         ' Prefills the server from the saved connection, otherwise "(local)".
         If rutinasComunes.existeConexion() Then
             Dim connection As New EntityConnection("name=syverexEntities")
-            Dim strp As New SqlConnectionStringBuilder(connection.StoreConnection.ConnectionString)
-            cmbServers.Text = strp.DataSource
+            Dim strp As New MySqlConnectionStringBuilder(connection.StoreConnection.ConnectionString)
+            cmbServers.Text = strp.Server
             If Len(cmbServers.Text) > 0 Then
                 btnSiguiente.Enabled = True
             End If
@@ -617,35 +599,19 @@ Public Class FormaConfigurarConexion
         End If
     End Sub
     ''' <summary>
-    ''' The order matters. The database is set to FULL recovery and given a full backup, because a
-    ''' log backup needs a prior full backup. Then the log is backed up, the database returns to
-    ''' SIMPLE, and the log file is shrunk to a 10 MB target. Errors are swallowed and the result is
-    ''' always True.
+    ''' MariaDB has no recovery model nor log file to shrink: what stays is the full backup to
+    ''' BackupLog.bak. Errors are swallowed and the result is always True.
     ''' </summary>
     Public Function limpiarLogDeTransacciones(ByVal nombreBaseDatos As String, ByVal rutadestino As String)
         If Not Directory.Exists(rutadestino) Then
             Directory.CreateDirectory(rutadestino)
         End If
-        Dim con As New SqlConnection("Data Source=" & cmbServers.Text & "; Initial Catalog=" & cmbBD.Text & "; Integrated Security = True")
+        Dim con As New MySqlConnection(rutinasComunes.stringDeConexion(cmbServers.Text, cmbBD.Text, True, Nothing, Nothing))
         Try
-            ' BACKUP TO DISK appends to an existing file by default, so the old file is removed
-            ' first to keep it from growing on every run.
             If File.Exists(rutadestino & "\BackupLog.bak") Then
                 File.Delete(rutadestino & "\BackupLog.bak")
             End If
-            Dim query As String = "use master; ALTER DATABASE " & nombreSQL(nombreBaseDatos) & " SET RECOVERY FULL; " _
-            & "BACKUP DATABASE " _
-            & nombreSQL(nombreBaseDatos) _
-            & " TO DISK ='" & textoSQL(rutadestino) & "\BackupLog.bak'; Backup log " & nombreSQL(nombreBaseDatos) _
-            & " to disk  ='" & textoSQL(rutadestino) _
-            & "\BackupLog.bak'; ALTER DATABASE " _
-            & nombreSQL(nombreBaseDatos) & " SET RECOVERY SIMPLE; use " _
-            & nombreSQL(nombreBaseDatos) & "; DBCC SHRINKFILE(" _
-            & nombreSQL(nombreBaseDatos & "_Log") & ", 10);"
-            Dim cmd As New SqlCommand(query, con)
-            con.Open()
-            cmd.ExecuteNonQuery()
-            con.Close()
+            rutinasComunes.volcarBaseDeDatos(con.ConnectionString, nombreBaseDatos, rutadestino & "\BackupLog.bak")
             RichTextBox1.Text &= ". Limpieza de log exitosa " & vbCrLf
         Catch ex As Exception
         Finally

@@ -55,22 +55,22 @@ Public Class FormaInicializarDatos
         'construir la cadena de conexión
         Dim cstringEF As New EntityClient.EntityConnection("name=syverexEntities")
         ' String que permite modificar datos de conexión a modelo de datos
-        Dim CStringSQL As New Data.SqlClient.SqlConnectionStringBuilder(cstringEF.StoreConnection.ConnectionString)
+        Dim CStringSQL As New MySqlConnectionStringBuilder(cstringEF.StoreConnection.ConnectionString)
 
-        ' Unchecked means SQL Server sign-in with the typed user and password. Checked only
-        ' switches IntegratedSecurity on.
+        ' Unchecked means a sign-in with the typed user and password. Checked uses the saved
+        ' login.
         If CheckBox1.CheckState = CheckState.Unchecked Then
             CStringSQL.IntegratedSecurity = False
             CStringSQL.UserID = txtUsuario.Text
             CStringSQL.Password = txtClave.Text
         Else
-            CStringSQL.IntegratedSecurity = True
+            rutinasComunes.usarLoginGuardado(CStringSQL)
         End If
-        CStringSQL.DataSource = cmbServers.Text
-        CStringSQL.InitialCatalog = cmbBD.Text
+        CStringSQL.Server = cmbServers.Text
+        CStringSQL.Database = cmbBD.Text
 
         Dim cString As String = CStringSQL.ToString
-        Dim providerString As String = "system.Data.SqlClient"
+        Dim providerString As String = "MySql.Data.MySqlClient"
         Dim eConnString As New EntityClient.EntityConnectionStringBuilder
         eConnString.Provider = providerString
         eConnString.ProviderConnectionString = cString
@@ -123,8 +123,7 @@ Public Class FormaInicializarDatos
         If cmbServers.Items.Count > 0 Then
             Return 'evita que repita el listado
         End If
-        Dim instance As System.Data.Sql.SqlDataSourceEnumerator = System.Data.Sql.SqlDataSourceEnumerator.Instance
-        Dim table As System.Data.DataTable = instance.GetDataSources()
+        Dim table As System.Data.DataTable = rutinasComunes.servidoresDisponibles()
         cmbServers.Items.Clear()
         For Each row As DataRow In table.Rows
             ServerName = String.Empty
@@ -146,16 +145,16 @@ Public Class FormaInicializarDatos
     End Sub
 
     Sub connection(ByVal servername As String)
-        Dim con As New SqlConnection(stringDeConexion(servername, "Master", False, Nothing, Nothing))
-        Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
+        Dim con As New MySqlConnection(stringDeConexion(servername, "mysql", False, Nothing, Nothing))
+        Dim cmd As MySqlCommand
+        Dim dr As MySqlDataReader
 
         Try
             con.Open()
             cmbBD.Items.Clear()
-            ' dbid 1 to 4 are the system databases (master, tempdb, model, msdb), so only user
-            ' databases are listed. Column 0 is the name.
-            cmd = New SqlCommand("select * from sysdatabases where dbid>4", con)
+            ' The server's own databases are left out, so only user databases are listed. Column 0
+            ' is the name.
+            cmd = New MySqlCommand("select schema_name from information_schema.schemata where schema_name not in ('information_schema', 'mysql', 'performance_schema', 'sys')", con)
             dr = cmd.ExecuteReader
             While dr.Read
                 cmbBD.Items.Add(dr(0))
@@ -253,13 +252,13 @@ Public Class FormaInicializarDatos
     Private Function nrodeRegistrosTabla(ByVal servername As String, ByVal BD As String, ByVal Tabla As String) As String
         Dim result As String = String.Empty
         Dim stringconnection As String = rutinasComunes.stringDeConexion(servername, BD, CheckBox1.CheckState, txtClave.Text, txtUsuario.Text)
-        Dim conection As New SqlConnection(stringconnection)
+        Dim conection As New MySqlConnection(stringconnection)
         Dim cuenta As Integer
-        Dim cmd As SqlCommand
+        Dim cmd As MySqlCommand
 
         Try
             conection.Open()
-            cmd = New SqlCommand("select count(*) from " & Tabla, conection)
+            cmd = New MySqlCommand("select count(*) from " & Tabla, conection)
             ' ExecuteScalar returns Object; it is converted implicitly to Integer.
             cuenta = cmd.ExecuteScalar
 
@@ -378,17 +377,7 @@ Public Class FormaInicializarDatos
     Private Function eliminarBD(ByVal databaseName As String, ByVal servername As String) As Boolean
         Dim que As String
         Try
-            ' Quotes are doubled because the name is inside a string literal.
-            que = " EXEC msdb.dbo.sp_delete_database_backuphistory @database_name = N'" & databaseName.Replace("'", "''") & "'"
-
-            query(que, servername)
-
-            ' Single-user mode with rollback disconnects other sessions; without it DROP fails
-            ' while the database is in use. Brackets are doubled because the name is a bracketed
-            ' identifier.
-            que = "ALTER DATABASE [" & databaseName.Replace("]", "]]") & "] SET  SINGLE_USER WITH ROLLBACK IMMEDIATE"
-            query(que, servername)
-
+            ' Brackets are doubled because the name is a bracketed identifier.
             que = "DROP DATABASE [" & databaseName.Replace("]", "]]") & "]"
             query(que, servername)
 
@@ -399,13 +388,13 @@ Public Class FormaInicializarDatos
     End Function
 
     Sub query(ByVal que As String, ByVal servername As String)
-        Dim comm As SqlCommand
-        Dim cnn As SqlConnection
+        Dim comm As MySqlCommand
+        Dim cnn As MySqlConnection
         Try
-            ' Always uses Windows sign-in against master, whatever sign-in mode the form has
-            ' selected. Errors propagate to the caller.
-            cnn = New SqlConnection("Data Source =" & servername & "; Integrated Security = True; Database = Master")
-            comm = New SqlCommand(que, cnn)
+            ' Always uses the saved login against the server's own database, whatever sign-in
+            ' mode the form has selected. Errors propagate to the caller.
+            cnn = New MySqlConnection(stringDeConexion(servername, "mysql", True, Nothing, Nothing))
+            comm = New MySqlCommand(que, cnn)
             cnn.Open()
             comm.ExecuteNonQuery()
 
@@ -422,26 +411,13 @@ Public Class FormaInicializarDatos
 
     Private Sub crearBaseDeDatos(ByVal servername As String, ByVal bdName As String, ByVal pathMDF As String, ByVal pathLDF As String)
 
-        Dim cnn As New SqlConnection("Data Source =" & servername & "; Integrated Security = True; Database = Master")
+        Dim cnn As New MySqlConnection(stringDeConexion(servername, "mysql", True, Nothing, Nothing))
 
         Dim CreateDataBase As String
-        ' Files go to path\name.mdf and path\name.Ldf, e.g. "syverex" gives C:\datos\syverex.mdf. The data
-        ' file starts at 10 MB, grows 10% per step (10 to 11 MB) and is capped at 100 MB; the log
-        ' runs from 5 MB to 15 MB. Logical file names are fixed whatever the database name.
-        CreateDataBase = "CREATE DATABASE [" & bdName.Replace("]", "]]") & "]" & " On PRIMARY " & _
-            "(NAME = syverex_Data, " & _
-            " FILENAME = '" & pathMDF & "\" & bdName.Replace("'", "''") & ".mdf', " & _
-            " SIZE = 10MB, " & _
-            " MAXSIZE = 100MB, " & _
-            " FILEGROWTH = 10%) " & _
-            " LOG ON " & _
-            "(NAME = syverex_Log, " & _
-            " FILENAME = '" & pathLDF & "\" & bdName.Replace("'", "''") & ".Ldf', " & _
-            " SIZE = 5MB, " & _
-            " MAXSIZE = 15MB, " & _
-            " FILEGROWTH = 10%) "
+        ' MariaDB keeps its files where the server says, so pathMDF and pathLDF are not used.
+        CreateDataBase = "CREATE DATABASE [" & bdName.Replace("]", "]]") & "]"
 
-        Dim Command As New SqlCommand(CreateDataBase, cnn)
+        Dim Command As New MySqlCommand(CreateDataBase, cnn)
 
         Try
             cnn.Open()

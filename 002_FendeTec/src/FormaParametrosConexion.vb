@@ -23,7 +23,7 @@ Public Class FormaParametrosConexion
         Dim entityConnection As New System.Data.Entity.Core.EntityClient.EntityConnection("name=syverexEntities")
 
         'al objeto SqlConnection lo asignamos a un SqlConnectionStringBuilder que nos permitirá cambiar la propiedad que queramos de una manera más facil
-        Dim ConexionSQL As New SqlConnectionStringBuilder(entityConnection.StoreConnection.ConnectionString)
+        Dim ConexionSQL As New MySqlConnectionStringBuilder(entityConnection.StoreConnection.ConnectionString)
 
         'Si hemos puesto checked 
         'indicamos que se utilice la autenticación de windows integrada
@@ -33,19 +33,19 @@ Public Class FormaParametrosConexion
             ConexionSQL.UserID = txtUsuario.Text
             ConexionSQL.Password = txtClave.Text
         Else
-            ConexionSQL.IntegratedSecurity = True
+            rutinasComunes.usarLoginGuardado(ConexionSQL)
         End If
         'por último establecemos el servidor y la base de datos
-        ConexionSQL.DataSource = cmbServers.Text
+        ConexionSQL.Server = cmbServers.Text
         ' Combo text is used as typed, so a name that is not in the list is also accepted.
-        ConexionSQL.InitialCatalog = cmbBD.Text
+        ConexionSQL.Database = cmbBD.Text
 
         'lanzamos el cambio al objeto que se utiliza cuando se abre objeto Entities
         Dim providerString As String = ConexionSQL.ToString()
 
-        'asignamos la "system.Data.SqlClient" que es ADO.NET provider 
+        'asignamos la "MySql.Data.MySqlClient" que es ADO.NET provider 
         'y el ConnectionString                
-        Dim provider As String = "system.Data.SqlClient"
+        Dim provider As String = "MySql.Data.MySqlClient"
         'y por último generamos el EntityConnectionString
         Dim entityBuilder As New System.Data.Entity.Core.EntityClient.EntityConnectionStringBuilder()
 
@@ -104,17 +104,12 @@ Public Class FormaParametrosConexion
     Private Sub GetServerList()
         Dim dataTable As DataTable
         Dim row As DataRow
-        Dim enumerator As SqlDataSourceEnumerator
         Dim servername As String
 
         servername = String.Empty
 
-        ' Obtener la lista de SQL Servers
-        enumerator = SqlDataSourceEnumerator.Instance
-
-        ' This waits for servers to answer a network browse and can take seconds while the window
-        ' is blocked.
-        dataTable = enumerator.GetDataSources()
+        ' Obtener la lista de servidores
+        dataTable = rutinasComunes.servidoresDisponibles()
 
         cmbServers.Items.Clear()
 
@@ -150,7 +145,7 @@ Public Class FormaParametrosConexion
     ''' </summary>
     ''' <param name="servername">Nombre de Servidor de Conexión</param>
     Private Function stringDeConexion(servername As String, database As String) As String
-        Dim ConexionSQL As New SqlConnectionStringBuilder
+        Dim ConexionSQL As New MySqlConnectionStringBuilder
         'Si hemos puesto checked 
         'indicamos que se utilice la autenticación de windows integrada
         If CheckBox1.CheckState = Windows.Forms.CheckState.Unchecked Then
@@ -159,11 +154,11 @@ Public Class FormaParametrosConexion
             ConexionSQL.UserID = txtUsuario.Text
             ConexionSQL.Password = txtClave.Text
         Else
-            ConexionSQL.IntegratedSecurity = True
+            rutinasComunes.usarLoginGuardado(ConexionSQL)
         End If
         'por último establecemos el servidor y la base de datos
-        ConexionSQL.DataSource = servername
-        ConexionSQL.InitialCatalog = database
+        ConexionSQL.Server = servername
+        ConexionSQL.Database = database
         Return ConexionSQL.ConnectionString
     End Function
 
@@ -172,21 +167,22 @@ Public Class FormaParametrosConexion
     ''' </summary>
     ''' <param name="servername">Nombre del Servidor</param>
     Public Sub connection(servername As String)
-        ' Connects to Master because the target database may not have been chosen yet.
-        Dim conexion As New SqlClient.SqlConnection(stringDeConexion(servername, "Master"))
+        ' Connects to the server's own database because the target database may not have been
+        ' chosen yet.
+        Dim conexion As New MySqlConnection(stringDeConexion(servername, "mysql"))
 
         Try
 
             conexion.Open()
-            Dim dr As SqlDataReader
-            Dim cmd As SqlCommand
+            Dim dr As MySqlDataReader
+            Dim cmd As MySqlCommand
             cmbBD.Items.Clear()
 
-            cmd = New SqlCommand("select * from sysdatabases", conexion)
+            cmd = New MySqlCommand("select schema_name from information_schema.schemata", conexion)
 
             dr = cmd.ExecuteReader
             While dr.Read
-                ' Column 0 of sysdatabases is the database name.
+                ' Column 0 is the database name.
                 cmbBD.Items.Add(dr(0))
             End While
             dr.Close()
@@ -228,13 +224,13 @@ Public Class FormaParametrosConexion
 
         cadenaConexion = stringDeConexion(servername, BD)
 
-        Dim connection As New SqlClient.SqlConnection(cadenaConexion)
+        Dim connection As New MySqlConnection(cadenaConexion)
 
         Try
             connection.Open()
-            Dim dr As SqlDataReader
-            Dim cmd As SqlCommand
-            cmd = New SqlCommand("select name from sysobjects where xtype='U' order by name", connection)
+            Dim dr As MySqlDataReader
+            Dim cmd As MySqlCommand
+            cmd = New MySqlCommand("select table_name from information_schema.tables where table_schema = database() and table_type = 'BASE TABLE' order by table_name", connection)
             dr = cmd.ExecuteReader
             ' A database with no user tables returns an empty string. The caller treats that as a
             ' failed test, so OK stays disabled.
@@ -300,9 +296,9 @@ Public Class FormaParametrosConexion
         Dim nro As Integer
         cadenaConexion = stringDeConexion(servername, BD)
 
-        Dim connection As New SqlClient.SqlConnection(cadenaConexion)
+        Dim connection As New MySqlConnection(cadenaConexion)
 
-        Dim cmd As SqlCommand
+        Dim cmd As MySqlCommand
 
         nrodeRegistrosTabla = String.Empty
         Try
@@ -310,7 +306,7 @@ Public Class FormaParametrosConexion
 
             ' The table name is wrapped in brackets and each "]" is doubled, so a name containing
             ' "]" stays one quoted identifier. For example, a]b becomes [a]]b].
-            cmd = New SqlCommand("select count(*) from [" & Tabla.Replace("]", "]]") & "]", connection)
+            cmd = New MySqlCommand("select count(*) from [" & Tabla.Replace("]", "]]") & "]", connection)
             nro = CInt(cmd.ExecuteScalar())
             nrodeRegistrosTabla = nro.ToString & " Filas"
 

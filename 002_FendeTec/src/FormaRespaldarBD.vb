@@ -9,7 +9,7 @@ Public Class FormaRespaldarBD
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
         Dim parametrosbd As New DALPARAMETROSBD
         Dim ok As Boolean
-        Dim cn As New SqlClient.SqlConnection(stringDeConexion(cmbServers.Text, cmbBD.Text))
+        Dim cn As New MySqlConnection(stringDeConexion(cmbServers.Text, cmbBD.Text))
         ' The connection is built for the selected database and passed unopened. The target folder
         ' is fixed.
         ok = rutinasComunes.respaldarBaseDeDatos(cmbBD.Text, "c:\misrespaldos", cn)
@@ -55,10 +55,7 @@ Public Class FormaRespaldarBD
         Dim oDataTable As DataTable
         Dim oRow As DataRow
         Dim instance As String = String.Empty
-        Dim oDataSourceEnumerator As Sql.SqlDataSourceEnumerator
-        oDataSourceEnumerator = Sql.SqlDataSourceEnumerator.Instance
-        ' This call queries the network and can take several seconds while the form waits.
-        oDataTable = oDataSourceEnumerator.GetDataSources()
+        oDataTable = rutinasComunes.servidoresDisponibles()
         cmbServers.Items.Clear()
 
         For Each oRow In oDataTable.Rows
@@ -83,7 +80,7 @@ Public Class FormaRespaldarBD
     End Sub
 
     Private Function stringDeConexion(ByVal servername As String, ByVal database As String) As String
-        Dim sBuilder As New SqlClient.SqlConnectionStringBuilder
+        Dim sBuilder As New MySqlConnectionStringBuilder
 
 
         If CheckBox1.CheckState = CheckState.Unchecked Then
@@ -91,26 +88,26 @@ Public Class FormaRespaldarBD
             sBuilder.UserID = txtUsuario.Text
             sBuilder.Password = txtClave.Text
         Else
-            sBuilder.IntegratedSecurity = True
+            rutinasComunes.usarLoginGuardado(sBuilder)
         End If
-        sBuilder.DataSource = servername
-        sBuilder.InitialCatalog = database
+        sBuilder.Server = servername
+        sBuilder.Database = database
         Return sBuilder.ConnectionString
     End Function
 
     Sub connection(servername As String)
-        Dim cmd As SqlClient.SqlCommand
+        Dim cmd As MySqlCommand
 
-        ' This connects to Master so the database list can be read whatever database is currently
-        ' typed in.
-        Dim cn As New SqlClient.SqlConnection(stringDeConexion(servername, "Master"))
+        ' This connects to the server's own database so the database list can be read whatever
+        ' database is currently typed in.
+        Dim cn As New MySqlConnection(stringDeConexion(servername, "mysql"))
         Try
             cn.Open()
             cmbBD.Items.Clear()
-            cmd = New SqlClient.SqlCommand("select * from sysdatabases", cn)
-            Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+            cmd = New MySqlCommand("select schema_name from information_schema.schemata", cn)
+            Dim dr As MySqlDataReader = cmd.ExecuteReader()
             While dr.Read
-                ' Column 0 of sysdatabases is the database name.
+                ' Column 0 is the database name.
                 cmbBD.Items.Add(dr(0))
             End While
             dr.Close()
@@ -142,17 +139,17 @@ Public Class FormaRespaldarBD
     End Sub
 
     Private Function connectionBD(ByVal servername As String, ByVal BD As String) As String
-        Dim cmd As SqlClient.SqlCommand
-        Dim cn As SqlClient.SqlConnection
-        Dim dr As SqlClient.SqlDataReader
+        Dim cmd As MySqlCommand
+        Dim cn As MySqlConnection
+        Dim dr As MySqlDataReader
         Dim strConexion As String
 
         strConexion = stringDeConexion(servername, BD)
-        cn = New SqlClient.SqlConnection(strConexion)
+        cn = New MySqlConnection(strConexion)
         Try
             cn.Open()
-            ' xtype 'U' limits the list to user tables, leaving out system objects.
-            cmd = New SqlClient.SqlCommand("select name from sysobjects where xtype='U' order by name", cn)
+            ' BASE TABLE limits the list to the tables, leaving out views.
+            cmd = New MySqlCommand("select table_name from information_schema.tables where table_schema = database() and table_type = 'BASE TABLE' order by table_name", cn)
             dr = cmd.ExecuteReader()
             ' An empty string means no user tables were found or the connection failed.
             If Not dr.HasRows() Then
@@ -213,19 +210,19 @@ Public Class FormaRespaldarBD
     End Sub
 
     Private Function nrodeRegistrosTabla(ByVal servername As String, BD As String, Tabla As String) As String
-        Dim cmd As SqlClient.SqlCommand
-        Dim cn As SqlClient.SqlConnection
+        Dim cmd As MySqlCommand
+        Dim cn As MySqlConnection
         Dim str As String = String.Empty
         Dim intNro As Integer
         Dim strConexion As String
 
         strConexion = stringDeConexion(servername, BD)
-        cn = New SqlClient.SqlConnection(strConexion)
+        cn = New MySqlConnection(strConexion)
         Try
             cn.Open()
-            ' QuoteIdentifier wraps the name in brackets so names with spaces or brackets still
-            ' work, e.g. Order Details becomes [Order Details] and a]b becomes [a]]b].
-            cmd = New SqlClient.SqlCommand("select count(*) from " + New SqlClient.SqlCommandBuilder().QuoteIdentifier(Tabla), cn)
+            ' QuoteIdentifier wraps the name in backquotes so names with spaces or backquotes still
+            ' work, e.g. Order Details becomes `Order Details` and a`b becomes `a``b`.
+            cmd = New MySqlCommand("select count(*) from " + New MySqlCommandBuilder().QuoteIdentifier(Tabla), cn)
             intNro = cmd.ExecuteScalar()
             ' If the query fails, str stays empty, so the row count label is cleared instead of
             ' keeping the previous count.
@@ -244,16 +241,16 @@ Public Class FormaRespaldarBD
     End Function
 
     Private Sub FormaRespaldarBD_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim cn As New Data.SqlClient.SqlConnection
-        Dim sbuilder As Data.SqlClient.SqlConnectionStringBuilder
+        Dim cn As New MySqlConnection
+        Dim sbuilder As MySqlConnectionStringBuilder
         Dim parametrosbd As New DALPARAMETROSBD
         ' The stored connection string prefills server and database, and a non-empty label lets
         ' Probar pass without a new test.
         lblConexion.Text = parametrosbd.StringDeConexionBD
-        sbuilder = New Data.SqlClient.SqlConnectionStringBuilder
+        sbuilder = New MySqlConnectionStringBuilder
         sbuilder.ConnectionString = parametrosbd.StringDeConexionBD
-        cmbServers.Text = sbuilder.DataSource
-        cmbBD.Text = sbuilder.InitialCatalog
+        cmbServers.Text = sbuilder.Server
+        cmbBD.Text = sbuilder.Database
 
     End Sub
     

@@ -390,11 +390,11 @@ Module rutinasComunes
                              ByVal userid As String, ByVal clave As String) As String
         Dim retorno As String = stringDeConexion(servername, BD, validacionIntegrada, userid, clave)
         ' Intento verificar si existe base de datos
-        Dim cn As New SqlConnection(retorno)
+        Dim cn As New MySqlConnection(retorno)
         Try
             cn.Open()
-            Dim cm As New SqlCommand("select name from sysobjects where xtype='U' order by name", cn)
-            Dim dr As SqlDataReader
+            Dim cm As New MySqlCommand("select table_name from information_schema.tables where table_schema = database() and table_type = 'BASE TABLE' order by table_name", cn)
+            Dim dr As MySqlDataReader
             dr = cm.ExecuteReader()
             ' si es la primera vez no hay tablas
             If Not dr.HasRows Then
@@ -424,14 +424,14 @@ Module rutinasComunes
 
     Public Function connectionBD(ByVal servername As String, ByVal validacionIntegrada As Boolean, _
                                  ByVal userid As String, ByVal clave As String) As String
-        Dim retorno As String = stringDeConexion(servername, "Master", validacionIntegrada, userid, clave)
+        Dim retorno As String = stringDeConexion(servername, "mysql", validacionIntegrada, userid, clave)
 
         ' Intento verificar si existe base de datos
-        Dim cn As New SqlConnection(retorno)
+        Dim cn As New MySqlConnection(retorno)
         Try
             cn.Open()
-            Dim cm As New SqlCommand("select name from sysobjects where xtype='U' order by name", cn)
-            Dim dr As SqlDataReader
+            Dim cm As New MySqlCommand("select table_name from information_schema.tables where table_schema = database() and table_type = 'BASE TABLE' order by table_name", cn)
+            Dim dr As MySqlDataReader
             dr = cm.ExecuteReader()
             ' si es la primera vez no hay tablas
             If Not dr.HasRows Then
@@ -454,20 +454,44 @@ Module rutinasComunes
     Public Function stringDeConexion(ByVal servername As String, ByVal database As String, ByVal validacionIntegrada As Boolean, _
                              ByVal userid As String, ByVal clave As String) As String
         Dim cadCon As String
-        Dim CS As New SqlConnectionStringBuilder()
+        Dim CS As New MySqlConnectionStringBuilder()
 
         If Not validacionIntegrada Then
             CS.IntegratedSecurity = False
             CS.UserID = userid
             CS.Password = clave
         Else
-            CS.IntegratedSecurity = True
+            usarLoginGuardado(CS)
         End If
-        CS.DataSource = servername
-        CS.InitialCatalog = database
+        CS.Server = servername
+        CS.Database = database
         cadCon = CS.ConnectionString
         Return cadCon
 
+    End Function
+
+    ''' <summary>
+    ''' MariaDB has no Windows authentication: where the code asks for it, the connection uses the
+    ''' login saved in the syverexEntities connection string.
+    ''' </summary>
+    Public Sub usarLoginGuardado(ByVal CS As MySqlConnectionStringBuilder)
+        Dim guardada As New MySqlConnectionStringBuilder(New dataAccessHandler.DALPARAMETROSBD().StringDeConexionBD)
+        CS.UserID = guardada.UserID
+        CS.Password = guardada.Password
+    End Sub
+
+    ''' <summary>
+    ''' MariaDB offers no list of the servers on the network: the list holds this machine's server
+    ''' when it answers, in the columns of SQL Server's list (ServerName, InstanceName).
+    ''' </summary>
+    Public Function servidoresDisponibles() As DataTable
+        Dim servidores As New DataTable
+        servidores.Columns.Add("ServerName")
+        servidores.Columns.Add("InstanceName")
+        If connectionBD("localhost", True, Nothing, Nothing) <> "" Then
+            servidores.Rows.Add("localhost", "")
+        End If
+        Return servidores
     End Function
     Public Function guardaImagen(ByVal NULI As Double, ByVal imagen As PictureBox) As String
         Dim strImagen As String
@@ -733,12 +757,12 @@ Module rutinasComunes
     End Function
 #End Region
     Public Sub actualizarObjetosBD()
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
         Dim dal As New dataAccessHandler.DALPARAMETROSBD
         Try
             cn.ConnectionString = dal.StringDeConexionBD
-            Dim sql As String = "if not exists(SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE COLUMN_NAME = 'foto' AND TABLE_NAME = 'socios') alter table socios add FOTO nvarchar(50) null; if not exists(select OBJECT_NAME(OBJECT_ID) AS NameofConstraint FROM sys.objects where OBJECT_NAME(parent_object_id)='MODELOS' and type_desc LIKE '%CONSTRAINT')  ALTER TABLE MODELOS  ADD CONSTRAINT PK_numo PRIMARY KEY NONCLUSTERED (numo);IF OBJECT_ID('dbo.TIPOMODELOS') IS NULL begin   CREATE TABLE [dbo].[TIPOMODELOS](TIPO [nvarchar](1) not NULL,NOMB [nvarchar](50) NULL, CONSTRAINT [PK_TIPOMODELOS] PRIMARY KEY NONCLUSTERED ([tipo] ASC )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY] ) ON [PRIMARY] insert into [TIPOMODELOS]values('C','CIRCULAR');insert into [TIPOMODELOS]values('D','CARTA');end if not exists(SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE COLUMN_NAME = 'CORTO' AND TABLE_NAME = 'FORM') BEGIN  alter table [FORM] add  CORTO nvarchar(4)  END  UPDATE FORM set CORTO='L' where NUFO=1; UPDATE FORM set CORTO='PP' where NUFO=2; UPDATE FORM set CORTO='OT' where NUFO=3; UPDATE FORM set CORTO='MC' where NUFO=4; UPDATE FORM set CORTO='MP' where NUFO=5; UPDATE FORM set CORTO='DP' where NUFO=6; UPDATE FORM set CORTO='CA' where NUFO=7; UPDATE FORM set CORTO='NE' where NUFO=8;"
-            Dim cmd As New SqlClient.SqlCommand(sql, cn)
+            Dim sql As String = "alter table socios add column if not exists FOTO nvarchar(50) null; BEGIN NOT ATOMIC if not exists(SELECT * FROM INFORMATION_SCHEMA.TABLE_CONSTRAINTS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = 'MODELOS') THEN ALTER TABLE MODELOS ADD CONSTRAINT PK_numo PRIMARY KEY (numo); END IF; END; BEGIN NOT ATOMIC IF NOT EXISTS(SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = 'TIPOMODELOS') THEN CREATE TABLE TIPOMODELOS(TIPO nvarchar(1) not NULL,NOMB nvarchar(50) NULL, CONSTRAINT PK_TIPOMODELOS PRIMARY KEY (TIPO)); insert into [TIPOMODELOS]values('C','CIRCULAR');insert into [TIPOMODELOS]values('D','CARTA'); END IF; END; alter table [FORM] add column if not exists CORTO nvarchar(4); UPDATE FORM set CORTO='L' where NUFO=1; UPDATE FORM set CORTO='PP' where NUFO=2; UPDATE FORM set CORTO='OT' where NUFO=3; UPDATE FORM set CORTO='MC' where NUFO=4; UPDATE FORM set CORTO='MP' where NUFO=5; UPDATE FORM set CORTO='DP' where NUFO=6; UPDATE FORM set CORTO='CA' where NUFO=7; UPDATE FORM set CORTO='NE' where NUFO=8;"
+            Dim cmd As New MySqlCommand(sql, cn)
             cn.Open()
             cmd.ExecuteNonQuery()
             cn.Close()
@@ -751,7 +775,7 @@ Module rutinasComunes
         End Try
     End Sub
     Public Sub limpiarObjetosBD()
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
         Dim dal As New dataAccessHandler.DALPARAMETROSBD
         Try
             cn.ConnectionString = dal.StringDeConexionBD
@@ -765,7 +789,7 @@ Module rutinasComunes
             "delete from REFERENC;" &
             "delete from RESERVAS;" &
             "delete from SOCIOS;"
-            Dim cmd As New SqlClient.SqlCommand(sql, cn)
+            Dim cmd As New MySqlCommand(sql, cn)
 
             cn.Open()
             cmd.ExecuteNonQuery()
@@ -833,9 +857,9 @@ Module rutinasComunes
     ''' <param name="sql"></param>
     ''' <param name="conn"></param>
     ''' <remarks></remarks>
-    Private Sub ExecuteBatchNonQuery(ByVal sql As String, ByVal conn As SqlConnection)
+    Private Sub ExecuteBatchNonQuery(ByVal sql As String, ByVal conn As MySqlConnection)
         Dim sqlBatch As String = String.Empty
-        Dim cmd As New SqlCommand(String.Empty, conn)
+        Dim cmd As New MySqlCommand(String.Empty, conn)
         conn.Open()
         sql += vbLf + "GO"    '' make sure last batch is executed.
         Try
@@ -868,9 +892,9 @@ Module rutinasComunes
     ''' <param name="conn"></param>
     ''' <param name="encriptado"></param>
     ''' <remarks></remarks>
-    Private Sub ExecuteBatchNonQuery(ByVal sql As String, ByVal conn As SqlConnection, ByVal encriptado As Boolean)
+    Private Sub ExecuteBatchNonQuery(ByVal sql As String, ByVal conn As MySqlConnection, ByVal encriptado As Boolean)
         Dim sqlBatch As String = String.Empty
-        Dim cmd As New SqlCommand(String.Empty, conn)
+        Dim cmd As New MySqlCommand(String.Empty, conn)
         conn.Open()
         If encriptado = False Then
             sql += vbLf + "GO"    '' make sure last batch is executed.
@@ -904,7 +928,7 @@ Module rutinasComunes
 
     End Sub
     Public Sub actualizarObjetosBD(ByVal archivoScript As String)
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
         Try
 
             Dim strArchivo As String
@@ -941,7 +965,7 @@ Module rutinasComunes
     ''' <param name="archivoScript"></param>
     ''' <remarks></remarks>
     Public Function primeraConexion(ByVal archivoScript As String) As Boolean
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
 
         Try
 
@@ -1014,7 +1038,7 @@ Module rutinasComunes
     ''' <param name="encriptado"></param>
     ''' <remarks></remarks>
     Public Sub actualizarObjetosBD(ByVal archivoScript As String, ByVal encriptado As Boolean)
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
         Try
 
             Dim strArchivo As String
@@ -1050,7 +1074,7 @@ Module rutinasComunes
     ''' <param name="encriptado"></param>
     ''' <remarks></remarks>
     Public Sub actualizarObjetosBD(ByVal servername As String, ByVal databasename As String, ByVal archivoScript As String, ByVal encriptado As Boolean)
-        Dim cn As New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database =" + databasename)
+        Dim cn As New MySqlConnection(stringDeConexion(servername, databasename, True, Nothing, Nothing))
         Try
 
             If Not System.IO.File.Exists(archivoScript) Then
@@ -1078,7 +1102,7 @@ Module rutinasComunes
     End Sub
 
     Public Function actualizarObjetosBD(ByVal servername As String, ByVal databasename As String, ByVal archivoScript As String, ByVal encriptado As Boolean, logger As Object) As Boolean
-        Dim cn As New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database =" + databasename)
+        Dim cn As New MySqlConnection(stringDeConexion(servername, databasename, True, Nothing, Nothing))
         Try
 
             Dim strArchivo As String
@@ -1310,7 +1334,7 @@ Module rutinasComunes
     ''' <remarks></remarks>
     Function respaldarBaseDeDatos(ByVal nombreBaseDatos As String, _
                                   ByVal rutadestino As String, _
-                                  ByVal conn As SqlConnection)
+                                  ByVal conn As MySqlConnection)
         Dim backup As String
         Try
             backup = nombreBaseDatos + "_backup_" + Now.Year.ToString + "_" + Now.Month.ToString + "_" + Now.Day.ToString + "_" + Now.Hour.ToString + Now.Minute.ToString + ".bak"
@@ -1318,13 +1342,7 @@ Module rutinasComunes
                 System.IO.Directory.CreateDirectory(rutadestino)
             End If
 
-            Dim comando As New SqlCommand("BACKUP DATABASE @nombreBaseDatos TO DISK = @rutaRespaldo", conn)
-            comando.Parameters.AddWithValue("@nombreBaseDatos", nombreBaseDatos)
-            comando.Parameters.AddWithValue("@rutaRespaldo", rutadestino & "\" & backup)
-
-            conn.Open()
-            comando.ExecuteNonQuery()
-            conn.Close()
+            volcarBaseDeDatos(conn.ConnectionString, nombreBaseDatos, rutadestino & "\" & backup)
             Return True
         Catch ex As Exception
         Finally
@@ -1344,21 +1362,11 @@ Module rutinasComunes
         If Not System.IO.Directory.Exists(rutadestino) Then
             System.IO.Directory.CreateDirectory(rutadestino)
         End If
-        Dim cn As New SqlConnection
+        Dim cn As New MySqlConnection
         Dim dal As New dataAccessHandler.DALPARAMETROSBD
         Try
             cn.ConnectionString = dal.StringDeConexionBD
-            Dim comando As String = "alter database " & nombreBaseDatos & " set recovery simple;" _
-                        & "checkpoint;" _
-                        & "alter database " & nombreBaseDatos & " set recovery full;" _
-                        & "backup database " & nombreBaseDatos & " to disk = 'c:\misrespaldos\syverex_log.bak' with init;" _
-                        & "DBCC SHRINKDATABASE (" & nombreBaseDatos & ", 10,TRUNCATEONLY );" _
-                        & "alter database " & nombreBaseDatos & " set recovery simple;"
-
-            Dim sqlcmd As New SqlClient.SqlCommand(comando, cn)
-            cn.Open()
-            sqlcmd.ExecuteNonQuery()
-            cn.Close()
+            volcarBaseDeDatos(cn.ConnectionString, nombreBaseDatos, "c:\misrespaldos\syverex_log.bak")
         Catch Ex As Exception
 
         Finally
@@ -1369,6 +1377,25 @@ Module rutinasComunes
 
         Return True
     End Function
+
+    ''' <summary>
+    ''' Writes a backup of the database to the file with mariadb-dump, using the server and login of
+    ''' the connection string. The file restores with the mariadb client.
+    ''' </summary>
+    Sub volcarBaseDeDatos(ByVal cadenaConexion As String, ByVal nombreBaseDatos As String, ByVal archivo As String)
+        Dim CS As New MySqlConnectionStringBuilder(cadenaConexion)
+        Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
+        info.EnvironmentVariables("MYSQL_PWD") = CS.Password
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Using proceso As Process = Process.Start(info), destino As New System.IO.FileStream(archivo, IO.FileMode.Create)
+            proceso.StandardOutput.BaseStream.CopyTo(destino)
+            proceso.WaitForExit()
+            If proceso.ExitCode <> 0 Then
+                Throw New IO.IOException("mariadb-dump terminó con el código " & proceso.ExitCode)
+            End If
+        End Using
+    End Sub
 #End Region
 
 #Region "Seguridad"
@@ -1509,15 +1536,15 @@ Module rutinasComunes
     Public Function existeBD(ByVal servername As String, ByVal databaseName As String) As Boolean
         ' Verificando si existe alguna conexión a una BD y si es SQLSERVER. 
 
-        Dim cn As New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database ='Master'")
+        Dim cn As New MySqlConnection(stringDeConexion(servername, "mysql", True, Nothing, Nothing))
         Dim retorno As Boolean = False
 
         Try
 
             cn.Open()
-            Dim comando As New SqlClient.SqlCommand("SELECT NAME FROM DBO.SYSDATABASES WHERE NAME = @nombreBaseDatos", cn)
+            Dim comando As New MySqlCommand("SELECT SCHEMA_NAME AS NAME FROM INFORMATION_SCHEMA.SCHEMATA WHERE SCHEMA_NAME = @nombreBaseDatos", cn)
             comando.Parameters.AddWithValue("@nombreBaseDatos", databaseName)
-            Dim dr As SqlClient.SqlDataReader
+            Dim dr As MySqlDataReader
             dr = comando.ExecuteReader
 
             Do While dr.Read
@@ -1543,11 +1570,11 @@ Module rutinasComunes
     Public Function existeConexion(ByVal servername As String, ByVal databaseName As String) As Boolean
         ' Verificando si existe alguna conexión a una BD y si es SQLSERVER. 
         ' con usuario integrado
-        Dim cn As New SqlConnection("Data Source =" + servername + "; Integrated Security = True; Database =" + databaseName)
+        Dim cn As New MySqlConnection(stringDeConexion(servername, databaseName, True, Nothing, Nothing))
         Try
 
             cn.Open()
-            Dim cm As New SqlClient.SqlCommand("select * from parametros", cn)
+            Dim cm As New MySqlCommand("select * from parametros", cn)
             cm.ExecuteNonQuery()
         Catch ex As Exception
             Return False
