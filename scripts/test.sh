@@ -2,7 +2,7 @@
 # Builds the solution and runs the tests under Mono (and Xvfb), then prints "N passed, N failed".
 set -uo pipefail
 cd "$(dirname "$0")/.."
-dotnet build FendeTec.slnx -nologo -v q || exit 1
+dotnet build FendeTec.slnx -nologo -v q -clp:ErrorsOnly || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 xvfb-run -a mono "$runner" FendeTec.Tests/bin/Debug/net48/FendeTec.Tests.dll "$@" 2>&1 | tee /tmp/fendetec-tests.log
