@@ -448,7 +448,7 @@ Public Class FormaBuscarEnCatalogo
         columna.Visible = False
         columna.DataPropertyName = "NULI"
         columna.DefaultCellStyle = Wrap
-        columna.Width = 0
+        columna.Width = 5
         grid.Columns.Insert(0, columna)
 
         columna = New DataGridViewTextBoxColumn

@@ -127,7 +127,7 @@ Public Class FormaConsultarFichas
             End If
             ' These column names come from the references list bound in traerReferencias. That
             ' call must run first or the columns do not exist.
-            DataGridView1.Columns("NULI").Visible = False
+            DataGridView1.Columns("nuli").Visible = False
             DataGridView1.Columns("NURE").Visible = False
             DataGridView1.Columns("REFE").Width = DataGridView1.Width
             Me.Refresh()

@@ -67,7 +67,7 @@ Partial Public Class FormaLibros
                 If TypeOf c Is DataGridView Then
                     With CType(c, DataGridView)
                         .Enabled = True
-                        .DataSource = ""
+                        .DataSource = Nothing
                         .Refresh()
                     End With
                 End If

@@ -28,8 +28,8 @@ Partial Public Class FormaLibros
             Dim dallibros As New Servicios.dataAccessHandler.DALlIBROS
             Dim cant As Long = dallibros.cantidadLibros
 
-            ' The branch depends on anterior: Nothing means a fresh insert, NULI = 0 means an
-            ' insert that also stores the content, and any other NULI updates the existing record.
+            ' The branch depends on anterior: Nothing or NULI = 0 means an insert that also stores
+            ' the content, and any other NULI updates the existing record.
             If anterior Is Nothing Then
                 ' The count is taken before inserting, so the limit itself is reachable. With a
                 ' limit of 100 and 99 books stored, the 100th is saved and the 101st is refused.
@@ -48,6 +48,7 @@ Partial Public Class FormaLibros
                 If n_nuli > 0 Then
                     txtNuli.Text = CStr(n_nuli)
                     Nuli = CDbl(txtNuli.Text)
+                    If txtCONTMEMO.TextLength > 0 Then Call (New Servicios.dataAccessHandler.DALCONTENIDO).insertar(Nuli, txtCONTMEMO.Text)
                     ' This libro becomes the reference for the next save. Its NULI decides which
                     ' branch that save takes.
                     anterior = libro

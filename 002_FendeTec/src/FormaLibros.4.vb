@@ -240,7 +240,7 @@ Partial Public Class FormaLibros
             dtvRefeIncorp.DataSource = DALVLIBROREFERENC.listar(nuli)
         End If
         btnRemoveRef.Enabled = True
-        dtvRefeIncorp.Columns("NULI").Visible = False
+        dtvRefeIncorp.Columns("nuli").Visible = False
         dtvRefeIncorp.Columns("NURE").Visible = False
         dtvRefeIncorp.Columns("REFE").HeaderText = ""
         ' Leaves 5 pixels so the one visible column fits inside the grid.

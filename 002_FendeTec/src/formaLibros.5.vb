@@ -62,7 +62,7 @@ Partial Public Class FormaLibros
                 Me.cmbPUBL.Text = daCalifi.listar_Nomb(txtPUBL.Text)
             End If
             Dim daTipolibro As New Servicios.dataAccessHandler.DALTIPOMATERIAL
-            Dim registroTipo As String = daTipolibro.listar(Me.txtTipo.Text).NOMB
+            Dim registroTipo As String = daTipolibro.listar(CInt(Me.txtTipo.Text)).NOMB
             If registroTipo IsNot Nothing Then
                 Me.cmbTipo.Text = registroTipo
                 ' tipo is only set when the type name is found. cmbForm and cmbGene build their

@@ -506,9 +506,9 @@ Module rutinasComunes
             If System.IO.File.Exists(directorioPortadas & strImagen) Then
                 ' Existe el archivo ya, se borra y se redefine
                 System.IO.File.Delete(directorioPortadas & strImagen)
-                img.Save(directorioPortadas & strImagen, System.Drawing.Imaging.ImageFormat.Gif)
+                img.Save(Path.GetFullPath(directorioPortadas & strImagen), System.Drawing.Imaging.ImageFormat.Gif)
             Else
-                img.Save(directorioPortadas & strImagen, System.Drawing.Imaging.ImageFormat.Gif)
+                img.Save(Path.GetFullPath(directorioPortadas & strImagen), System.Drawing.Imaging.ImageFormat.Gif)
             End If
         Catch ex As Exception
             strImagen = String.Empty
@@ -525,9 +525,9 @@ Module rutinasComunes
             If System.IO.File.Exists(directorio & strImagen) Then
                 ' Existe el archivo ya, se borra y se redefine
                 System.IO.File.Delete(directorio & strImagen)
-                img.Save(directorio & strImagen, System.Drawing.Imaging.ImageFormat.Gif)
+                img.Save(Path.GetFullPath(directorio & strImagen), System.Drawing.Imaging.ImageFormat.Gif)
             Else
-                img.Save(directorio & strImagen, System.Drawing.Imaging.ImageFormat.Gif)
+                img.Save(Path.GetFullPath(directorio & strImagen), System.Drawing.Imaging.ImageFormat.Gif)
             End If
         Catch ex As Exception
             strImagen = String.Empty

@@ -130,7 +130,7 @@ Partial Public Class dataAccessHandler
 
     End Class
     Public Class DALficheros
-        Public Function listaLibrosPrestamos() As IEnumerable(Of datos.VLibrosPrestamos)
+        Public Function listaLibrosPrestamos() As IEnumerable(Of datos.splistalibrosprestados_Result)
             Using dbentities As New datos.syverexEntities
                 Dim lista As List(Of datos.VLibrosPrestamos)
                 ' The rows are loaded before the Using disposes the context, so the caller never
@@ -138,7 +138,7 @@ Partial Public Class dataAccessHandler
                 lista = (From q In dbentities.VLibrosPrestamos
                          Select q).ToList
 
-                Return lista
+                Return (From q In lista Select New datos.splistalibrosprestados_Result With {.NULI = q.NULI, .AUTO = q.AUTO, .TITU = q.TITU, .Prestado = q.Prestado}).ToList
 
             End Using
         End Function
