@@ -121,7 +121,7 @@ Public Class FormaBaseCRUD
              If TypeOf (ctrl) Is DataGridView Then
                  Dim grid As DataGridView = CType(ctrl, DataGridView)
                  grid.Enabled = True
-                 grid.DataSource = ""
+                 grid.DataSource = Nothing
                  grid.Refresh()
              End If
              ' Labels whose Tag is Nothing or empty keep their text, including the title banner;

@@ -207,7 +207,7 @@ Public Class FormaFormatos
             If Not currentRow Is Nothing Then
                 txtNomb.Text = currentRow.Cells("NOMB").Value
                 lblNUFO.Text = currentRow.Cells("NUFO").Value
-                lblIDForm.Text = currentRow.Cells("IdForm").Value
+                lblIDForm.Text = currentRow.Cells("idForm").Value
             End If
         Catch ex As Exception
         End Try
@@ -236,7 +236,7 @@ Public Class FormaFormatos
     End Sub
     Private Sub configurarGrid()
         DataGridView1.Columns("NUFO").Visible = False
-        DataGridView1.Columns("IdForm").Visible = False
+        DataGridView1.Columns("idForm").Visible = False
 
         ' NOMB is the only visible column, so it is sized to the full grid width.
         DataGridView1.Columns("NOMB").Width = DataGridView1.Width

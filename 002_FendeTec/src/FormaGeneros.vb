@@ -259,7 +259,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         ' para ocultar o agregar columnas en el datagrid 
         DataGridView1.Columns("NUGE").Visible = False
         DataGridView1.Columns("IdGene").Visible = False
-        DataGridView1.Columns("Tipo").Visible = False
+        DataGridView1.Columns("TIPO").Visible = False
         DataGridView1.Columns("NOMB").Width = DataGridView1.Width
         DataGridView1.Columns("NOMB").HeaderText = ""
     End Sub

@@ -171,7 +171,7 @@ Public Class FormaIdiomas
                 ' swallowed, so the boxes can be left partly filled.
                 txtNomb.Text = row.Cells("NOMB").Value
                 lblNUID.Text = row.Cells("NUID").Value
-                lblIDIdio.Text = row.Cells("IdIdio").Value
+                lblIDIdio.Text = row.Cells("idIdio").Value
 
             End If
         Catch ex As Exception
@@ -201,7 +201,7 @@ Public Class FormaIdiomas
     End Sub
     Private Sub configurarGrid()
         DataGridView1.Columns("NUID").Visible = False
-        DataGridView1.Columns("IdIdio").Visible = False
+        DataGridView1.Columns("idIdio").Visible = False
         ' The other columns are hidden, so NOMB takes the full grid width.
         DataGridView1.Columns("NOMB").Width = DataGridView1.Width
         DataGridView1.Columns("NOMB").HeaderText = ""

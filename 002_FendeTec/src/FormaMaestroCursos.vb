@@ -179,8 +179,8 @@ Public Class FormaMaestroCursos
     Private Sub CargarTextos()
         Dim row As DataGridViewRow = Me.DataGridView1.CurrentRow
         If row IsNot Nothing Then
-            Me.txtOCUP.Text = row.Cells("ocup").Value
-            Me.cmbSIN.SelectedItem = row.Cells("sin").Value
+            Me.txtOCUP.Text = row.Cells("OCUP").Value
+            Me.cmbSIN.SelectedItem = row.Cells("SIN").Value
             Me.lblNUCU.Text = row.Cells("NUCU").Value
         End If
     End Sub
@@ -206,7 +206,7 @@ Public Class FormaMaestroCursos
     Private Sub configurarGrid()
         ' Column names follow the CURSOS properties; only OCUP is shown, at full grid width.
         DataGridView1.Columns.Item("NUCU").Visible = False
-        DataGridView1.Columns.Item("sin").Visible = False
+        DataGridView1.Columns.Item("SIN").Visible = False
         DataGridView1.Columns.Item("OCUP").Width = DataGridView1.Width
         DataGridView1.Columns.Item("OCUP").HeaderText = ""
 
