@@ -24,14 +24,6 @@ Public Class FormaDevolverPrestamo
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaAlfabeticaSocios
- Inherits System.Windows.Forms.Form
- Public tipoReporte As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaPrestamoSocio
  Inherits System.Windows.Forms.Form
  Public NULI As Object
@@ -58,30 +50,6 @@ Public Class FormaRapido
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaPrestamosPorFecha
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaIncorporaciones
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaSociosBaja
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaSeleccionarCDU
  Inherits System.Windows.Forms.Form
  Public NUCO As Object
@@ -99,30 +67,6 @@ Public Class FormaCambiarReferencia
  End Sub
 End Class
 Public Class FormaCambiarCDU
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaImprimirFichas
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaImprimirTejuelos
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaImprimirCodigoDeBarras
  Inherits System.Windows.Forms.Form
  
  Public Sub New()

@@ -1,9 +1,6 @@
 ' TEMPORARY SCRATCH: delete each member when its real one lands. Must be deleted before the end.
 Partial Public Class dataAccessHandler
     Partial Public Class DALSOCIOS
-        Public Function listar_historico(a As Object) As List(Of datos.sphistoricoprestamos1_Result)
-            Return Nothing
-        End Function
         Public Function listar_reclamacion(a As Object, b As Object) As List(Of datos.spreclamacion_Result)
             Return Nothing
         End Function
@@ -16,16 +13,6 @@ Partial Public Class dataAccessHandler
             Return Nothing
         End Function
         Public Function listar_reclamacion(a As Object, b As Object, c As Object) As List(Of datos.spreclamacion_Result)
-            Return Nothing
-        End Function
-    End Class
-    Partial Public Class DALlIBROS
-        Public Function listar_historico(a As Object) As List(Of datos.sphistoricoprestamos1_Result)
-            Return Nothing
-        End Function
-    End Class
-    Partial Public Class DALVlIBROS
-        Public Function listar(a As Date, b As Date, c As String, d As String) As List(Of datos.splistaprestamos_Result)
             Return Nothing
         End Function
     End Class

@@ -79,6 +79,30 @@ Partial Public Class dataAccessHandler
 
         End Function
 
+        Public Function listar_historico(ByVal nuso As Integer) As IEnumerable(Of sphistoricoprestamos1_Result)
+            Using db As New syverexEntities
+                Return db.sphistoricoprestamos1(nuso, "S").ToList
+            End Using
+        End Function
+
+        Public Function listar_alfabetica(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistaalfabeticasocios_Result)
+            Using db As New syverexEntities
+                Return db.splistaalfabeticasocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
+        Public Function listar_conprestamo(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistasconprestamosocios_Result)
+            Using db As New syverexEntities
+                Return db.splistasconprestamosocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
+        Public Function listar_baja(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistabajasocios_Result)
+            Using db As New syverexEntities
+                Return db.splistabajasocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
         ''' <summary>
         ''' The row is looked up by anterior.NUSO, and nuevo.NUSO is never copied, so the member
         ''' keeps its number. If no row matches, query is Nothing, the assignment throws, and the

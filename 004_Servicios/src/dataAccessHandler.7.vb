@@ -81,6 +81,20 @@ Partial Public Class dataAccessHandler
                 Return consulta
             End Using
         End Function
+        Public Function listar(ByVal fechadesde As Date, ByVal fechahasta As Date, ByVal tiporeporte As String, ByVal ordenamiento As String) As IEnumerable(Of datos.splistaprestamos_Result)
+            Using dc As New datos.syverexEntities
+                Dim consulta = (From q In dc.splistaprestamos(fechadesde, fechahasta, tiporeporte, ordenamiento)
+                                Select q).ToList
+                Return consulta
+            End Using
+        End Function
+        Public Function listar_incorporaciones(ByVal desde As Date, ByVal hasta As Date, ByVal ordenamiento As String) As IEnumerable(Of datos.splistaincorporaciones_Result)
+            Using dc As New datos.syverexEntities
+                Dim consulta = (From q In dc.splistaincorporaciones(desde, hasta, ordenamiento)
+                                Select q).ToList
+                Return consulta
+            End Using
+        End Function
         Public Function listar(ByVal filtro As String, ByVal ordenamiento As String) As IEnumerable(Of datos.splistalibrosavanzada_Result)
             Try
                 Using dc As New datos.syverexEntities

@@ -63,5 +63,11 @@ Partial Public Class dataAccessHandler
             Return Nothing
         End Function
 
+        Public Function listar_historico(ByVal nuli As Integer) As IEnumerable(Of datos.sphistoricoprestamos1_Result)
+            Using ctx As New syverexEntities()
+                Return ctx.sphistoricoprestamos1(nuli, "L").ToList()
+            End Using
+        End Function
+
     End Class
 End Class

@@ -1,0 +1,81 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports Servicios.dataAccessHandler
+Imports System.Drawing.Printing
+Imports datos
+
+Public Class FormaImprimirFichas
+    ' Orden de DALlIBROS.listar_ficha: 1 autor, 12 autor y título, 13 CDU y título, 14 autor y segundo autor.
+    Dim ordenamiento As Integer = 1
+
+    Private Sub FormaImprimirFichas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        btnImprimir.Text = impresoraPorDefecto
+    End Sub
+
+    Private Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
+        reporteFichas(True)
+        Me.Close()
+    End Sub
+
+    Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnVer.Click
+        reporteFichas(False)
+    End Sub
+
+    Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
+        Me.Close()
+    End Sub
+
+    Private Sub reporteFichas(porPrinter As Boolean)
+        Try
+            Dim reporte As New ReportDocument
+            reporte.FileName = directorioReportes & "AUTORI.rpt"
+            Dim DT As New DataTable
+            Dim DALLibros As New DALlIBROS
+            Dim listaMarcados As List(Of VLibros) = DALLibros.listar_ficha(ordenamiento).ToList()
+
+            If listaMarcados.Count <> 0 Then
+                DT = ConvertToDataTable(listaMarcados)
+                reporte.Load(reporte.FileName)
+                reporte.SetDataSource(DT)
+                reporte.DataDefinition.FormulaFields("xautor").Text = """Autor/Director/Artista/Compositor"""
+                reporte.DataDefinition.FormulaFields("cabecera").Text = """Ficha de Libro """
+            Else
+                MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+                Exit Sub
+            End If
+
+            If porPrinter = False Then
+                Dim forma As New FormaReporte(reporte)
+                forma.ShowDialog()
+            Else
+                Dim printerName As New PrinterSettings
+                printerName.PrinterName = btnImprimir.Text
+                reporte.PrintToPrinter(printerName, New PageSettings(), False)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
+        Dim impresora As String = seleccionarImpresoraporDefecto()
+        If impresora.Length > 0 Then
+            btnImprimir.Text = impresora
+        End If
+    End Sub
+
+    Private Sub RadioButton1_Click(sender As Object, e As EventArgs) Handles RadioButton1.Click
+        ordenamiento = 1
+    End Sub
+
+    Private Sub RadioButton2_Click(sender As Object, e As EventArgs) Handles RadioButton2.Click
+        ordenamiento = 12
+    End Sub
+
+    Private Sub RadioButton3_Click(sender As Object, e As EventArgs) Handles RadioButton3.Click
+        ordenamiento = 13
+    End Sub
+
+    Private Sub RadioButton4_Click(sender As Object, e As EventArgs) Handles RadioButton4.Click
+        ordenamiento = 14
+    End Sub
+End Class
