@@ -139,8 +139,17 @@ Public Class ListadosTests
         Assert.Contains("ZZLISTA PRIMERO", informes(0))
         Assert.DoesNotContain("ZZLISTA SEGUNDO", informes(0))
         Assert.Contains("ZZLISTA PRIMERO", impreso(reporte, desde))
-        ejecutar("UPDATE LIBROS SET FICH = 0 WHERE NULI = 970001")
-        usar(CType(Activator.CreateInstance(tipo), System.Windows.Forms.Form), Sub(f) llamar(f, "btnVer_Click"))
+        ' With nothing marked (the other marked documents are unmarked meanwhile, then marked again).
+        Dim otros As String
+        Using dc As New datos.syverexEntities
+            otros = String.Join(",", dc.LIBROS.Where(Function(l) l.FICH And l.NULI <> 970001).Select(Function(l) l.NULI).ToList().Concat({-1.0}))
+        End Using
+        ejecutar("UPDATE LIBROS SET FICH = 0 WHERE NULI = 970001 OR NULI IN (" & otros & ")")
+        Try
+            usar(CType(Activator.CreateInstance(tipo), System.Windows.Forms.Form), Sub(f) llamar(f, "btnVer_Click"))
+        Finally
+            ejecutar("UPDATE LIBROS SET FICH = 1 WHERE NULI IN (" & otros & ")")
+        End Try
         Assert.Single(informes)
         Assert.Equal(sinDatos, mensajes.Single())
     End Sub

@@ -132,7 +132,7 @@ Partial Class FormaPrestamosPorFecha
         Me.GroupBox3.Controls.Add(Me.RadioButton6)
         Me.GroupBox3.Location = New System.Drawing.Point(150, 12)
         Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(130, 186)
+        Me.GroupBox3.Size = New System.Drawing.Size(150, 186)
         Me.GroupBox3.TabIndex = 2
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Ordenado Por"
@@ -199,12 +199,12 @@ Partial Class FormaPrestamosPorFecha
         Me.Panel1.Controls.Add(Me.btnAceptar)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(292, 44)
+        Me.Panel1.Size = New System.Drawing.Size(312, 44)
         Me.Panel1.TabIndex = 3
         '
         'btnSalir
         '
-        Me.btnSalir.Location = New System.Drawing.Point(65, 11)
+        Me.btnSalir.Location = New System.Drawing.Point(75, 11)
         Me.btnSalir.Name = "btnSalir"
         Me.btnSalir.Size = New System.Drawing.Size(75, 23)
         Me.btnSalir.TabIndex = 0
@@ -213,7 +213,7 @@ Partial Class FormaPrestamosPorFecha
         '
         'btnAceptar
         '
-        Me.btnAceptar.Location = New System.Drawing.Point(146, 11)
+        Me.btnAceptar.Location = New System.Drawing.Point(156, 11)
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Size = New System.Drawing.Size(75, 23)
         Me.btnAceptar.TabIndex = 1
@@ -224,7 +224,7 @@ Partial Class FormaPrestamosPorFecha
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(292, 254)
+        Me.ClientSize = New System.Drawing.Size(312, 254)
         Me.ControlBox = False
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.GroupBox2)
