@@ -7,52 +7,9 @@ Public Class FormaReporte
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaClaveParametros
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaDevolverPrestamo
- Inherits System.Windows.Forms.Form
- Public titulo As Object
- Public tipoOperacion As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaAlfabeticaSocios
  Inherits System.Windows.Forms.Form
  Public tipoReporte As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaPrestamoSocio
- Inherits System.Windows.Forms.Form
- Public NULI As Object
- Public NUSO As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaReservarLibro
- Inherits System.Windows.Forms.Form
- Public NULI As Object
- Public NUSO As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaRapido
- Inherits System.Windows.Forms.Form
- 
  Public Sub New()
  End Sub
  Public Sub New(o As Object)

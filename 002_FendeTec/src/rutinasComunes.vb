@@ -94,6 +94,12 @@ Module rutinasComunes
             Return bd.listarP.ejemplaressocio
         End Get
     End Property
+    ReadOnly Property nroDiasPrestamo As Integer
+        Get
+            Dim bd As New DALPARAMETROS
+            Return bd.listarP.nrodiassocio
+        End Get
+    End Property
 
     Public Property nombreUsuario As String
         Get
