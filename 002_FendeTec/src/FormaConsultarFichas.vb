@@ -561,10 +561,10 @@ Public Class FormaConsultarFichas
         ' realizar el prestamo
         ' comprobar que el libro no esta prestado
         Dim condicionlibro As String
-        ' This check runs before a member is chosen. The reservation branch below is reached only
-        ' when this text is empty but condicionLibroSinSocio was not when the record loaded.
+        ' This check runs before a member is chosen, and only for a loan: a document on loan is
+        ' reserved instead.
         condicionlibro = rutinasComunes.condicionLibro(Nuli)
-        If Len(condicionlibro) > 0 Then
+        If Len(condicionlibro) > 0 AndAlso condicion = condiciondocumento.libre Then
             MessageBox.Show(condicionlibro, "Mensaje", MessageBoxButtons.OK)
             Exit Sub
         End If
