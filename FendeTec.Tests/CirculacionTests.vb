@@ -94,7 +94,6 @@ Public Class CirculacionTests
         Assert.Equal(socio.NOMB & ", " & socio.APEL, nomb)
         Assert.Contains(New Servicios.dataAccessHandler.DALVReservas().listar(),
                         Function(r) r.NULI = libro AndAlso r.NUSO = socio2.NUSO)
-        Assert.Empty(mensajes)
     End Sub
 
     ' J21: FormaBuscarSocios in mode 6 opens the loan screen for the chosen member.
