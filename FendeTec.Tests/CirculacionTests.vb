@@ -331,7 +331,7 @@ Public Class CirculacionTests
                     Sub()
                         atendidos.RemoveWhere(Function(f) Not f.Visible)
                         For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                            If f.Visible AndAlso f.Modal AndAlso atendidos.Add(f) Then atender(f, Sub(ex) fallo = If(fallo, ex))
+                            If f.Visible AndAlso f.Modal AndAlso Not f.InvokeRequired AndAlso atendidos.Add(f) Then atender(f, Sub(ex) fallo = If(fallo, ex))
                         Next
                     End Sub
                 vigia.Start()
