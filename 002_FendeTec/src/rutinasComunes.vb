@@ -1380,10 +1380,13 @@ Module rutinasComunes
 
     ''' <summary>
     ''' Writes a backup of the database to the file with mariadb-dump, using the server and login of
-    ''' the connection string. The file restores with the mariadb client.
+    ''' the connection string. The file restores with the mariadb client. The path's backslashes
+    ''' are read as this system's separator, and its folder is created.
     ''' </summary>
     Sub volcarBaseDeDatos(ByVal cadenaConexion As String, ByVal nombreBaseDatos As String, ByVal archivo As String)
         Dim CS As New MySqlConnectionStringBuilder(cadenaConexion)
+        archivo = archivo.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(archivo)))
         Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
         info.EnvironmentVariables("MYSQL_PWD") = CS.Password
         info.UseShellExecute = False

@@ -1,0 +1,149 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+' Connection set-up, backup and table tools on MariaDB (issue 4).
+Public Class ConexionTests
+
+    Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    Private Const servidor As String = "127.0.0.1"
+    Private ReadOnly mensajes As New List(Of String)
+
+    ' J08/J12: the wizard offers this machine's server; option 1 checks the server typed, and a
+    ' wrong name gets the program's message.
+    <Fact>
+    Public Sub ElAsistenteCompruebaElServidor()
+        Dim servidores As New List(Of String)
+        Dim bueno, malo As Boolean
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaConfigurarConexion()
+                       invocar(forma, "GetServerList")
+                       servidores.AddRange(CType(miembro(forma, "cmbServers"), ComboBox).Items.Cast(Of String)())
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
+                       CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
+                       bueno = CBool(invocar(forma, "ChequearConexion"))
+                       CType(miembro(forma, "cmbServers"), ComboBox).Text = "servidor-que-no-existe"
+                       malo = CBool(invocar(forma, "ChequearConexion"))
+                   End Using
+               End Sub)
+        Assert.Contains("localhost", servidores)
+        Assert.True(bueno)
+        Assert.False(malo)
+        Assert.Equal(New String() {"Servidor no existe o está desconectado"}, mensajes.ToArray())
+    End Sub
+
+    ' J163-J164: Parámetros de Conexión lists the databases, the tables and a table's row count,
+    ' and Probar connects.
+    <Fact>
+    Public Sub ParametrosDeConexionListaBasesTablasYFilas()
+        Dim bases, tablas As New List(Of String)
+        Dim filas As String = Nothing
+        Dim aceptar As Boolean
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaParametrosConexion()
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
+                       CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
+                       forma.connection(servidor)
+                       bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
+                       CType(miembro(forma, "cmbBD"), ComboBox).Text = "syverex"
+                       invocar(forma, "Button6_Click", Nothing, EventArgs.Empty)
+                       aceptar = CType(miembro(forma, "btnOK"), Button).Enabled
+                       tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
+                       filas = CStr(invocar(forma, "nrodeRegistrosTabla", servidor, "syverex", "libros"))
+                   End Using
+               End Sub)
+        Dim libros As Integer
+        Using db As New syverexEntities
+            libros = db.LIBROS.Count()
+        End Using
+        Assert.Contains("syverex", bases)
+        Assert.Contains("libros", tablas)
+        Assert.True(aceptar)
+        Assert.Equal(New String() {"Prueba de conexión satisfactoria"}, mensajes.ToArray())
+        Assert.Equal(libros & " Filas", filas)
+    End Sub
+
+    ' J162 and J185: Herramientas › Respaldar Base de Datos writes a dump; Ayuda › Borrar Datos
+    ' de Demo empties the tables it names; the dump restores them.
+    <Fact>
+    Public Sub ElRespaldoRestauraLoQueBorranLosDatosDeDemo()
+        Dim antes, despues As Integer
+        Dim vacias As Boolean
+        Dim carpeta As String = Path.Combine("c:", "misrespaldos")
+        If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Using db As New syverexEntities
+            antes = db.LIBROS.Count()
+        End Using
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaRespaldarBD()
+                       forma.Show()
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
+                       invocar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
+                   End Using
+               End Sub)
+        Dim respaldo As String = Directory.GetFiles(carpeta, "syverex_backup_*.bak").Single()
+        Try
+            enHilo(Sub()
+                       Using forma As New FendeTec.FormaMenuPrincipal()
+                           invocar(forma, "BorraToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                       End Using
+                   End Sub)
+            Using db As New syverexEntities
+                vacias = Not (db.LIBROS.Any() Or db.SOCIOS.Any() Or db.ALUMNOS.Any() Or db.REFERENC.Any())
+            End Using
+        Finally
+            Dim info As New ProcessStartInfo("mariadb", "--host=" & servidor & " --user=syverex") With {.UseShellExecute = False, .RedirectStandardInput = True}
+            info.EnvironmentVariables("MYSQL_PWD") = "syverex"
+            Using proceso As Process = Process.Start(info)
+                proceso.StandardInput.Write(File.ReadAllText(respaldo))
+                proceso.StandardInput.Close()
+                proceso.WaitForExit()
+            End Using
+            Directory.Delete(carpeta, True)
+        End Try
+        Using db As New syverexEntities
+            despues = db.LIBROS.Count()
+        End Using
+        Assert.Equal(New String() {"Respaldo realizado con éxito", "Desea eliminar datos de prueba"}, mensajes.ToArray())
+        Assert.True(vacias)
+        Assert.Equal(antes, despues)
+    End Sub
+
+    Private Function invocar(objeto As Object, nombre As String, ParamArray argumentos As Object()) As Object
+        Return objeto.GetType().GetMethods(privado).First(Function(m) m.Name = nombre And m.GetParameters().Length = argumentos.Length).Invoke(objeto, argumentos)
+    End Function
+
+    Private Function miembro(objeto As Object, nombre As String) As Object
+        Return objeto.GetType().GetProperty(nombre, privado).GetValue(objeto)
+    End Function
+
+    ' Runs the body on an STA thread; the message boxes it opens are answered Yes and their texts kept.
+    Private Sub enHilo(cuerpo As Action)
+        Dim fallo As Exception = Nothing
+        Dim hilo As New Thread(Sub()
+                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
+                                   AddHandler vigia.Tick, AddressOf responder
+                                   vigia.Start()
+                                   Try
+                                       cuerpo()
+                                   Catch ex As Exception
+                                       fallo = ex
+                                   End Try
+                                   vigia.Dispose()
+                               End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
+        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
+    End Sub
+
+    Private Sub responder(sender As Object, e As EventArgs)
+        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
+                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
+                f.DialogResult = DialogResult.Yes
+            End If
+        Next
+    End Sub
+
+End Class
