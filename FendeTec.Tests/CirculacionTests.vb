@@ -110,8 +110,8 @@ Public Class CirculacionTests
         Assert.Equal(socio.NUSO, prestamoDe(libro).NUSO)
     End Sub
 
-    ' J29: Gestión › Devolver Préstamos shows the fine of a late loan, archives the loan, frees the
-    ' document and offers it to the member who reserved it.
+    ' J29: Gestión › Devolver Préstamos shows the fine of a late loan, archives the loan and offers
+    ' the document to the member who reserved it, who gets it through FormaAsignacionReserva.
     <Fact>
     Public Sub DevolverMuestraLaMultaArchivaYOfreceLaReserva()
         prestar(socio.NUSO, Today.AddDays(-20), Today.AddDays(-3))
@@ -128,18 +128,40 @@ Public Class CirculacionTests
                                                 llamar(f, "btnDevolver_Click", f, EventArgs.Empty)
                                                 llamar(f, "btnSalir_Click", f, EventArgs.Empty)
                                             End Sub
-        acciones("FormaAsignacionReserva") = Sub(f) llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+        acciones("FormaAsignacionReserva") = AddressOf asignarReserva
+        acciones("FormaPrestamoSocio") = Sub(f) llamar(f, "btnPrestar_Click", f, EventArgs.Empty)
         menu("DevolverPréstamosToolStripMenuItem_Click")
 
         Assert.Equal("6 " & param.codmonedamulta, multa)
-        Assert.Null(prestamoDe(libro))
         Using db As New syverexEntities
             Dim archivo = db.ARCHPRES.Single(Function(a) a.NULI = libro AndAlso a.FEDE >= inicio)
             Assert.Equal(socio.NUSO, archivo.NUSO)
             Assert.Equal(Today.AddDays(-20), archivo.FEPE)
+            Assert.False(db.RESERVAS.Any(Function(r) r.NULI = libro))
         End Using
+        Assert.Equal(socio2.NUSO, prestamoDe(libro).NUSO)
         Assert.Equal(New String() {"Documento devuelto"}, mensajes.ToArray())
-        Assert.Contains("FormaAsignacionReserva", vistos)
+    End Sub
+
+    ' A loan dialog left with Salir lends nothing, so the reservation it came from stays.
+    <Fact>
+    Public Sub SalirDelPrestamoConservaLaReserva()
+        Using db As New syverexEntities
+            db.RESERVAS.Add(New RESERVAS With {.NULI = libro, .NUSO = socio2.NUSO, .FEDE = Now})
+            db.SaveChanges()
+        End Using
+        acciones("FormaAsignacionReserva") = AddressOf asignarReserva
+        acciones("FormaPrestamoSocio") = Sub(f) llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaAsignacionReserva With {.NULI = libro}
+                            forma.ShowDialog()
+                        End Using
+                    End Sub)
+        Assert.Contains("FormaPrestamoSocio", vistos)
+        Assert.Null(prestamoDe(libro))
+        Using db As New syverexEntities
+            Assert.True(db.RESERVAS.Any(Function(r) r.NULI = libro AndAlso r.NUSO = socio2.NUSO))
+        End Using
     End Sub
 
     ' J30: Gestión › Renovar Préstamos gives the loan the parameters' loan days again from today.
@@ -271,6 +293,13 @@ Public Class CirculacionTests
     End Sub
 
     ' --- helpers ---
+
+    ' Picks the first member in FormaAsignacionReserva's grid and lends to them.
+    Private Sub asignarReserva(f As Form)
+        llamar(f, "DataGridView1_CellContentClick", f, New DataGridViewCellEventArgs(0, 0))
+        llamar(f, "Button1_Click", f, EventArgs.Empty)
+        If f.Visible Then llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+    End Sub
 
     Private Sub menu(manejador As String)
         conDialogos(Sub()

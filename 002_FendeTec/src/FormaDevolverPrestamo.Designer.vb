@@ -147,7 +147,7 @@ Partial Class FormaDevolverPrestamo
         Me.txtFepe.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtFepe.Location = New System.Drawing.Point(90, 104)
         Me.txtFepe.Name = "txtFepe"
-        Me.txtFepe.Size = New System.Drawing.Size(100, 15)
+        Me.txtFepe.Size = New System.Drawing.Size(130, 15)
         Me.txtFepe.TabIndex = 13
         '
         'txtFede

@@ -70,8 +70,7 @@ Module rutinasComunes
             Dim form As New FormaPrestamoSocio
             form.NUSO = NUSO
             form.NULI = NULI
-            form.ShowDialog()
-            Return True
+            Return form.ShowDialog() = DialogResult.OK
         Catch ex As Exception
         End Try
         Return False
