@@ -82,30 +82,6 @@ Public Class FormaSociosBaja
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaSeleccionarCDU
- Inherits System.Windows.Forms.Form
- Public NUCO As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaCambiarReferencia
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaCambiarCDU
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaImprimirFichas
  Inherits System.Windows.Forms.Form
  
@@ -146,47 +122,7 @@ Public Class FormaSeleccionCurso
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaParametros
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaBuscarUsuarios
- Inherits System.Windows.Forms.Form
- Public tipodePantalla As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaEmailMasivo
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaCambiarContrasena
- Inherits System.Windows.Forms.Form
- Public userName As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaComprarProducto
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class Formprueba
  Inherits System.Windows.Forms.Form
  
  Public Sub New()

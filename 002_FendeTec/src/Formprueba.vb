@@ -1,0 +1,3 @@
+Public Class Formprueba
+
+End Class
