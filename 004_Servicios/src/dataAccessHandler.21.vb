@@ -102,7 +102,7 @@ Partial Public Class dataAccessHandler
             Try
                 Using clase = New datos.syverexEntities
                     Dim query = (From q In clase.usuario
-                                 Where q.idusuario = nombreusuario
+                                 Where q.nombreusuario = nombreusuario
                                  Select q).SingleOrDefault
                     query.emailusuario = emailusuario
 
