@@ -50,20 +50,26 @@ Public Class DialogosTests
             dc.SaveChanges()
         End Using
         Try
-            respuestas("FormaCambiarReferencia") = Sub(f)
-                                                       CType(control(f, "cmbAnterior"), ComboBox).SelectedValue = anterior
-                                                       CType(control(f, "cmbNueva"), ComboBox).SelectedValue = nueva
-                                                       CType(control(f, "btnAceptar"), Button).PerformClick()
-                                                   End Sub
-            enPantalla(Sub()
-                           Dim maestro As New FendeTec.FormaMaestroReferencias
-                           maestro.Show()
-                           CType(control(maestro, "btnCambiar"), Button).PerformClick()
-                           maestro.Close()
-                       End Sub)
+            Dim cambiar = Sub(de As Double, a As Double)
+                              respuestas("FormaCambiarReferencia") = Sub(f)
+                                                                         CType(control(f, "cmbAnterior"), ComboBox).SelectedValue = de
+                                                                         CType(control(f, "cmbNueva"), ComboBox).SelectedValue = a
+                                                                         CType(control(f, "btnAceptar"), Button).PerformClick()
+                                                                     End Sub
+                              enPantalla(Sub()
+                                             Dim maestro As New FendeTec.FormaMaestroReferencias
+                                             maestro.Show()
+                                             CType(control(maestro, "btnCambiar"), Button).PerformClick()
+                                             maestro.Close()
+                                         End Sub)
+                          End Sub
+            Dim referencias = Function() New Servicios.dataAccessHandler.DALVLIBROREFERENC().listar(nuli).Select(Function(r) r.NURE).ToArray()
+            cambiar(anterior, nueva)
             Assert.Contains("Referencia cambiada con exito", mensajes)
-            Dim referencias = New Servicios.dataAccessHandler.DALVLIBROREFERENC().listar(nuli).Select(Function(r) r.NURE).ToList()
-            Assert.Equal(New Double() {nueva}, referencias)
+            Assert.Equal(New Double() {nueva}, referencias())
+            ' The same reference on both sides leaves the documents as they were.
+            cambiar(nueva, nueva)
+            Assert.Equal(New Double() {nueva}, referencias())
         Finally
             borrarLibroYReferencias(nuli, anterior, nueva)
         End Try
@@ -216,6 +222,7 @@ Public Class DialogosTests
                                    For Each f In atendidos
                                        f.Dispose()
                                    Next
+                                   atendidos.Clear()
                                End Sub)
         hilo.SetApartmentState(ApartmentState.STA)
         hilo.Start()

@@ -418,7 +418,7 @@ DROP PROCEDURE IF EXISTS spcambiarcl_ref$$
 CREATE PROCEDURE spcambiarcl_ref(NUREanterior DOUBLE, NUREnuevo DOUBLE)
 BEGIN
     UPDATE IGNORE CL_REFE c SET c.NURE = NUREnuevo WHERE c.NURE = NUREanterior;
-    DELETE c FROM CL_REFE c WHERE c.NURE = NUREanterior;
+    DELETE c FROM CL_REFE c WHERE c.NURE = NUREanterior AND NUREanterior <> NUREnuevo;
 END$$
 
 DELIMITER ;
