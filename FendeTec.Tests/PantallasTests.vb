@@ -84,6 +84,68 @@ Public Class PantallasTests
         Assert.Equal(New String() {"Licencia no valida"}, mensajes.ToArray())
     End Sub
 
+    ' The evaluation copy (the licence component accepts no key) takes 5 members: FormaSocios
+    ' saves new members up to the 5th and refuses the 6th.
+    <Fact>
+    Public Sub LaCopiaDeEvaluacionNoAdmiteElSextoSocio()
+        Dim antes As List(Of Double) = numerosDeSocios()
+        Assert.True(antes.Count < 5, "la base ya tiene 5 socios")
+        Try
+            enHilo(Sub()
+                       For i As Integer = antes.Count + 1 To 6
+                           Using forma As New FendeTec.FormaSocios()
+                               CType(miembro(forma, "txtNOMB"), TextBox).Text = "Socio " & i
+                               forma.btnAceptar_Click(Nothing, EventArgs.Empty)
+                           End Using
+                       Next
+                   End Sub)
+            Assert.Equal(5, numerosDeSocios().Count)
+            Assert.Equal(New String() {"Numero de socios supera el limite permitido"}, mensajes.ToArray())
+        Finally
+            Using dc As New datos.syverexEntities
+                dc.SOCIOS.RemoveRange(dc.SOCIOS.Where(Function(s) Not antes.Contains(s.NUSO)))
+                dc.SaveChanges()
+            End Using
+        End Try
+    End Sub
+
+    ' The evaluation copy takes 100 documents: with 100 stored, FormaLibros refuses the next one.
+    <Fact>
+    Public Sub LaCopiaDeEvaluacionNoAdmiteElDocumento101()
+        Dim antes As List(Of Double)
+        Using dc As New datos.syverexEntities
+            antes = dc.LIBROS.Select(Function(l) l.NULI).ToList()
+            Assert.True(antes.Count < 100, "la base ya tiene 100 documentos")
+            For i As Integer = antes.Count + 1 To 100
+                dc.LIBROS.Add(New LIBROS With {.NULI = 100000 + i})
+            Next
+            dc.SaveChanges()
+        End Using
+        Try
+            enHilo(Sub()
+                       Using forma As New FendeTec.FormaLibros()
+                           CType(miembro(forma, "txtTITU"), TextBox).Text = "Documento 101"
+                           forma.btnAceptar_Click(Nothing, EventArgs.Empty)
+                       End Using
+                   End Sub)
+            Using dc As New datos.syverexEntities
+                Assert.Equal(100, dc.LIBROS.Count())
+            End Using
+            Assert.Equal(New String() {"Número de libros guardados excede el limite permitido"}, mensajes.ToArray())
+        Finally
+            Using dc As New datos.syverexEntities
+                dc.LIBROS.RemoveRange(dc.LIBROS.Where(Function(l) Not antes.Contains(l.NULI)))
+                dc.SaveChanges()
+            End Using
+        End Try
+    End Sub
+
+    Private Function numerosDeSocios() As List(Of Double)
+        Using dc As New datos.syverexEntities
+            Return dc.SOCIOS.Select(Function(s) s.NUSO).ToList()
+        End Using
+    End Function
+
     Private Function miembro(forma As Object, nombre As String) As Object
         Return forma.GetType().GetProperty(nombre, privado).GetValue(forma)
     End Function

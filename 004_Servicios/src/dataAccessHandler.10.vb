@@ -5,10 +5,10 @@ Partial Public Class dataAccessHandler
         Public Function cantidadLibros() As Long
             Try
                 Using context As New syverexEntities
-                    ' Counts only rows whose NULI converts to True, i.e. is non-zero, so a book
+                    ' Counts only rows whose NULI is non-zero, so a book
                     ' with NULI 0 is left out. Any exception yields 0, the same as an empty table.
                     Dim cant As Integer = (From q In context.LIBROS
-                                           Select q).Count(Function(x) CBool(x.NULI))
+                                           Select q).Count(Function(x) x.NULI <> 0)
 
                     If cant = Nothing Then cant = 0
                     Return cant

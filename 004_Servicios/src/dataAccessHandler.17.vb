@@ -219,7 +219,7 @@ Partial Public Class dataAccessHandler
                     Dim query = From q In db.SOCIOS
                     Select q
 
-                    Dim count = query.Count(Function(x) Convert.ToBoolean(x.NUSO))
+                    Dim count = query.Count(Function(x) x.NUSO <> 0)
                     If count = Nothing Then
                         count = 0
                     End If
