@@ -39,24 +39,25 @@ Public Class ConexionTests
         Dim bases, tablas As New List(Of String)
         Dim filas As String = Nothing
         Dim aceptar As Boolean
+        Dim base As String = New MySql.Data.MySqlClient.MySqlConnectionStringBuilder(New dataAccessHandler.DALPARAMETROSBD().StringDeConexionBD).Database
         enHilo(Sub()
                    Using forma As New FendeTec.FormaParametrosConexion()
                        CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
                        CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
                        forma.connection(servidor)
                        bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
-                       CType(miembro(forma, "cmbBD"), ComboBox).Text = "syverex"
+                       CType(miembro(forma, "cmbBD"), ComboBox).Text = base
                        invocar(forma, "Button6_Click", Nothing, EventArgs.Empty)
                        aceptar = CType(miembro(forma, "btnOK"), Button).Enabled
                        tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
-                       filas = CStr(invocar(forma, "nrodeRegistrosTabla", servidor, "syverex", "libros"))
+                       filas = CStr(invocar(forma, "nrodeRegistrosTabla", servidor, base, "libros"))
                    End Using
                End Sub)
         Dim libros As Integer
         Using db As New syverexEntities
             libros = db.LIBROS.Count()
         End Using
-        Assert.Contains("syverex", bases)
+        Assert.Contains(base, bases)
         Assert.Contains("libros", tablas)
         Assert.True(aceptar)
         Assert.Equal(New String() {"Prueba de conexión satisfactoria"}, mensajes.ToArray())
@@ -81,7 +82,7 @@ Public Class ConexionTests
                        invocar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
                    End Using
                End Sub)
-        Dim respaldo As String = Directory.GetFiles(carpeta, "syverex_backup_*.bak").Single()
+        Dim respaldo As String = Directory.GetFiles(carpeta, "*_backup_*.bak").Single()
         Try
             enHilo(Sub()
                        Using forma As New FendeTec.FormaMenuPrincipal()
