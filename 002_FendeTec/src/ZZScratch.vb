@@ -1,12 +1,4 @@
 ' TEMPORARY SCRATCH (owner: whoever writes each class): delete a class here when its real one lands. Must be empty and deleted before the end.
-Public Class FormaReporte
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaClaveParametros
  Inherits System.Windows.Forms.Form
  
@@ -214,44 +206,3 @@ Public Class Rater
  Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
  End Sub
 End Class
-Public Class CRPrueba
- Inherits CrystalDecisions.CrystalReports.Engine.ReportDocument
-End Class
-Namespace Global.CrystalDecisions.CrystalReports.Engine
-Public Class ReportDocument
- Public Property FileName As Object
- Public Property DataDefinition As Object
- Public Property Site As Object
- Public Sub Load(o As Object)
- End Sub
- Public Sub SetDataSource(o As Object)
- End Sub
- Public Sub PrintToPrinter(a As Object, b As Object, c As Object)
- End Sub
- Public Sub ExportToDisk(a As Object, b As Object)
- End Sub
-End Class
-End Namespace
-Namespace Global.CrystalDecisions.Shared
-Public Enum ExportFormatType
- PortableDocFormat
- Excel
-End Enum
-Public Class ExportOptions
-End Class
-Public Class RequestContext
-End Class
-End Namespace
-
-Namespace Global.CrystalDecisions.ReportSource
-Public Interface ICachedReport
- Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument
- Property IsCacheable As Boolean
- Property ShareDBLogonInfo As Boolean
- Property CacheTimeOut As TimeSpan
- Function GetCustomizedCacheKey(request As CrystalDecisions.Shared.RequestContext) As String
-End Interface
-Public Class CachedReportConstants
- Public Shared DEFAULT_TIMEOUT As TimeSpan
-End Class
-End Namespace
