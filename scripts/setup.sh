@@ -12,3 +12,14 @@ if [ -n "$faltan" ]; then
     apt-get update -qq
     apt-get install -y -qq $faltan >/dev/null
 fi
+
+# Printer: CUPS with cups-pdf (it writes each job as a PDF file in ~/PDF of the user who
+# prints), queue "PDF" as the default printer. cupsd is started here when it is not running.
+if ! dpkg -s cups >/dev/null 2>&1 || ! dpkg -s printer-driver-cups-pdf >/dev/null 2>&1; then
+    apt-get update -qq
+    apt-get install -y -qq cups printer-driver-cups-pdf >/dev/null
+fi
+pgrep -x cupsd >/dev/null || cupsd
+for i in $(seq 1 20); do lpstat -r >/dev/null 2>&1 && break; sleep 0.5; done
+lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+lpadmin -d PDF
