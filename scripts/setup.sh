@@ -13,6 +13,9 @@ if [ -n "$faltan" ]; then
     apt-get install -y -qq $faltan >/dev/null
 fi
 
+# The database: MariaDB with its settings, the program's login and the database loaded from the seed.
+bash scripts/setup-db.sh
+
 # Printer: CUPS with cups-pdf (it writes each job as a PDF file in ~/PDF of the user who
 # prints), queue "PDF" as the default printer. cupsd is started here when it is not running.
 if ! dpkg -s cups >/dev/null 2>&1 || ! dpkg -s printer-driver-cups-pdf >/dev/null 2>&1; then
