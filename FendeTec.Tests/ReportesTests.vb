@@ -282,7 +282,8 @@ Public Class ReportesTests
     <Fact>
     Public Sub J131_CarnetsAceptarImprime()
         Dim carpeta As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim antes As New HashSet(Of String)(If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta, "*.pdf"), New String() {}))
+        IO.Directory.CreateDirectory(carpeta)
+        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(carpeta, "*.pdf"))
         conCarnet(Sub() enHilo(Sub()
                                    Using forma As New FendeTec.FormaImprimirCarnets()
                                        carnets(forma)
@@ -291,24 +292,24 @@ Public Class ReportesTests
                                    End Using
                                End Sub))
         Assert.Empty(mensajes)
+        ' Other print jobs may land in the same folder: the one that holds the member is ours.
         Dim impreso As String = Nothing
         For i As Integer = 1 To 120
-            impreso = If(IO.Directory.Exists(carpeta), IO.Directory.GetFiles(carpeta, "*.pdf").FirstOrDefault(Function(f) Not antes.Contains(f)), Nothing)
-            If impreso IsNot Nothing Then Exit For
             Thread.Sleep(500)
+            impreso = IO.Directory.GetFiles(carpeta, "*.pdf").Where(Function(f) Not antes.Contains(f)).FirstOrDefault(Function(f) textoPdf(f).Contains("ZZRP APELLIDO"))
+            If impreso IsNot Nothing Then Exit For
         Next
         Assert.NotNull(impreso)
-        Thread.Sleep(1000)
-        Try
-            Dim pdftotext As New Process With {.StartInfo = New ProcessStartInfo("pdftotext", """" & impreso & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
-            pdftotext.Start()
-            Dim texto As String = pdftotext.StandardOutput.ReadToEnd()
-            pdftotext.WaitForExit()
-            Assert.Contains("ZZRP APELLIDO", texto)
-        Finally
-            IO.File.Delete(impreso)
-        End Try
+        IO.File.Delete(impreso)
     End Sub
+
+    Private Shared Function textoPdf(archivo As String) As String
+        Dim pdftotext As New Process With {.StartInfo = New ProcessStartInfo("pdftotext", """" & archivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}}
+        pdftotext.Start()
+        Dim texto As String = pdftotext.StandardOutput.ReadToEnd()
+        pdftotext.WaitForExit()
+        Return texto
+    End Function
 
     Private Sub carnets(forma As FendeTec.FormaImprimirCarnets)
         llamar(forma, "FormaMarcarDesmarcar_Load", Nothing, EventArgs.Empty)

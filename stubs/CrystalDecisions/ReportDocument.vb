@@ -56,18 +56,30 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Public Sub PrintToPrinter(ByVal printerSettings As PrinterSettings, ByVal pageSettings As PageSettings, ByVal reformatReportPageSettings As Boolean)
             Dim lineas As New Queue(Of String)(ToString().Split({vbCrLf}, StringSplitOptions.None))
-            Using documento As New PrintDocument, fuente As New Font(FontFamily.GenericMonospace, 8)
+            Dim largo As Integer = lineas.Max(Function(l) l.Length)
+            Using documento As New PrintDocument
                 documento.PrinterSettings = printerSettings
                 documento.DefaultPageSettings = pageSettings
                 documento.DocumentName = titulo()
                 AddHandler documento.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
-                        Dim y As Single = e.MarginBounds.Top
-                        Dim alto As Single = fuente.GetHeight(e.Graphics)
-                        Do While lineas.Count > 0 AndAlso y + alto <= e.MarginBounds.Bottom
-                            e.Graphics.DrawString(lineas.Dequeue(), fuente, Brushes.Black, e.MarginBounds.Left, y)
-                            y += alto
-                        Loop
+                        ' Laid out in points (the margins come in hundredths of an inch): Mono's
+                        ' printer places text where it should only in this unit.
+                        e.Graphics.PageUnit = GraphicsUnit.Point
+                        Dim margen As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+                        ' The widest line fits the page: the type gets smaller, never larger than 8 points.
+                        Dim tamaño As Single = 8
+                        Using medida As New Font(FontFamily.GenericMonospace, tamaño)
+                            tamaño *= Math.Min(1, margen.Width / e.Graphics.MeasureString(New String("M"c, largo), medida).Width)
+                        End Using
+                        Using fuente As New Font(FontFamily.GenericMonospace, tamaño)
+                            Dim y As Single = margen.Top
+                            Dim alto As Single = fuente.GetHeight(e.Graphics)
+                            Do While lineas.Count > 0 AndAlso y + alto <= margen.Bottom
+                                e.Graphics.DrawString(lineas.Dequeue(), fuente, Brushes.Black, margen.Left, y)
+                                y += alto
+                            Loop
+                        End Using
                         e.HasMorePages = lineas.Count > 0
                     End Sub
                 documento.Print()
