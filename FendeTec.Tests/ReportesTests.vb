@@ -328,6 +328,26 @@ Public Class ReportesTests
         End Try
     End Sub
 
+    ' With no rows these jobs say so and open no report: a member with nothing to return (J23), a
+    ' range with no members (J132).
+    <Fact>
+    Public Sub SinFilasHayMensajeYNingunReporte()
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaCondicionSocio()
+                       forma.NUSO = 980009
+                       llamar(forma, "btnSalir_Click", Nothing, EventArgs.Empty)
+                   End Using
+                   Using forma As New FendeTec.FormaImprimirCarnets()
+                       carnets(forma)
+                       CType(miembro(forma, "txtNUSODesde"), TextBox).Text = "980009"
+                       CType(miembro(forma, "txtNUSOHasta"), TextBox).Text = "980009"
+                       llamar(forma, "btnVer_Click", Nothing, EventArgs.Empty)
+                   End Using
+               End Sub)
+        Assert.Empty(documentos)
+        Assert.Equal({"No existen datos para generar reporte", "No existen datos para generar reporte"}, mensajes.ToArray())
+    End Sub
+
     ' J142, J143, J144: the yearly statistics by document and by member, and the monthly one, over
     ' the two loans of January 1998 (a book each, lent to an adult man).
     <Fact>
