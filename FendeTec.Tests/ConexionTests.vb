@@ -96,7 +96,9 @@ Public Class ConexionTests
             Dim info As New ProcessStartInfo("mariadb", "--host=" & servidor & " --user=syverex") With {.UseShellExecute = False, .RedirectStandardInput = True}
             info.EnvironmentVariables("MYSQL_PWD") = "syverex"
             Using proceso As Process = Process.Start(info)
-                proceso.StandardInput.Write(File.ReadAllText(respaldo))
+                Using volcado As FileStream = File.OpenRead(respaldo)
+                    volcado.CopyTo(proceso.StandardInput.BaseStream)
+                End Using
                 proceso.StandardInput.Close()
                 proceso.WaitForExit()
             End Using

@@ -1392,7 +1392,7 @@ Module rutinasComunes
         Dim CS As New MySqlConnectionStringBuilder(cadenaConexion)
         archivo = archivo.Replace("\"c, IO.Path.DirectorySeparatorChar)
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(archivo)))
-        Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
+        Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --hex-blob --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
         info.EnvironmentVariables("MYSQL_PWD") = CS.Password
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
