@@ -236,7 +236,7 @@ Public Class ListadosTests
 
     Private Sub atender(sender As Object, e As EventArgs)
         For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
-            If Not f.Visible OrElse Not atendidos.Add(f) Then Continue For
+            If f.InvokeRequired OrElse Not f.Visible OrElse Not atendidos.Add(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
                 f.DialogResult = DialogResult.OK
