@@ -4,20 +4,6 @@ Partial Public Class dataAccessHandler
         Public Function listar_historico(a As Object) As List(Of datos.sphistoricoprestamos1_Result)
             Return Nothing
         End Function
-        Public Function listar_reclamacion(a As Object, b As Object) As List(Of datos.spreclamacion_Result)
-            Return Nothing
-        End Function
-        Public Function listar_reclamacion(a As Object, b As Object, c As Object) As List(Of datos.spreclamacion_Result)
-            Return Nothing
-        End Function
-    End Class
-    Partial Public Class DALCURSOS
-        Public Function listar_reclamacion(a As Object, b As Object) As List(Of datos.spreclamacion_Result)
-            Return Nothing
-        End Function
-        Public Function listar_reclamacion(a As Object, b As Object, c As Object) As List(Of datos.spreclamacion_Result)
-            Return Nothing
-        End Function
     End Class
     Partial Public Class DALlIBROS
         Public Function listar_historico(a As Object) As List(Of datos.sphistoricoprestamos1_Result)

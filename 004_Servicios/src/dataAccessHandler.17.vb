@@ -232,5 +232,25 @@ Partial Public Class dataAccessHandler
             End Try
             Return Nothing
         End Function
+
+        ''' <summary>
+        ''' Overdue loans of every member at the date (a short date string), each row with the
+        ''' paragraphs of the letter template numo.
+        ''' </summary>
+        Public Function listar_reclamacion(ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using db As New syverexEntities
+                Dim query = From q In db.spreclamacion(Nothing, "todossocios", CInt(numo), CDate(fecha))
+                            Select q
+                Return query.ToList
+            End Using
+        End Function
+
+        Public Function listar_reclamacion(ByVal nuso As Double, ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using db As New syverexEntities
+                Dim query = From q In db.spreclamacion(CStr(nuso), "unsocio", CInt(numo), CDate(fecha))
+                            Select q
+                Return query.ToList
+            End Using
+        End Function
     End Class
 End Class

@@ -77,6 +77,25 @@ Partial Public Class dataAccessHandler
             Return False
         End Function
 
+        ''' <summary>
+        ''' Overdue loans of every course at the date (a short date string), each row with the
+        ''' paragraphs of the letter template numo.
+        ''' </summary>
+        Public Function listar_reclamacion(ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using ctx As New syverexEntities
+                Dim lista = (From q In ctx.spreclamacion(Nothing, "todoscursos", CInt(numo), CDate(fecha))
+                             Select q).ToList
+                Return lista
+            End Using
+        End Function
+
+        Public Function listar_reclamacion(ByVal curs As String, ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using ctx As New syverexEntities
+                Dim lista = (From q In ctx.spreclamacion(curs, "uncurso", CInt(numo), CDate(fecha))
+                             Select q).ToList
+                Return lista
+            End Using
+        End Function
 
     End Class
 
