@@ -130,22 +130,6 @@ Public Class FormaImprimirCodigoDeBarras
  Public Sub New(o As Object)
  End Sub
 End Class
-Public Class FormaSeleccionarModelo
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaSeleccionCurso
- Inherits System.Windows.Forms.Form
- 
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
 Public Class FormaParametros
  Inherits System.Windows.Forms.Form
  
@@ -157,14 +141,6 @@ End Class
 Public Class FormaBuscarUsuarios
  Inherits System.Windows.Forms.Form
  Public tipodePantalla As Object
- Public Sub New()
- End Sub
- Public Sub New(o As Object)
- End Sub
-End Class
-Public Class FormaEmailMasivo
- Inherits System.Windows.Forms.Form
- 
  Public Sub New()
  End Sub
  Public Sub New(o As Object)
