@@ -13,6 +13,9 @@ if [ -n "$faltan" ]; then
     apt-get install -y -qq $faltan >/dev/null
 fi
 
+# The database: MariaDB with its settings, the program's login and the database loaded from the seed.
+bash scripts/setup-db.sh
+
 # Correo: SMTP server on 127.0.0.1:2525 (the port the seeded parametros name), with STARTTLS and
 # AUTH, delivering into one Maildir per recipient under /var/mail/fendetec/<address>/. Its
 # self-signed certificate is added to the system's trusted CAs and to Mono's (cert-sync); Mono
