@@ -31,12 +31,12 @@ Partial Class FormaSeleccionCurso
         '
         Me.CtrlSeleccionCurso1.Location = New System.Drawing.Point(12, 12)
         Me.CtrlSeleccionCurso1.Name = "CtrlSeleccionCurso1"
-        Me.CtrlSeleccionCurso1.Size = New System.Drawing.Size(329, 141)
+        Me.CtrlSeleccionCurso1.Size = New System.Drawing.Size(350, 141)
         Me.CtrlSeleccionCurso1.TabIndex = 0
         '
         'btnSalir
         '
-        Me.btnSalir.Location = New System.Drawing.Point(185, 159)
+        Me.btnSalir.Location = New System.Drawing.Point(206, 159)
         Me.btnSalir.Name = "btnSalir"
         Me.btnSalir.Size = New System.Drawing.Size(75, 23)
         Me.btnSalir.TabIndex = 2
@@ -45,7 +45,7 @@ Partial Class FormaSeleccionCurso
         '
         'btnAceptar
         '
-        Me.btnAceptar.Location = New System.Drawing.Point(266, 159)
+        Me.btnAceptar.Location = New System.Drawing.Point(287, 159)
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Size = New System.Drawing.Size(75, 23)
         Me.btnAceptar.TabIndex = 1
@@ -56,7 +56,7 @@ Partial Class FormaSeleccionCurso
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(353, 192)
+        Me.ClientSize = New System.Drawing.Size(374, 192)
         Me.Controls.Add(Me.btnAceptar)
         Me.Controls.Add(Me.btnSalir)
         Me.Controls.Add(Me.CtrlSeleccionCurso1)
