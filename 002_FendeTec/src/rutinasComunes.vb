@@ -70,8 +70,7 @@ Module rutinasComunes
             Dim form As New FormaPrestamoSocio
             form.NUSO = NUSO
             form.NULI = NULI
-            form.ShowDialog()
-            Return True
+            Return form.ShowDialog() = DialogResult.OK
         Catch ex As Exception
         End Try
         Return False
@@ -92,6 +91,12 @@ Module rutinasComunes
         Get
             Dim bd As New DALPARAMETROS
             Return bd.listarP.ejemplaressocio
+        End Get
+    End Property
+    ReadOnly Property nroDiasPrestamo As Integer
+        Get
+            Dim bd As New DALPARAMETROS
+            Return bd.listarP.nrodiassocio
         End Get
     End Property
 
@@ -1380,11 +1385,14 @@ Module rutinasComunes
 
     ''' <summary>
     ''' Writes a backup of the database to the file with mariadb-dump, using the server and login of
-    ''' the connection string. The file restores with the mariadb client.
+    ''' the connection string. The file restores with the mariadb client. The path's backslashes
+    ''' are read as this system's separator, and its folder is created.
     ''' </summary>
     Sub volcarBaseDeDatos(ByVal cadenaConexion As String, ByVal nombreBaseDatos As String, ByVal archivo As String)
         Dim CS As New MySqlConnectionStringBuilder(cadenaConexion)
-        Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
+        archivo = archivo.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath(archivo)))
+        Dim info As New ProcessStartInfo("mariadb-dump", String.Format("--host=""{0}"" --port={1} --user=""{2}"" --routines --hex-blob --databases ""{3}""", CS.Server, CS.Port, CS.UserID, nombreBaseDatos))
         info.EnvironmentVariables("MYSQL_PWD") = CS.Password
         info.UseShellExecute = False
         info.RedirectStandardOutput = True

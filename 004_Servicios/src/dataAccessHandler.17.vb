@@ -79,6 +79,30 @@ Partial Public Class dataAccessHandler
 
         End Function
 
+        Public Function listar_historico(ByVal nuso As Integer) As IEnumerable(Of sphistoricoprestamos1_Result)
+            Using db As New syverexEntities
+                Return db.sphistoricoprestamos1(nuso, "S").ToList
+            End Using
+        End Function
+
+        Public Function listar_alfabetica(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistaalfabeticasocios_Result)
+            Using db As New syverexEntities
+                Return db.splistaalfabeticasocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
+        Public Function listar_conprestamo(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistasconprestamosocios_Result)
+            Using db As New syverexEntities
+                Return db.splistasconprestamosocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
+        Public Function listar_baja(ByVal sociodesde As String, ByVal sociohasta As String, ByVal tiporeporte As String, ByVal fechatope As Date?) As IEnumerable(Of splistabajasocios_Result)
+            Using db As New syverexEntities
+                Return db.splistabajasocios(sociodesde, sociohasta, tiporeporte, fechatope).ToList
+            End Using
+        End Function
+
         ''' <summary>
         ''' The row is looked up by anterior.NUSO, and nuevo.NUSO is never copied, so the member
         ''' keeps its number. If no row matches, query is Nothing, the assignment throws, and the
@@ -219,7 +243,7 @@ Partial Public Class dataAccessHandler
                     Dim query = From q In db.SOCIOS
                     Select q
 
-                    Dim count = query.Count(Function(x) Convert.ToBoolean(x.NUSO))
+                    Dim count = query.Count(Function(x) x.NUSO <> 0)
                     If count = Nothing Then
                         count = 0
                     End If
@@ -231,6 +255,26 @@ Partial Public Class dataAccessHandler
 
             End Try
             Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' Overdue loans of every member at the date (a short date string), each row with the
+        ''' paragraphs of the letter template numo.
+        ''' </summary>
+        Public Function listar_reclamacion(ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using db As New syverexEntities
+                Dim query = From q In db.spreclamacion(Nothing, "todossocios", CInt(numo), CDate(fecha))
+                            Select q
+                Return query.ToList
+            End Using
+        End Function
+
+        Public Function listar_reclamacion(ByVal nuso As Double, ByVal numo As Double, ByVal fecha As String) As IEnumerable(Of spreclamacion_Result)
+            Using db As New syverexEntities
+                Dim query = From q In db.spreclamacion(CStr(nuso), "unsocio", CInt(numo), CDate(fecha))
+                            Select q
+                Return query.ToList
+            End Using
         End Function
     End Class
 End Class
