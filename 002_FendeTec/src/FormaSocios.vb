@@ -281,10 +281,10 @@ Public Class FormaSocios
     ''' raised here.
     ''' </summary>
     Private Sub cargarRegistroActual(bsSocios As BindingSource)
-        Dim psocio As VSocios
+        Dim psocio As SOCIOS
         psocio = bsSocios.Current
 
-        Nuso = psocio.No_Socio
+        Nuso = psocio.NUSO
         If Len(Nuso) <> 0 Then
             CargarDatos(Nuso)
             modificar()

@@ -1,0 +1,544 @@
+Imports System.Reflection
+Imports System.Threading
+Imports Form = System.Windows.Forms.Form
+
+' Consulting, cataloguing, members, users, marking, templates and the main window, driven as the
+' program drives them: the menu handler or the form its caller builds, the handlers its buttons
+' run, and a watcher that answers each dialog as it opens (message boxes are recorded and answered
+' Yes or OK, known forms get their action, the file chooser gets a picture). Rows of their own
+' (keys from 970001, "ZZGT"), deleted after each test; the cover and photo folders point at a
+' temporary folder meanwhile.
+Public Class GestionTests
+    Implements IDisposable
+
+    Private Const Privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    Private ReadOnly mensajes As New List(Of String)
+    Private ReadOnly acciones As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "zzgt" & Process.GetCurrentProcess().Id)
+    Private ReadOnly imagen As String = IO.Path.Combine(carpeta, "elegida.png")
+    Private ReadOnly param As parametros
+    Private ReadOnly marcas As Dictionary(Of Double, Boolean)
+    Private archivoElegido As String
+
+    Public Sub New()
+        MySqlGlue.Utf8mb3.Registrar()
+        IO.Directory.CreateDirectory(carpeta)
+        Using bmp As New System.Drawing.Bitmap(40, 50)
+            bmp.Save(imagen, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using db As New syverexEntities
+            param = db.parametros.AsNoTracking().Single()
+            marcas = db.LIBROS.ToDictionary(Function(l) l.NULI, Function(l) l.FICH)
+        End Using
+        cambiarParametros(carpeta, carpeta)
+        borrar()
+        ejecutar("INSERT INTO SOCIOS (NUSO, APEL, NOMB, CARN, USARE) VALUES (970001, 'ZZGT APELLIDO', 'ZZGT NOMBRE', 0, 0)",
+                 "INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, SIGL, LETI, TIPO, FORM, GENE, PUBL, IDIO, VALO, FICH, CONS, DESI) VALUES " &
+                 "(970001, 'ZZGT AUTOR', 'ZZGT ISLA', '82', 'ZZG', 'ISL', 0, 1, 4, 2, 1, '3', 0, 0, 0), " &
+                 "(970002, 'ZZGT AUTOR', 'ZZGT OTRO', '82', 'ZZG', 'OTR', 0, 1, 4, 2, 1, '2', 0, 0, 0)",
+                 "INSERT INTO CONTENIDO (NULI, CONTMEMO) VALUES (970001, 'ZZGT CONTENIDO')",
+                 "INSERT INTO CL_REFE (NURE, NULI) VALUES (1, 970001)",
+                 "INSERT INTO ALUMNOS (NULI, NUSO, CURS, FEPE, FEDE) VALUES (970001, 970001, 'ZZGT 1', CURDATE(), CURDATE() + INTERVAL 15 DAY)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        borrar()
+        cambiarParametros(param.rutaPortadas, param.rutaSocios)
+        Using db As New syverexEntities
+            For Each l In db.LIBROS.Where(Function(x) x.NULI < 970001).ToList()
+                If marcas.ContainsKey(l.NULI) Then l.FICH = marcas(l.NULI)
+            Next
+            Dim maquina As String = Environment.MachineName
+            Dim pid As Integer = Process.GetCurrentProcess().Id
+            db.conexionusuarios.RemoveRange(db.conexionusuarios.Where(Function(c) c.nombremaquina = maquina And c.idproceso = pid))
+            db.SaveChanges()
+        End Using
+        IO.Directory.Delete(carpeta, True)
+    End Sub
+
+    Private Sub borrar()
+        ejecutar("DELETE FROM ALUMNOS WHERE NULI >= 970001 AND NULI < 980000", "DELETE FROM LIBROS WHERE NULI >= 970001 AND NULI < 980000",
+                 "DELETE FROM SOCIOS WHERE NUSO >= 970001 AND NUSO < 980000",
+                 "DELETE FROM permisosusuario WHERE Idusuario NOT IN (SELECT idusuario FROM usuario) OR Idusuario IN (SELECT idusuario FROM usuario WHERE nombreusuario = 'zzgt')",
+                 "DELETE FROM usuario WHERE nombreusuario = 'zzgt'")
+    End Sub
+
+    ' J16: an empty search text lists the whole catalogue, each document with its loan state.
+    <Fact>
+    Public Sub J16_BuscarSinTextoListaTodoElCatalogo()
+        Dim filas As List(Of splistalibrosprestados_Result) = Nothing
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaConsultarFicheros()
+                            forma.Show()
+                            CType(control(forma, "btnBuscar"), Button).PerformClick()
+                            filas = CType(CType(control(forma, "dgvLibros"), DataGridView).DataSource, IEnumerable(Of splistalibrosprestados_Result)).ToList()
+                        End Using
+                    End Sub)
+        Using db As New syverexEntities
+            Assert.Equal(db.LIBROS.Count(), filas.Count)
+        End Using
+        Assert.Empty(mensajes)
+        Assert.Equal("P", filas.Single(Function(f) f.NULI = 970001).Prestado)
+        Assert.Equal("", filas.Single(Function(f) f.NULI = 970002).Prestado)
+    End Sub
+
+    ' J15, J17, J18: Consultar Ficheros finds the documents by a word of the title; a double click
+    ' opens the record card with its details, contents, references and loan state, and Siguiente
+    ' steps to the next document found.
+    <Fact>
+    Public Sub J15_J17_J18_LaFichaMuestraElDocumentoYPasaAlSiguiente()
+        Dim vistos As New List(Of String)
+        acciones("FormaConsultarFicheros") = Sub(f)
+                                                 control(f, "txtBusqueda").Text = "ZZGT"
+                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                 llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 0))
+                                                 f.Close()
+                                             End Sub
+        acciones("FormaConsultarFichas") = Sub(f)
+                                               Dim refe = CType(control(f, "DataGridView1"), DataGridView)
+                                               vistos.AddRange({control(f, "lblNuli").Text, control(f, "lblCondicio").Text, CType(control(f, "RichTextBox1"), RichTextBox).Lines(0).TrimEnd(),
+                                                                control(f, "txtContenido").Text, CStr(refe.Rows(0).Cells("REFE").Value)})
+                                               llamar(f, "btnProximo_Click", f, EventArgs.Empty)
+                                               vistos.AddRange({control(f, "lblNuli").Text, control(f, "lblCondicio").Text})
+                                               f.Close()
+                                           End Sub
+        menu("ConsultarFicherosToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+        Assert.Equal(New String() {"970001", "PRESTADO", "ZZGT ISLA", "ZZGT CONTENIDO", "Aventuras", "970002", ""}, vistos.ToArray())
+    End Sub
+
+    ' J24: Comprobar on the card of a lent document names the member who has it and the dates.
+    <Fact>
+    Public Sub J24_ComprobarDiceQuienTieneElDocumento()
+        Dim datosVistos As String() = Nothing
+        acciones("FormaComprobar") = Sub(f)
+                                         datosVistos = {control(f, "txtNuso").Text, control(f, "txtNomb").Text, control(f, "txtCurs").Text}
+                                         f.Close()
+                                     End Sub
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaConsultarFichas()
+                            forma.Nuli = 970001
+                            forma.Show()
+                            Assert.True(control(forma, "btnComprobar").Enabled)
+                            llamar(forma, "btnComprobar_Click", forma, EventArgs.Empty)
+                        End Using
+                    End Sub)
+        Assert.Empty(mensajes)
+        Assert.Equal(New String() {"970001", "ZZGT NOMBRE, ZZGT APELLIDO", "ZZGT 1"}, datosVistos)
+    End Sub
+
+    ' J26, J27, J28: Buscar en el catálogo builds "Título que contenga ISLA", finds the document
+    ' and opens its card on a double click.
+    <Fact>
+    Public Sub J26_J27_J28_BusquedaAvanzadaEncuentraYAbreLaFicha()
+        Dim criterio As String = Nothing
+        Dim encontrados As New List(Of Double)
+        Dim ficha As Double
+        acciones("FormaBuscarEnCatalogo") = Sub(f)
+                                                Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
+                                                elegir(f, panel.Controls(0), "TITU", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(1), "LIKE", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                panel.Controls(2).Text = "ZZGT IS"
+                                                llamar(f, "TextBox_KeyDown", panel.Controls(2), New KeyEventArgs(Keys.Enter))
+                                                criterio = control(f, "lblCriterios").Text
+                                                CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                Dim grid = CType(control(f, "DataGridView1"), DataGridView)
+                                                encontrados.AddRange(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
+                                                llamar(f, "dgvLibros_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, 0))
+                                                f.Close()
+                                            End Sub
+        acciones("FormaConsultarFichas") = Sub(f)
+                                               ficha = CType(f, FendeTec.FormaConsultarFichas).Nuli
+                                               f.Close()
+                                           End Sub
+        menu("BuscarElCatalogoToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+        Assert.Equal("TITU LIKE '%ZZGT IS%'", criterio)
+        Assert.Equal(New Double() {970001}, encontrados.ToArray())
+        Assert.Equal(970001, ficha)
+    End Sub
+
+    ' J50–J53, J56, J61, J62: Catalogar opens the last document as a pattern with no number;
+    ' Limpiar empties it, the type chosen (Libros) sets the layout, and Aceptar saves the new
+    ' document with its contents, the cover chosen with Cargar Imagen and its valuation; the
+    ' reference found is then added to it. Otro starts another copy of it, saved with a new number.
+    <Fact>
+    Public Sub J50_J53_CatalogarGuardaElDocumentoConContenidoPortadaValoracionYReferencia()
+        Dim nuevos As New List(Of Double)
+        Dim plantilla As String() = Nothing
+        acciones("FormaLibros") = Sub(f)
+                                      Dim libros = CType(f, FendeTec.FormaLibros)
+                                      plantilla = {control(f, "txtTITU").Text, control(f, "txtNuli").Text}
+                                      llamar(f, "Button6_Click", f, EventArgs.Empty)
+                                      control(f, "txtTipo").Text = "0"
+                                      plantilla = plantilla.Concat({control(f, "cmbTipo").Text, control(f, "lblTitulo").Text}).ToArray()
+                                      control(f, "txtTITU").Text = "ZZGT CATALOGADO"
+                                      control(f, "txtAUTO").Text = "ZZGT AUTOR"
+                                      control(f, "txtFORM").Text = "1"
+                                      control(f, "txtCONTMEMO").Text = "ZZGT RESUMEN"
+                                      CType(control(f, "Rater1"), FendeTec.Rater).CurrentRating = 4
+                                      llamar(f, "Rater1_Click", f, EventArgs.Empty)
+                                      elegirArchivo(f, "Button1_Click_1")
+                                      llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                      nuevos.Add(CDbl(control(f, "txtNuli").Text))
+                                      llamar(f, "Button2_Click_1", f, EventArgs.Empty)
+                                      Dim refes = CType(control(f, "dtgReferencias"), DataGridView)
+                                      CType(control(f, "tabLibros"), TabControl).SelectedIndex = 3
+                                      refes.CurrentCell = refes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("REFE").Value) = "Aventuras").Cells(1)
+                                      llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnOtro_Click", f, EventArgs.Empty)
+                                      llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                      nuevos.Add(CDbl(control(f, "txtNuli").Text))
+                                      f.Close()
+                                  End Sub
+        menu("CatalogarCtrlCToolStripMenuItem_Click")
+        Assert.Equal(New String() {"ZZGT OTRO", "", "Libros", "Titulo"}, plantilla)
+        Assert.Empty(mensajes.Where(Function(m) Not m.StartsWith("Está seguro")))
+        Using db As New syverexEntities
+            Dim l = db.LIBROS.Find(nuevos(0))
+            Assert.Equal({"ZZGT CATALOGADO", "ZZGT AUTOR", "4"}, {l.TITU, l.AUTO, l.VALO})
+            Assert.Equal(0S, l.TIPO)
+            Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, l.FOTO)), "sin portada")
+            Assert.Equal("ZZGT RESUMEN", db.CONTENIDO.Find(nuevos(0)).CONTMEMO)
+            Assert.Equal(New Double() {1}, db.Database.SqlQuery(Of Double)("SELECT NURE FROM CL_REFE WHERE NULI = " & nuevos(0)).ToArray())
+            Assert.Equal("ZZGT CATALOGADO", db.LIBROS.Find(nuevos(1)).TITU)
+            Assert.NotEqual(nuevos(0), nuevos(1))
+        End Using
+    End Sub
+
+    ' J64–J66, J54–J56, J59: Modificar Catálogo finds the documents by a word of the title and a
+    ' double click opens the first for editing; Aceptar saves the change, Siguiente loads the
+    ' next one found, and Buscar by number loads that document again.
+    <Fact>
+    Public Sub J64_J66_ModificarCatalogoEditaYRecorreLoEncontrado()
+        Dim pasos As New List(Of String)
+        acciones("FormaBuscarLibro") = Sub(f)
+                                           CType(control(f, "cmbCategorias"), ComboBox).SelectedValue = "TITU"
+                                           control(f, "txtBusqueda").Text = "ZZGT"
+                                           CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button).PerformClick()
+                                           llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 0))
+                                           f.Close()
+                                       End Sub
+        acciones("FormaLibros") = Sub(f)
+                                      pasos.Add(control(f, "txtNuli").Text & " " & control(f, "txtTITU").Text)
+                                      control(f, "txtTITU").Text = "ZZGT ISLA EDITADA"
+                                      CType(f, FendeTec.FormaLibros).btnAceptar_Click(f, EventArgs.Empty)
+                                      llamar(f, "btnProx_Click", f, EventArgs.Empty)
+                                      pasos.Add(control(f, "txtNuli").Text & " " & control(f, "txtTITU").Text)
+                                      control(f, "txtNuli").Text = "970001"
+                                      llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                                      pasos.Add(control(f, "txtNuli").Text & " " & control(f, "txtTITU").Text)
+                                      f.Close()
+                                  End Sub
+        menu("ModificarCatálogoToolStripMenuItem_Click")
+        Assert.Equal(New String() {"970001 ZZGT ISLA", "970002 ZZGT OTRO", "970001 ZZGT ISLA EDITADA"}, pasos.ToArray())
+        Assert.Empty(mensajes)
+    End Sub
+
+    ' J57: Eliminar deletes a document that is not on loan.
+    <Fact>
+    Public Sub J57_EliminarBorraElDocumento()
+        editar(970002, "btnEliminar_Click")
+        Assert.Equal(New String() {"Está seguro de eliminar este registro", "Registro eliminado con exito"}, mensajes.ToArray())
+        Using db As New syverexEntities
+            Assert.Null(db.LIBROS.Find(970002.0))
+        End Using
+    End Sub
+
+    ' A document on loan is not deleted: the program says it has loans pending.
+    <Fact>
+    Public Sub UnDocumentoPrestadoNoSeElimina()
+        editar(970001, "btnEliminar_Click")
+        Assert.Equal(New String() {"Está seguro de eliminar este registro", "No puede eliminar libro, ya que tiene prestamos pendientes"}, mensajes.ToArray())
+        Using db As New syverexEntities
+            Assert.NotNull(db.LIBROS.Find(970001.0))
+        End Using
+    End Sub
+
+    ' J58: Duplicar copies the document under the next number with its contents, references and
+    ' cover.
+    <Fact>
+    Public Sub J58_DuplicarCopiaConContenidoReferenciasYPortada()
+        Using bmp As New System.Drawing.Bitmap(10, 10)
+            bmp.Save(IO.Path.Combine(carpeta, "00970001.gif"), System.Drawing.Imaging.ImageFormat.Gif)
+        End Using
+        ejecutar("UPDATE LIBROS SET FOTO = '00970001.gif' WHERE NULI = 970001")
+        Dim copia As Double = editar(970001, "btnDuplicar_Click")
+        Assert.Equal(970003, copia)
+        Using db As New syverexEntities
+            Dim l = db.LIBROS.Find(copia)
+            Assert.Equal("ZZGT ISLA", l.TITU)
+            Assert.Equal("ZZGT CONTENIDO", db.CONTENIDO.Find(copia).CONTMEMO)
+            Assert.Equal(New Double() {1}, db.Database.SqlQuery(Of Double)("SELECT NURE FROM CL_REFE WHERE NULI = 970003").ToArray())
+            Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, l.FOTO)), "sin portada")
+        End Using
+    End Sub
+
+    ' J107, J108, J115: Alta de Socios saves the new member with today as join date, a renewal a
+    ' year on and the photo chosen with Subir foto, saved in the members' folder.
+    <Fact>
+    Public Sub J107_AltaDeSocioConFoto()
+        Dim alta As String = Nothing
+        acciones("FormaSocios") = Sub(f)
+                                      alta = control(f, "txtALTA").Text
+                                      control(f, "txtNOMB").Text = "ZZGT NUEVA"
+                                      control(f, "txtAPEL").Text = "ZZGT SOCIA"
+                                      elegirArchivo(f, "Button1_Click")
+                                      CType(f, FendeTec.FormaSocios).btnAceptar_Click(f, EventArgs.Empty)
+                                      f.Close()
+                                  End Sub
+        menu("AltaDeSociosToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+        Assert.Equal(Today.ToShortDateString(), alta)
+        Using db As New syverexEntities
+            Dim s = db.SOCIOS.Single(Function(x) x.NOMB = "ZZGT NUEVA")
+            Assert.Equal(New String() {"ZZGT SOCIA", CInt(s.NUSO).ToString().PadLeft(8, "0"c) & ".gif"}, New String() {s.APEL, s.foto})
+            Assert.Equal(Today.AddMonths(12), s.BAJA.Value)
+            Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, s.foto)), "sin foto")
+        End Using
+    End Sub
+
+    ' J117, J109, J110, J113: Modificación datos a Socios finds the member by surname and opens the
+    ' record; Aceptar saves the change. Buscar with no number loads all members, Primero and
+    ' Último step through them, and a change to the member reached is saved on that member.
+    <Fact>
+    Public Sub J117_ModificarSocioYRecorrerLosSocios()
+        Dim pasos As New List(Of String)
+        Dim cuantos As Integer
+        acciones("FormaBuscarSocios") = Sub(f)
+                                            control(f, "txtSocio").Text = "ZZGT"
+                                            llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                                            llamar(f, "seleccionarSocio")
+                                            f.Close()
+                                        End Sub
+        acciones("FormaSocios") = Sub(f)
+                                      Dim socios = CType(f, FendeTec.FormaSocios)
+                                      pasos.Add(control(f, "txtNuso").Text & " " & control(f, "txtNOMB").Text)
+                                      control(f, "txtTELE").Text = "600970001"
+                                      socios.btnAceptar_Click(f, EventArgs.Empty)
+                                      control(f, "txtNuso").Text = ""
+                                      llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnFirst_Click", f, EventArgs.Empty)
+                                      pasos.Add(socios.Nuso & " " & control(f, "txtNOMB").Text)
+                                      llamar(f, "btnLast_Click", f, EventArgs.Empty)
+                                      pasos.Add(socios.Nuso & " " & control(f, "txtNOMB").Text)
+                                      control(f, "txtOBSE").Text = "ZZGT OBSERVACION"
+                                      socios.btnAceptar_Click(f, EventArgs.Empty)
+                                      f.Close()
+                                  End Sub
+        Using db As New syverexEntities
+            cuantos = db.SOCIOS.Count()
+        End Using
+        menu("ModificaciónDatosASociosToolStripMenuItem_Click")
+        Using db As New syverexEntities
+            Dim s = db.SOCIOS.Find(970001.0)
+            Assert.Equal(New String() {"600970001", "ZZGT OBSERVACION"}, New String() {s.TELE, s.OBSE})
+            Assert.Equal(cuantos, db.SOCIOS.Count())
+            Dim primero = db.SOCIOS.OrderBy(Function(x) x.NUSO).First()
+            Assert.Equal(New String() {"970001 ZZGT NOMBRE", primero.NUSO & " " & primero.NOMB, "970001 ZZGT NOMBRE"}, pasos.ToArray())
+        End Using
+        Assert.Empty(mensajes)
+    End Sub
+
+    ' J111: Eliminar deletes the member (one with no loans).
+    <Fact>
+    Public Sub J111_EliminarSocio()
+        ejecutar("INSERT INTO SOCIOS (NUSO, APEL, NOMB, CARN, USARE) VALUES (970002, 'ZZGT BAJA', 'ZZGT', 0, 0)")
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Nuso = 970002
+                            forma.Show()
+                            llamar(forma, "btnEliminar_Click", forma, EventArgs.Empty)
+                            Assert.Equal("", control(forma, "txtNOMB").Text)
+                        End Using
+                    End Sub)
+        Using db As New syverexEntities
+            Assert.Null(db.SOCIOS.Find(970002.0))
+        End Using
+    End Sub
+
+    ' J167–J170: Nuevo Usuario creates a user with the menus checked in the tree (checking a menu
+    ' checks its items); logging in as that user shows only those menus.
+    <Fact>
+    Public Sub J167_UnUsuarioNuevoSoloVeLosMenusPermitidos()
+        Dim visibles As New List(Of String)
+        acciones("FormaNuevoUsuario") = Sub(f)
+                                            control(f, "txtUsuario").Text = "zzgt"
+                                            control(f, "txtEmail").Text = "zzgt@localhost"
+                                            control(f, "txtClave").Text = "clave"
+                                            control(f, "txtConfirmacionClave").Text = "clave"
+                                            Dim arbol = CType(control(f, "TreeViewMenu"), TreeView)
+                                            Dim gestion = arbol.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Gestion")
+                                            gestion.Checked = True
+                                            gestion.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Proceso Rapido").Checked = False
+                                            llamar(f, "aceptar_Click", f, EventArgs.Empty)
+                                            f.Close()
+                                        End Sub
+        menu("NuevoUsuarioToolStripMenuItem_Click")
+        Assert.Equal(New String() {"Registro agregado con exito"}, mensajes.ToArray())
+        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", Privado)
+        Dim anterior As Object = rutinas.GetValue(Nothing)
+        Try
+            conDialogos(Sub()
+                            Using login As New FendeTec.FormaLogin()
+                                control(login, "txtNombreUsuario").Text = "zzgt"
+                                control(login, "txtClaveUsuario").Text = "clave"
+                                llamar(login, "OK_Click", login, EventArgs.Empty)
+                                Assert.Equal(DialogResult.OK, login.DialogResult)
+                            End Using
+                            Using principal As New FendeTec.FormaMenuPrincipal()
+                                principal.Show()
+                                For Each item In CType(control(principal, "MenuStrip1"), MenuStrip).Items.OfType(Of ToolStripMenuItem)().Where(Function(i) i.Available)
+                                    visibles.Add(CStr(item.Tag) & ": " & String.Join(", ", item.DropDownItems.OfType(Of ToolStripMenuItem)().Where(Function(i) i.Available).Select(Function(i) CStr(i.Tag))))
+                                Next
+                            End Using
+                        End Sub)
+        Finally
+            rutinas.SetValue(Nothing, anterior)
+        End Try
+        Assert.Equal("Gestion: Consultar Ficheros, Buscar Catalogo, Devolver Prestamo, Renovar Prestamo, Salir", visibles(0))
+        Assert.Equal(1, visibles.Where(Function(v) Not v.StartsWith("Ayuda")).Count())
+    End Sub
+
+    ' J169: Eliminar in the user form deletes the user.
+    <Fact>
+    Public Sub J169_EliminarUsuario()
+        Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar("zzgt", "", "clave"))
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaNuevoUsuario()
+                            forma.Show()
+                            control(forma, "txtUsuario").Text = "zzgt"
+                            llamar(forma, "eliminar_Click", forma, EventArgs.Empty)
+                        End Using
+                    End Sub)
+        Assert.Equal(New String() {"Esta seguro de eliminar usuario", "Usuario eliminado con exito"}, mensajes.ToArray())
+        Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
+    End Sub
+
+    ' --- helpers ---
+
+    ' Picks the combo's row with the given value and runs its selection handler, as a click does.
+    Private Shared Sub elegir(f As Form, combo As Control, valor As String, manejador As String)
+        Dim c = CType(combo, ComboBox)
+        c.SelectedValue = valor
+        llamar(f, manejador, c, EventArgs.Empty)
+    End Sub
+
+    ' Runs the button that opens the file chooser, which the watcher answers with the test picture.
+    ' The chooser starts in an empty folder (Mono's file view makes thumbnails of the pictures it
+    ' shows on a thread of its own, which fails once the chooser has closed).
+    Private Sub elegirArchivo(f As Form, manejador As String)
+        archivoElegido = imagen
+        CType(f.GetType().GetProperty("OpenFileDialog1", Privado).GetValue(f), FileDialog).InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "vacia")).FullName
+        llamar(f, manejador, f, EventArgs.Empty)
+    End Sub
+
+    ' Opens FormaLibros on a document as FormaBuscarLibro does and runs one of its buttons; returns
+    ' the number shown afterwards.
+    Private Function editar(nuli As Double, manejador As String) As Double
+        Dim numero As Double
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaLibros()
+                            forma.Nuli = nuli
+                            forma.modificando = True
+                            forma.Show()
+                            llamar(forma, manejador, forma, EventArgs.Empty)
+                            numero = CDbl("0" & control(forma, "txtNuli").Text)
+                        End Using
+                    End Sub)
+        Return numero
+    End Function
+
+    Private Sub cambiarParametros(portadas As String, socios As String)
+        Using db As New syverexEntities
+            Dim p = db.parametros.Single()
+            p.rutaPortadas = portadas
+            p.rutaSocios = socios
+            db.SaveChanges()
+        End Using
+    End Sub
+
+    Private Shared Sub ejecutar(ParamArray sentencias As String())
+        Using dc As New datos.syverexEntities
+            For Each s In sentencias
+                dc.Database.ExecuteSqlCommand(s)
+            Next
+        End Using
+    End Sub
+
+    Private Sub menu(manejador As String)
+        conDialogos(Sub()
+                        Using principal As New FendeTec.FormaMenuPrincipal
+                            llamar(principal, manejador, principal, EventArgs.Empty)
+                        End Using
+                    End Sub)
+    End Sub
+
+    Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
+        Try
+            Return objeto.GetType().GetMethod(metodo, Privado).Invoke(objeto, args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    Private Shared Function control(f As Control, nombre As String) As Control
+        Return f.Controls.Find(nombre, True).First()
+    End Function
+
+    ' Runs the job on an STA thread with a timer that answers each modal dialog as it opens.
+    Private Sub conDialogos(trabajo As Action)
+        Dim fallo As Exception = Nothing
+        Dim hilo As New Thread(
+            Sub()
+                Dim atendidos As New HashSet(Of Form)
+                Dim vigia As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler vigia.Tick,
+                    Sub()
+                        atendidos.RemoveWhere(Function(f) Not f.Visible)
+                        For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
+                            If f.Visible AndAlso f.Modal AndAlso atendidos.Add(f) Then atender(f, Sub(ex) fallo = If(fallo, ex))
+                        Next
+                    End Sub
+                vigia.Start()
+                Try
+                    trabajo()
+                Catch ex As Exception
+                    fallo = If(fallo, ex)
+                End Try
+                vigia.Stop()
+            End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        Assert.True(hilo.Join(120000), "el trabajo no terminó")
+        If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
+    End Sub
+
+    Private Sub atender(f As Form, alFallar As Action(Of Exception))
+        Dim nombre As String = f.GetType().Name
+        If nombre = "MessageBoxForm" Then
+            mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Privado).GetValue(f)))
+            Dim botones = CType(f.GetType().GetField("msgbox_buttons", Privado).GetValue(f), MessageBoxButtons)
+            f.DialogResult = If(botones = MessageBoxButtons.YesNo OrElse botones = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
+        ElseIf nombre = "DialogForm" Then
+            ' The file chooser: the dialog of the form that opened it takes the chosen picture.
+            Dim dueño = Application.OpenForms.Cast(Of Form)().Last(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Controls.Find("PictureBox1", True).Any())
+            Dim dialogo = CType(dueño.GetType().GetProperty("OpenFileDialog1", Privado).GetValue(dueño), FileDialog)
+            dialogo.FileName = archivoElegido
+            GetType(FileDialog).GetField("disable_form_closed_event", Privado).SetValue(dialogo, True)
+            f.DialogResult = DialogResult.OK
+        ElseIf acciones.ContainsKey(nombre) Then
+            f.BeginInvoke(New MethodInvoker(Sub()
+                                                Try
+                                                    acciones(nombre)(f)
+                                                Catch ex As Exception
+                                                    alFallar(ex)
+                                                    f.Close()
+                                                End Try
+                                            End Sub))
+        Else
+            f.DialogResult = DialogResult.Cancel
+        End If
+    End Sub
+
+End Class
