@@ -492,12 +492,16 @@ Public Class GestionTests
         Dim hilo As New Thread(
             Sub()
                 Dim atendidos As New HashSet(Of Form)
+                Dim vistos As New HashSet(Of Form)
                 Dim vigia As New System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler vigia.Tick,
                     Sub()
                         atendidos.RemoveWhere(Function(f) Not f.Visible)
                         For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
-                            If f.Visible AndAlso f.Modal AndAlso atendidos.Add(f) Then atender(f, Sub(ex) fallo = If(fallo, ex))
+                            If f.Visible AndAlso f.Modal AndAlso atendidos.Add(f) Then
+                                vistos.Add(f)
+                                atender(f, Sub(ex) fallo = If(fallo, ex))
+                            End If
                         Next
                     End Sub
                 vigia.Start()
@@ -507,6 +511,10 @@ Public Class GestionTests
                     fallo = If(fallo, ex)
                 End Try
                 vigia.Stop()
+                ' The program leaves its dialogs to the finalizer, where Mono cannot dispose them.
+                For Each f In vistos
+                    f.Dispose()
+                Next
             End Sub)
         hilo.SetApartmentState(ApartmentState.STA)
         hilo.Start()

@@ -207,7 +207,7 @@ Public Class FormaFormatos
             If Not currentRow Is Nothing Then
                 txtNomb.Text = currentRow.Cells("NOMB").Value
                 lblNUFO.Text = currentRow.Cells("NUFO").Value
-                lblIDForm.Text = currentRow.Cells("idForm").Value
+                lblIDForm.Text = currentRow.Cells("IdForm").Value
             End If
         Catch ex As Exception
         End Try

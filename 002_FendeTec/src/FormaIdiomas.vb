@@ -171,7 +171,7 @@ Public Class FormaIdiomas
                 ' swallowed, so the boxes can be left partly filled.
                 txtNomb.Text = row.Cells("NOMB").Value
                 lblNUID.Text = row.Cells("NUID").Value
-                lblIDIdio.Text = row.Cells("idIdio").Value
+                lblIDIdio.Text = row.Cells("IdIdio").Value
 
             End If
         Catch ex As Exception

@@ -179,8 +179,8 @@ Public Class FormaMaestroCursos
     Private Sub CargarTextos()
         Dim row As DataGridViewRow = Me.DataGridView1.CurrentRow
         If row IsNot Nothing Then
-            Me.txtOCUP.Text = row.Cells("OCUP").Value
-            Me.cmbSIN.SelectedItem = row.Cells("SIN").Value
+            Me.txtOCUP.Text = row.Cells("ocup").Value
+            Me.cmbSIN.SelectedItem = row.Cells("sin").Value
             Me.lblNUCU.Text = row.Cells("NUCU").Value
         End If
     End Sub

@@ -225,7 +225,7 @@ Public Class FormaMaestroReferencias
                 Exit Sub
             End If
 
-            txtREFE.Text = row.Cells("REFE").Value
+            txtREFE.Text = row.Cells("refe").Value
 
             lblNURE.Text = row.Cells("NURE").Value
 

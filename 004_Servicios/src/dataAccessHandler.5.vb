@@ -35,10 +35,10 @@ Partial Public Class dataAccessHandler
 
         End Function
 
-        Public Function listar(ByVal filtro As String, ByVal tipo As Long) As IEnumerable(Of GENECINE)
+        Public Function listar(ByVal filtro As String, ByVal tipo As Long) As IEnumerable(Of VGenecine)
             Using db As New syverexEntities
                 Dim query =
-                    From q In db.GENECINE
+                    From q In db.VGenecine
                     Where q.NOMB.Contains(filtro) And q.TIPO = tipo
                     Order By q.NOMB
                     Select q
