@@ -415,6 +415,160 @@ Public Class GestionTests
         Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
     End Sub
 
+    ' J125, J126: Marcar y Desmarcar marks the documents whose title lies in the range and shows
+    ' how many are marked; Desmarcar on the same range takes the mark off again.
+    <Fact>
+    Public Sub J126_MarcarYDesmarcarUnRango()
+        Dim contados As New List(Of String)
+        Dim marcados As New List(Of Boolean)
+        acciones("FormaMarcarDesmarcar") = Sub(f)
+                                               CType(control(f, "cmbSeleccion"), ComboBox).SelectedValue = 2L
+                                               control(f, "txtDesde").Text = "ZZGT I"
+                                               control(f, "txtHasta").Text = "ZZGT I"
+                                               llamar(f, "btnAceptar_Click", f, EventArgs.Empty)
+                                               contados.Add(control(f, "lblMarcados").Text)
+                                               marcados.AddRange(marca(970001, 970002))
+                                               llamar(f, "RadioButton2_Click", f, EventArgs.Empty)
+                                               llamar(f, "btnAceptar_Click", f, EventArgs.Empty)
+                                               contados.Add(control(f, "lblMarcados").Text)
+                                               marcados.AddRange(marca(970001, 970002))
+                                               f.Close()
+                                           End Sub
+        ejecutar("UPDATE LIBROS SET FICH = 0")
+        menu("MarcarYDesmarcarToolStripMenuItem_Click")
+        Assert.Equal(New String() {"1", "0"}, contados.ToArray())
+        Assert.Equal(New Boolean() {True, False, False, False}, marcados.ToArray())
+    End Sub
+
+    ' J136: Información says how many documents are marked for printing; with none marked it says
+    ' so and closes.
+    <Fact>
+    Public Sub J136_InformacionCuentaLosMarcados()
+        Dim textos As New List(Of String)
+        acciones("FormaInformacion") = Sub(f)
+                                           textos.Add(control(f, "txtMarcados").Text)
+                                           f.Close()
+                                       End Sub
+        ejecutar("UPDATE LIBROS SET FICH = 0", "UPDATE LIBROS SET FICH = 1 WHERE NULI IN (970001, 970002)")
+        menu("InformaciónToolStripMenuItem_Click")
+        ejecutar("UPDATE LIBROS SET FICH = 0")
+        menu("InformaciónToolStripMenuItem_Click")
+        Assert.Equal("Hay 2 marcados para imprimir", textos(0))
+        Assert.Equal(New String() {"No hay registros marcados para imprimir"}, mensajes.ToArray())
+    End Sub
+
+    ' J147–J150: Añadir Modelos opens the first letter template; the first Aceptar saves the
+    ' change on it and the second adds a copy; Anterior and Siguiente step through the templates and
+    ' Eliminar deletes the one shown.
+    <Fact>
+    Public Sub J147_J150_ModelosDeCarta()
+        Dim original As MODELOS
+        Dim numeros As List(Of Double)
+        Using db As New syverexEntities
+            original = db.MODELOS.AsNoTracking().OrderBy(Function(m) m.numo).First()
+            numeros = db.MODELOS.Select(Function(m) m.numo).ToList()
+        End Using
+        Dim pasos As New List(Of String)
+        acciones("FormaModelodeCorrespondencia") = Sub(f)
+                                                       pasos.Add(control(f, "txtNUMO").Text)
+                                                       control(f, "txtPAR1").Text = "ZZGT PARRAFO"
+                                                       llamar(f, "btnAceptar_Click", f, EventArgs.Empty)
+                                                       llamar(f, "btnAceptar_Click", f, EventArgs.Empty)
+                                                       pasos.Add(control(f, "txtNUMO").Text)
+                                                       llamar(f, "btnPrevio_Click", f, EventArgs.Empty)
+                                                       pasos.Add(control(f, "txtNUMO").Text)
+                                                       For i As Integer = 1 To numeros.Count
+                                                           llamar(f, "btnProximo_Click", f, EventArgs.Empty)
+                                                       Next
+                                                       pasos.Add(control(f, "txtNUMO").Text & " " & control(f, "txtPAR1").Text)
+                                                       llamar(f, "btnEliminar_Click", f, EventArgs.Empty)
+                                                       f.Close()
+                                                   End Sub
+        Try
+            menu("AñadirModelosToolStripMenuItem_Click")
+            Using db As New syverexEntities
+                Dim copia = numeros.Max() + 1
+                Assert.Equal(New String() {CStr(original.numo), CStr(copia), CStr(original.numo), copia & " ZZGT PARRAFO"}, pasos.ToArray())
+                Assert.Equal("ZZGT PARRAFO", db.MODELOS.Find(original.numo).PAR1)
+                Assert.Null(db.MODELOS.Find(copia))
+                Assert.Equal(New String() {"Está seguro de eliminar el modelo", "Registro eliminado con exito"}, mensajes.ToArray())
+            End Using
+        Finally
+            Using db As New syverexEntities
+                db.MODELOS.RemoveRange(db.MODELOS.Where(Function(m) Not numeros.Contains(m.numo)))
+                db.Entry(db.MODELOS.Find(original.numo)).CurrentValues.SetValues(original)
+                db.SaveChanges()
+            End Using
+        End Try
+    End Sub
+
+    ' J183: Información de la Biblioteca counts the documents of each kind, the members, loans and
+    ' reservations.
+    <Fact>
+    Public Sub J183_InformacionDeLaBiblioteca()
+        Dim filas As New Dictionary(Of String, String)
+        acciones("FormaInformacionGeneral") = Sub(f)
+                                                  For Each r As DataGridViewRow In CType(control(f, "DataGridView1"), DataGridView).Rows
+                                                      filas(CStr(r.Cells("Base_de_Datos").Value)) = CStr(r.Cells("Ejemplares").FormattedValue)
+                                                  Next
+                                                  f.Close()
+                                              End Sub
+        menu("InformaciónDeLaBibliotecaToolStripMenuItem_Click")
+        Using db As New syverexEntities
+            Assert.Equal(db.LIBROS.Count().ToString(), filas("Total de documentos"))
+            Assert.Equal(db.LIBROS.Count(Function(l) l.TIPO = 0).ToString(), filas("Libros"))
+            Assert.Equal(db.SOCIOS.Count().ToString(), filas("Socios"))
+            Assert.Equal(db.ALUMNOS.Count().ToString(), filas("Préstamos"))
+        End Using
+    End Sub
+
+    ' J159 and the main window's timers: Barra de Botones hides and shows the button panel; the
+    ' clock shows the time; the session timer records this program's session when it is missing.
+    <Fact>
+    Public Sub J159_BarraDeBotonesRelojYSesion()
+        Dim estados As New List(Of Boolean)
+        Dim hora As String = Nothing
+        Dim maquina As String = Environment.MachineName
+        Dim pid As Integer = Process.GetCurrentProcess().Id
+        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", Privado)
+        Dim anterior As Object = rutinas.GetValue(Nothing)
+        rutinas.SetValue(Nothing, "admin")
+        Try
+            conDialogos(Sub()
+                            Using principal As New FendeTec.FormaMenuPrincipal()
+                                principal.Show()
+                                Dim opcion = CType(miembro(principal, "BarraDeBotonesToolStripMenuItem"), ToolStripMenuItem)
+                                For i As Integer = 1 To 2
+                                    llamar(principal, "BarraDeBotonesToolStripMenuItem_Click", opcion, EventArgs.Empty)
+                                    estados.AddRange({control(principal, "PaneldeBotones1").Visible, opcion.Checked})
+                                Next
+                                llamar(principal, "Timer2_Tick", principal, EventArgs.Empty)
+                                hora = CType(miembro(principal, "ToolStripStatusLabel2"), ToolStripStatusLabel).Text
+                                ejecutar("DELETE FROM conexionusuarios WHERE nombremaquina = '" & maquina & "' AND idproceso = " & pid)
+                                llamar(principal, "Timer1_Tick", principal, EventArgs.Empty)
+                            End Using
+                        End Sub)
+        Finally
+            rutinas.SetValue(Nothing, anterior)
+        End Try
+        Assert.Equal(New Boolean() {False, False, True, True}, estados.ToArray())
+        Assert.InRange((Now - Date.Parse(hora)).Duration().TotalSeconds, 0, 5)
+        Using db As New syverexEntities
+            Assert.Equal(1, db.conexionusuarios.Count(Function(c) c.nombremaquina = maquina And c.idproceso = pid And c.idusuario = 1))
+        End Using
+        Assert.Empty(mensajes)
+    End Sub
+
+    Private Shared Function marca(ParamArray nulis As Double()) As Boolean()
+        Using db As New syverexEntities
+            Return nulis.Select(Function(n) db.LIBROS.Find(n).FICH).ToArray()
+        End Using
+    End Function
+
+    Private Shared Function miembro(objeto As Object, nombre As String) As Object
+        Return objeto.GetType().GetProperty(nombre, Privado).GetValue(objeto)
+    End Function
+
     ' --- helpers ---
 
     ' Picks the combo's row with the given value and runs its selection handler, as a click does.
