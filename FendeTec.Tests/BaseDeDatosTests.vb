@@ -5,7 +5,6 @@ Imports System.Threading
 ' its rules, and the catalogue search.
 Public Class BaseDeDatosTests
 
-    Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
     Private ReadOnly mensajes As New List(Of String)
 
     ' J05: the seeded user admin/admin logs in; the connection button shows the green image (1)
@@ -23,7 +22,7 @@ Public Class BaseDeDatosTests
                            imagen = CType(miembro(forma, "btnConfiguracion"), Button).ImageIndex
                            resultado = entrar(forma, "admin", "admin")
                        End Using
-                   End Sub)
+                   End Sub, mensajes)
             Assert.Empty(mensajes)
             Assert.Equal(DialogResult.OK, resultado)
             Assert.Equal(1, imagen)
@@ -56,7 +55,7 @@ Public Class BaseDeDatosTests
                        Using forma As New FendeTec.FormaLogin()
                            resultados.Add(entrar(forma, "bloqueado", "clave"))
                        End Using
-                   End Sub)
+                   End Sub, mensajes)
         Finally
             Using db As New syverexEntities
                 db.usuario.Remove(db.usuario.Single(Function(u) u.idusuario = 900))
@@ -103,7 +102,7 @@ Public Class BaseDeDatosTests
                        CType(miembro(barra, "btnBuscar"), Button).PerformClick()
                        filas = CType(CType(miembro(forma, "dgvLibros"), DataGridView).DataSource, IEnumerable(Of splistalibrosprestados_Result)).ToList()
                    End Using
-               End Sub)
+               End Sub, mensajes)
         Assert.Equal("LA ISLA DEL TESORO", filas.Single().TITU)
         Assert.Equal(4.0, filas.Single().NULI)
         Assert.Equal("P", filas.Single().Prestado)
@@ -115,38 +114,5 @@ Public Class BaseDeDatosTests
         forma.GetType().GetMethod("OK_Click", privado).Invoke(forma, New Object() {Nothing, EventArgs.Empty})
         Return forma.DialogResult
     End Function
-
-    Private Function miembro(objeto As Object, nombre As String) As Object
-        Return objeto.GetType().GetProperty(nombre, privado).GetValue(objeto)
-    End Function
-
-    ' Runs the body on an STA thread; the message boxes it opens are answered and their texts kept.
-    Private Sub enHilo(cuerpo As Action)
-        Dim fallo As Exception = Nothing
-        Dim hilo As New Thread(Sub()
-                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
-                                   AddHandler vigia.Tick, AddressOf responder
-                                   vigia.Start()
-                                   Try
-                                       cuerpo()
-                                   Catch ex As Exception
-                                       fallo = ex
-                                   End Try
-                                   vigia.Dispose()
-                               End Sub)
-        hilo.SetApartmentState(ApartmentState.STA)
-        hilo.Start()
-        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
-        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
-    End Sub
-
-    Private Sub responder(sender As Object, e As EventArgs)
-        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
-                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
-                f.DialogResult = DialogResult.OK
-            End If
-        Next
-    End Sub
 
 End Class

@@ -5,7 +5,6 @@ Imports System.Threading
 ' Connection set-up, backup and table tools on MariaDB (issue 4).
 Public Class ConexionTests
 
-    Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
     Private Const servidor As String = "127.0.0.1"
     Private ReadOnly mensajes As New List(Of String)
 
@@ -25,7 +24,7 @@ Public Class ConexionTests
                        CType(miembro(forma, "cmbServers"), ComboBox).Text = "servidor-que-no-existe"
                        malo = CBool(invocar(forma, "ChequearConexion"))
                    End Using
-               End Sub)
+               End Sub, mensajes, DialogResult.Yes)
         Assert.Contains("localhost", servidores)
         Assert.True(bueno)
         Assert.False(malo)
@@ -52,7 +51,7 @@ Public Class ConexionTests
                        tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
                        filas = CStr(invocar(forma, "nrodeRegistrosTabla", servidor, base, "libros"))
                    End Using
-               End Sub)
+               End Sub, mensajes, DialogResult.Yes)
         Dim libros As Integer
         Using db As New syverexEntities
             libros = db.LIBROS.Count()
@@ -81,14 +80,14 @@ Public Class ConexionTests
                        CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
                        invocar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
                    End Using
-               End Sub)
+               End Sub, mensajes, DialogResult.Yes)
         Dim respaldo As String = Directory.GetFiles(carpeta, "*_backup_*.bak").Single()
         Try
             enHilo(Sub()
                        Using forma As New FendeTec.FormaMenuPrincipal()
                            invocar(forma, "BorraToolStripMenuItem_Click", Nothing, EventArgs.Empty)
                        End Using
-                   End Sub)
+                   End Sub, mensajes, DialogResult.Yes)
             Using db As New syverexEntities
                 vacias = Not (db.LIBROS.Any() Or db.SOCIOS.Any() Or db.ALUMNOS.Any() Or db.REFERENC.Any())
             End Using
@@ -110,43 +109,6 @@ Public Class ConexionTests
         Assert.Equal(New String() {"Respaldo realizado con éxito", "Desea eliminar datos de prueba"}, mensajes.ToArray())
         Assert.True(vacias)
         Assert.Equal(antes, despues)
-    End Sub
-
-    Private Function invocar(objeto As Object, nombre As String, ParamArray argumentos As Object()) As Object
-        Return objeto.GetType().GetMethods(privado).First(Function(m) m.Name = nombre And m.GetParameters().Length = argumentos.Length).Invoke(objeto, argumentos)
-    End Function
-
-    Private Function miembro(objeto As Object, nombre As String) As Object
-        Return objeto.GetType().GetProperty(nombre, privado).GetValue(objeto)
-    End Function
-
-    ' Runs the body on an STA thread; the message boxes it opens are answered Yes and their texts kept.
-    Private Sub enHilo(cuerpo As Action)
-        Dim fallo As Exception = Nothing
-        Dim hilo As New Thread(Sub()
-                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
-                                   AddHandler vigia.Tick, AddressOf responder
-                                   vigia.Start()
-                                   Try
-                                       cuerpo()
-                                   Catch ex As Exception
-                                       fallo = ex
-                                   End Try
-                                   vigia.Dispose()
-                               End Sub)
-        hilo.SetApartmentState(ApartmentState.STA)
-        hilo.Start()
-        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
-        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
-    End Sub
-
-    Private Sub responder(sender As Object, e As EventArgs)
-        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
-                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
-                f.DialogResult = DialogResult.Yes
-            End If
-        Next
     End Sub
 
 End Class

@@ -3,7 +3,6 @@ Imports System.Threading
 
 Public Class PantallasTests
 
-    Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Private ReadOnly mensajes As New List(Of String)
 
     ' Every form and user control of the program is created (its InitializeComponent loads its
@@ -23,7 +22,7 @@ Public Class PantallasTests
                            fallos.Add(tipo.Name & ": " & ex.InnerException.ToString())
                        End Try
                    Next
-               End Sub)
+               End Sub, mensajes)
         Assert.Empty(fallos)
         Assert.True(creadas > 40)
     End Sub
@@ -40,7 +39,7 @@ Public Class PantallasTests
                        valoracion = CType(miembro(forma, "txtValo"), TextBox).Text
                        Assert.Equal(3, estrellas.CurrentRating)
                    End Using
-               End Sub)
+               End Sub, mensajes)
         Assert.Equal("3", valoracion)
     End Sub
 
@@ -54,7 +53,7 @@ Public Class PantallasTests
         Dim antes As String = ajustes("defaultPrinter")
         Dim elegida As String = Nothing
         Try
-            enHilo(Sub() elegida = rutinas.GetMethod("seleccionarImpresoraporDefecto").Invoke(Nothing, Nothing))
+            enHilo(Sub() elegida = rutinas.GetMethod("seleccionarImpresoraporDefecto").Invoke(Nothing, Nothing), mensajes)
             Assert.False(String.IsNullOrEmpty(elegida))
             ajustes("defaultPrinter") = "otra"
             ajustes.Reload()
@@ -80,7 +79,7 @@ Public Class PantallasTests
                        forma.GetType().GetMethod("btnActivar_Click", privado).Invoke(forma, New Object() {Nothing, EventArgs.Empty})
                        Assert.False(CType(miembro(forma, "btnActivar"), Button).Enabled)
                    End Using
-               End Sub)
+               End Sub, mensajes)
         Assert.Equal(New String() {"Licencia no valida"}, mensajes.ToArray())
     End Sub
 
@@ -98,7 +97,7 @@ Public Class PantallasTests
                                forma.btnAceptar_Click(Nothing, EventArgs.Empty)
                            End Using
                        Next
-                   End Sub)
+                   End Sub, mensajes)
             Assert.Equal(5, numerosDeSocios().Count)
             Assert.Equal(New String() {"Numero de socios supera el limite permitido"}, mensajes.ToArray())
         Finally
@@ -127,7 +126,7 @@ Public Class PantallasTests
                            CType(miembro(forma, "txtTITU"), TextBox).Text = "Documento 101"
                            forma.btnAceptar_Click(Nothing, EventArgs.Empty)
                        End Using
-                   End Sub)
+                   End Sub, mensajes)
             Using dc As New datos.syverexEntities
                 Assert.Equal(100, dc.LIBROS.Count())
             End Using
@@ -146,43 +145,41 @@ Public Class PantallasTests
         End Using
     End Function
 
-    Private Function miembro(forma As Object, nombre As String) As Object
-        Return forma.GetType().GetProperty(nombre, privado).GetValue(forma)
-    End Function
-
-    ' Runs the test body on an STA thread of its own; message boxes and the print dialog that it
-    ' opens are answered (OK) and their texts kept in mensajes.
-    Private Sub enHilo(cuerpo As Action)
-        Dim fallo As Exception = Nothing
-        Dim hilo As New Thread(Sub()
-                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
-                                   AddHandler vigia.Tick, AddressOf responder
-                                   vigia.Start()
-                                   Try
-                                       cuerpo()
-                                   Catch ex As Exception
-                                       fallo = ex
-                                   End Try
-                                   vigia.Dispose()
-                               End Sub)
-        hilo.SetApartmentState(ApartmentState.STA)
-        hilo.Start()
-        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
-        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
+    ' Ayuda > Acerca de: the copy is an evaluation copy, and the about box says so.
+    <Fact>
+    Public Sub AcercaDeMuestraLaLicenciaDeEvaluacion()
+        Dim descripcion As String = Nothing
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaAbout()
+                       forma.Show()
+                       descripcion = CType(miembro(forma, "TextBoxDescription"), TextBox).Text
+                   End Using
+               End Sub, mensajes)
+        Assert.StartsWith("Licencia de Evaluacion", descripcion)
     End Sub
 
-    Private Sub responder(sender As Object, e As EventArgs)
-        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
-            If f.DialogResult <> DialogResult.None Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
-                f.DialogResult = DialogResult.OK
-            ElseIf f.GetType().Name = "DialogForm" Then
-                For Each b As Button In f.Controls.OfType(Of Button)()
-                    If b.Text = "OK" Then b.PerformClick()
-                Next
-            End If
-        Next
+    ' Imprimir Carnets: the card template kept in the user settings is the one the screen offers
+    ' the next time it opens.
+    <Fact>
+    Public Sub ImprimirCarnetsRecuerdaLaPlantilla()
+        Dim ajustes As Configuration.ApplicationSettingsBase = GetType(FendeTec.FormaLibros).Assembly.GetType("FendeTec.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim antes As String = ajustes("carnet")
+        Dim plantilla As String = Nothing
+        Try
+            ajustes("carnet") = "cntPrueba.rpt"
+            ajustes.Save()
+            ajustes.Reload()
+            enHilo(Sub()
+                       Using forma As New FendeTec.FormaImprimirCarnets()
+                           forma.Show()
+                           plantilla = CType(miembro(forma, "btnRPT"), Button).Text
+                       End Using
+                   End Sub, mensajes)
+        Finally
+            ajustes("carnet") = antes
+            ajustes.Save()
+        End Try
+        Assert.Equal("cntPrueba.rpt", plantilla)
     End Sub
 
 End Class

@@ -1,0 +1,53 @@
+Imports System.Reflection
+Imports System.Threading
+
+' What the tests share to drive the program's forms: their private members, and a thread of
+' their own on which the message boxes and print dialogs that they open are answered.
+Module Ventanas
+
+    Public Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+
+    Function miembro(objeto As Object, nombre As String) As Object
+        Return objeto.GetType().GetProperty(nombre, privado).GetValue(objeto)
+    End Function
+
+    Function invocar(objeto As Object, nombre As String, ParamArray argumentos As Object()) As Object
+        Return objeto.GetType().GetMethods(privado).First(Function(m) m.Name = nombre And m.GetParameters().Length = argumentos.Length).Invoke(objeto, argumentos)
+    End Function
+
+    ' Runs the body on an STA thread; each message box it opens is answered with respuesta and its
+    ' text added to mensajes; a print dialog gets OK.
+    Sub enHilo(cuerpo As Action, mensajes As List(Of String), Optional respuesta As DialogResult = DialogResult.OK)
+        Dim fallo As Exception = Nothing
+        Dim hilo As New Thread(Sub()
+                                   Dim vigia As New System.Windows.Forms.Timer With {.Interval = 200}
+                                   AddHandler vigia.Tick, Sub(s, e) responder(mensajes, respuesta)
+                                   vigia.Start()
+                                   Try
+                                       cuerpo()
+                                   Catch ex As Exception
+                                       fallo = ex
+                                   End Try
+                                   vigia.Dispose()
+                               End Sub)
+        hilo.SetApartmentState(ApartmentState.STA)
+        hilo.Start()
+        Assert.True(hilo.Join(120000), "la prueba quedó esperando")
+        If fallo IsNot Nothing Then Throw New Exception(fallo.ToString())
+    End Sub
+
+    Private Sub responder(mensajes As List(Of String), respuesta As DialogResult)
+        For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
+            If f.DialogResult <> DialogResult.None Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
+                f.DialogResult = respuesta
+            ElseIf f.GetType().Name = "DialogForm" Then
+                For Each b As Button In f.Controls.OfType(Of Button)()
+                    If b.Text = "OK" Then b.PerformClick()
+                Next
+            End If
+        Next
+    End Sub
+
+End Module
