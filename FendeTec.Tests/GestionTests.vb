@@ -11,7 +11,6 @@ Imports Form = System.Windows.Forms.Form
 Public Class GestionTests
     Implements IDisposable
 
-    Private Const Privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
     Private ReadOnly mensajes As New List(Of String)
     Private ReadOnly acciones As New Dictionary(Of String, Action(Of Form))
     Private ReadOnly carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "zzgt" & Process.GetCurrentProcess().Id)
@@ -340,6 +339,24 @@ Public Class GestionTests
         Assert.Empty(mensajes)
     End Sub
 
+    ' An empty required field gets the program's message: Enviar Email needs the Email box filled,
+    ' and the tick is taken off again.
+    <Fact>
+    Public Sub EnviarEmailSinCorreoPideElCorreo()
+        Dim marcado As Boolean = True
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Show()
+                            Dim casilla = CType(control(forma, "CheckBox2"), CheckBox)
+                            casilla.Checked = True
+                            llamar(forma, "CheckBox2_Click", casilla, EventArgs.Empty)
+                            marcado = casilla.Checked
+                        End Using
+                    End Sub)
+        Assert.Equal(New String() {"Debe llenar la casilla de Email"}, mensajes.ToArray())
+        Assert.False(marcado)
+    End Sub
+
     ' J111: Eliminar deletes the member (one with no loans).
     <Fact>
     Public Sub J111_EliminarSocio()
@@ -376,7 +393,7 @@ Public Class GestionTests
                                         End Sub
         menu("NuevoUsuarioToolStripMenuItem_Click")
         Assert.Equal(New String() {"Registro agregado con exito"}, mensajes.ToArray())
-        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", Privado)
+        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", privado)
         Dim anterior As Object = rutinas.GetValue(Nothing)
         Try
             conDialogos(Sub()
@@ -530,7 +547,7 @@ Public Class GestionTests
         Dim hora As String = Nothing
         Dim maquina As String = Environment.MachineName
         Dim pid As Integer = Process.GetCurrentProcess().Id
-        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", Privado)
+        Dim rutinas As PropertyInfo = GetType(FendeTec.FormaLogin).Assembly.GetType("FendeTec.rutinasComunes").GetProperty("nombreUsuario", privado)
         Dim anterior As Object = rutinas.GetValue(Nothing)
         rutinas.SetValue(Nothing, "admin")
         Try
@@ -565,10 +582,6 @@ Public Class GestionTests
         End Using
     End Function
 
-    Private Shared Function miembro(objeto As Object, nombre As String) As Object
-        Return objeto.GetType().GetProperty(nombre, Privado).GetValue(objeto)
-    End Function
-
     ' --- helpers ---
 
     ' Picks the combo's row with the given value and runs its selection handler, as a click does.
@@ -583,7 +596,7 @@ Public Class GestionTests
     ' shows on a thread of its own, which fails once the chooser has closed).
     Private Sub elegirArchivo(f As Form, manejador As String)
         archivoElegido = imagen
-        CType(f.GetType().GetProperty("OpenFileDialog1", Privado).GetValue(f), FileDialog).InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "vacia")).FullName
+        CType(f.GetType().GetProperty("OpenFileDialog1", privado).GetValue(f), FileDialog).InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "vacia")).FullName
         llamar(f, manejador, f, EventArgs.Empty)
     End Sub
 
@@ -630,7 +643,7 @@ Public Class GestionTests
 
     Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
         Try
-            Return objeto.GetType().GetMethod(metodo, Privado).Invoke(objeto, args)
+            Return objeto.GetType().GetMethod(metodo, privado).Invoke(objeto, args)
         Catch ex As TargetInvocationException
             Throw ex.InnerException
         End Try
@@ -679,15 +692,15 @@ Public Class GestionTests
     Private Sub atender(f As Form, alFallar As Action(Of Exception))
         Dim nombre As String = f.GetType().Name
         If nombre = "MessageBoxForm" Then
-            mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Privado).GetValue(f)))
-            Dim botones = CType(f.GetType().GetField("msgbox_buttons", Privado).GetValue(f), MessageBoxButtons)
+            mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
+            Dim botones = CType(f.GetType().GetField("msgbox_buttons", privado).GetValue(f), MessageBoxButtons)
             f.DialogResult = If(botones = MessageBoxButtons.YesNo OrElse botones = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
         ElseIf nombre = "DialogForm" Then
             ' The file chooser: the dialog of the form that opened it takes the chosen picture.
             Dim dueño = Application.OpenForms.Cast(Of Form)().Last(Function(x) x IsNot f AndAlso x.Visible AndAlso x.Controls.Find("PictureBox1", True).Any())
-            Dim dialogo = CType(dueño.GetType().GetProperty("OpenFileDialog1", Privado).GetValue(dueño), FileDialog)
+            Dim dialogo = CType(dueño.GetType().GetProperty("OpenFileDialog1", privado).GetValue(dueño), FileDialog)
             dialogo.FileName = archivoElegido
-            GetType(FileDialog).GetField("disable_form_closed_event", Privado).SetValue(dialogo, True)
+            GetType(FileDialog).GetField("disable_form_closed_event", privado).SetValue(dialogo, True)
             f.DialogResult = DialogResult.OK
         ElseIf acciones.ContainsKey(nombre) Then
             f.BeginInvoke(New MethodInvoker(Sub()

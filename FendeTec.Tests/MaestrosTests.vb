@@ -9,7 +9,6 @@ Imports Form = System.Windows.Forms.Form
 Public Class MaestrosTests
     Implements IDisposable
 
-    Private Const Privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
     Private ReadOnly mensajes As New List(Of String)
 
     Public Sub New()
@@ -186,7 +185,7 @@ Public Class MaestrosTests
 
     Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
         Try
-            Return objeto.GetType().GetMethod(metodo, Privado).Invoke(objeto, args)
+            Return objeto.GetType().GetMethod(metodo, privado).Invoke(objeto, args)
         Catch ex As TargetInvocationException
             Throw ex.InnerException
         End Try
@@ -209,8 +208,8 @@ Public Class MaestrosTests
                         For Each f In Application.OpenForms.Cast(Of Form)().ToArray()
                             If Not f.Visible OrElse Not f.Modal OrElse Not atendidos.Add(f) Then Continue For
                             If f.GetType().Name = "MessageBoxForm" Then
-                                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Privado).GetValue(f)))
-                                Dim botones = CType(f.GetType().GetField("msgbox_buttons", Privado).GetValue(f), MessageBoxButtons)
+                                mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))
+                                Dim botones = CType(f.GetType().GetField("msgbox_buttons", privado).GetValue(f), MessageBoxButtons)
                                 f.DialogResult = If(botones = MessageBoxButtons.YesNo, DialogResult.Yes, DialogResult.OK)
                             Else
                                 Dim maestro = f
