@@ -133,7 +133,7 @@ Public Class DialogosTests
         End Try
     End Sub
 
-    ' J172: Herramientas › Modificar Usuarios finds a user and changes their e-mail.
+    ' J172: Herramientas › Modificar Usuarios finds a user and changes their e-mail; their password stays.
     <Fact>
     Public Sub ModificarUsuariosEncuentraUnUsuarioYCambiaSuEmail()
         Dim dal As New Servicios.dataAccessHandler.DALUSUARIO
@@ -155,6 +155,7 @@ Public Class DialogosTests
                        End Sub)
             Assert.Contains("Registro modificado con exito", mensajes)
             Assert.Equal("despues@localhost", dal.listar_usuario("pruebadialogos").emailusuario)
+            Assert.Equal("", dal.usuarioValido("pruebadialogos", "clave1"))
         Finally
             dal.eliminar_permiso("pruebadialogos")
             dal.eliminar("pruebadialogos")

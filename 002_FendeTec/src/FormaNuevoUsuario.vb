@@ -100,7 +100,7 @@ Public Class FormaNuevoUsuario
 
 
         ' With both password boxes disabled and empty they always match, so Aceptar passes an
-        ' empty string to modificar.
+        ' empty string to modificar, which then keeps the stored password.
         Me.txtClave.Enabled = False
         Me.txtConfirmacionClave.Enabled = False
         If tipodepantalla = 2 Then

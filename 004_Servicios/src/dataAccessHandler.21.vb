@@ -106,12 +106,14 @@ Partial Public Class dataAccessHandler
                                  Select q).SingleOrDefault
                     query.emailusuario = emailusuario
 
-                    'CODIFICA LA NUEVA CLAVE
-                    Dim arreglo() As Byte = System.Text.Encoding.ASCII.GetBytes(claveusuario)
-                    Dim sha1 = System.Security.Cryptography.SHA1.Create()
-                    Dim resultado() As Byte = sha1.ComputeHash(arreglo)
-                    'REEMPLAZA LA CLAVE
-                    query.claveusuario = resultado
+                    If claveusuario <> "" Then
+                        'CODIFICA LA NUEVA CLAVE
+                        Dim arreglo() As Byte = System.Text.Encoding.ASCII.GetBytes(claveusuario)
+                        Dim sha1 = System.Security.Cryptography.SHA1.Create()
+                        Dim resultado() As Byte = sha1.ComputeHash(arreglo)
+                        'REEMPLAZA LA CLAVE
+                        query.claveusuario = resultado
+                    End If
                     clase.SaveChanges()
 
                     Return True
