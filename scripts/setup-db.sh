@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Installs MariaDB (Debian's package) if missing, gives it the server settings the program needs,
 # starts it (no systemd needed), creates the program's login and (re)creates the database from
-# 001_datos/src/syverex.sql (then 001_datos/src/procedimientos.sql if it exists).
+# 001_datos/src/syverex.sql.
 # Usage: scripts/setup-db.sh [database]     (default: syverex). Runs again: the database is dropped
 # and loaded anew from the seed each time. Needs root.
 set -euo pipefail
@@ -67,7 +67,4 @@ DROP DATABASE IF EXISTS \`$BD\`;
 CREATE DATABASE \`$BD\` CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 SQL
 mariadb -uroot --default-character-set=utf8mb4 "$BD" < 001_datos/src/syverex.sql
-if [ -f 001_datos/src/procedimientos.sql ]; then
-    mariadb -uroot --default-character-set=utf8mb4 "$BD" < 001_datos/src/procedimientos.sql
-fi
 echo "Base de datos $BD lista (usuario $USUARIO en 127.0.0.1:3306)"
