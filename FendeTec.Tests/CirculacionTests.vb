@@ -336,18 +336,6 @@ Public Class CirculacionTests
         End Using
     End Sub
 
-    Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
-        Try
-            Return objeto.GetType().GetMethod(metodo, Privado).Invoke(objeto, args)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
-    Private Shared Function control(f As Form, nombre As String) As Control
-        Return f.Controls.Find(nombre, True).Single()
-    End Function
-
     ' Runs the job on an STA thread with a timer that answers each modal dialog as it opens:
     ' message boxes are recorded and accepted, known forms get their action, others are cancelled.
     Private Sub conDialogos(trabajo As Action)

@@ -16,13 +16,13 @@ Public Class ConexionTests
         Dim bueno, malo As Boolean
         enHilo(Sub()
                    Using forma As New FendeTec.FormaConfigurarConexion()
-                       invocar(forma, "GetServerList")
+                       llamar(forma, "GetServerList")
                        servidores.AddRange(CType(miembro(forma, "cmbServers"), ComboBox).Items.Cast(Of String)())
                        CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
                        CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
-                       bueno = CBool(invocar(forma, "ChequearConexion"))
+                       bueno = CBool(llamar(forma, "ChequearConexion"))
                        CType(miembro(forma, "cmbServers"), ComboBox).Text = "servidor-que-no-existe"
-                       malo = CBool(invocar(forma, "ChequearConexion"))
+                       malo = CBool(llamar(forma, "ChequearConexion"))
                    End Using
                End Sub, mensajes, DialogResult.Yes)
         Assert.Contains("localhost", servidores)
@@ -46,10 +46,10 @@ Public Class ConexionTests
                        forma.connection(servidor)
                        bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
                        CType(miembro(forma, "cmbBD"), ComboBox).Text = base
-                       invocar(forma, "Button6_Click", Nothing, EventArgs.Empty)
+                       llamar(forma, "Button6_Click", Nothing, EventArgs.Empty)
                        aceptar = CType(miembro(forma, "btnOK"), Button).Enabled
                        tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
-                       filas = CStr(invocar(forma, "nrodeRegistrosTabla", servidor, base, "libros"))
+                       filas = CStr(llamar(forma, "nrodeRegistrosTabla", servidor, base, "libros"))
                    End Using
                End Sub, mensajes, DialogResult.Yes)
         Dim libros As Integer
@@ -78,14 +78,14 @@ Public Class ConexionTests
                    Using forma As New FendeTec.FormaRespaldarBD()
                        forma.Show()
                        CType(miembro(forma, "CheckBox1"), CheckBox).Checked = True
-                       invocar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
+                       llamar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
                    End Using
                End Sub, mensajes, DialogResult.Yes)
         Dim respaldo As String = Directory.GetFiles(carpeta, "*_backup_*.bak").Single()
         Try
             enHilo(Sub()
                        Using forma As New FendeTec.FormaMenuPrincipal()
-                           invocar(forma, "BorraToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                           llamar(forma, "BorraToolStripMenuItem_Click", Nothing, EventArgs.Empty)
                        End Using
                    End Sub, mensajes, DialogResult.Yes)
             Using db As New syverexEntities

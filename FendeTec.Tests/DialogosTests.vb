@@ -199,14 +199,6 @@ Public Class DialogosTests
         End Using
     End Sub
 
-    Private Shared Function control(f As System.Windows.Forms.Form, nombre As String) As Control
-        Return f.Controls.Find(nombre, True)(0)
-    End Function
-
-    Private Shared Sub llamar(f As System.Windows.Forms.Form, metodo As String, ParamArray argumentos() As Object)
-        f.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, argumentos)
-    End Sub
-
     Private Sub enPantalla(accion As Action)
         Dim fallo As Exception = Nothing
         Dim hilo As New Thread(Sub()

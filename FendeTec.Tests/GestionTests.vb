@@ -641,18 +641,6 @@ Public Class GestionTests
                     End Sub)
     End Sub
 
-    Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
-        Try
-            Return objeto.GetType().GetMethod(metodo, privado).Invoke(objeto, args)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
-    Private Shared Function control(f As Control, nombre As String) As Control
-        Return f.Controls.Find(nombre, True).First()
-    End Function
-
     ' Runs the job on an STA thread with a timer that answers each modal dialog as it opens.
     Private Sub conDialogos(trabajo As Action)
         Dim fallo As Exception = Nothing

@@ -183,18 +183,6 @@ Public Class MaestrosTests
         End Using
     End Function
 
-    Private Shared Function llamar(objeto As Object, metodo As String, ParamArray args As Object()) As Object
-        Try
-            Return objeto.GetType().GetMethod(metodo, privado).Invoke(objeto, args)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
-    Private Shared Function control(f As Control, nombre As String) As Control
-        Return f.Controls.Find(nombre, True).First()
-    End Function
-
     ' Runs the menu item of the main window on an STA thread; the master it opens gets the action,
     ' then closes and is disposed. Message boxes are recorded and answered Yes or OK.
     Private Sub abrir(menu As String, accion As Action(Of Form))

@@ -414,14 +414,6 @@ Public Class ReportesTests
         Return forma.GetType().GetProperty(nombre, privado).GetValue(forma)
     End Function
 
-    Private Shared Sub llamar(objeto As Object, metodo As String, ParamArray argumentos As Object())
-        Try
-            objeto.GetType().GetMethod(metodo, privado).Invoke(objeto, argumentos)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Sub
-
     ' Runs the body on an STA thread of its own. Each FormaReporte that opens gives its document to
     ' documentos and is closed; message boxes are answered and their texts kept in mensajes.
     Private Sub enHilo(cuerpo As Action)

@@ -11,8 +11,18 @@ Module Ventanas
         Return objeto.GetType().GetProperty(nombre, privado).GetValue(objeto)
     End Function
 
-    Function invocar(objeto As Object, nombre As String, ParamArray argumentos As Object()) As Object
-        Return objeto.GetType().GetMethods(privado).First(Function(m) m.Name = nombre And m.GetParameters().Length = argumentos.Length).Invoke(objeto, argumentos)
+    ' Runs a (private) method of the object; an exception it throws comes out as it is.
+    Function llamar(objeto As Object, metodo As String, ParamArray argumentos As Object()) As Object
+        Try
+            Return objeto.GetType().GetMethods(privado).First(Function(m) m.Name = metodo And m.GetParameters().Length = argumentos.Length).Invoke(objeto, argumentos)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ' The control of that name anywhere on the form or control.
+    Function control(f As Control, nombre As String) As Control
+        Return f.Controls.Find(nombre, True).First()
     End Function
 
     ' Runs the body on an STA thread; each message box it opens is answered with respuesta and its
