@@ -374,6 +374,44 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J112, J115: Limpiar on the member being edited starts a new one: Aceptar adds it with the photo
+    ' chosen, named by its new number, and the member shown before stays as it was.
+    <Fact>
+    Public Sub J112_LimpiarYAceptarAgregaUnSocioNuevo()
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Nuso = 970001
+                            forma.Show()
+                            CType(control(forma, "btnLimpiar"), Button).PerformClick()
+                            control(forma, "txtNOMB").Text = "ZZGT NUEVA"
+                            control(forma, "txtAPEL").Text = "ZZGT LIMPIO"
+                            elegirArchivo(forma, "Button1_Click")
+                            forma.btnAceptar_Click(forma, EventArgs.Empty)
+                        End Using
+                    End Sub)
+        Using db As New syverexEntities
+            Assert.Equal("ZZGT APELLIDO", db.SOCIOS.Find(970001.0).APEL)
+            Dim s = db.SOCIOS.Single(Function(x) x.APEL = "ZZGT LIMPIO")
+            Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, CInt(s.NUSO).ToString().PadLeft(8, "0"c) & ".gif")), "sin foto")
+        End Using
+    End Sub
+
+    ' J116: Cancelar drops the edit: the member is shown as stored and the form is back to browsing.
+    <Fact>
+    Public Sub J116_CancelarMuestraElSocioGuardado()
+        Dim estado As String = Nothing
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Nuso = 970001
+                            forma.Show()
+                            control(forma, "txtNOMB").Text = "ZZGT CAMBIO"
+                            CType(control(forma, "btnCancelar"), Button).PerformClick()
+                            estado = control(forma, "txtNOMB").Text & " " & control(forma, "txtNOMB").Enabled & " " & control(forma, "btnModificar").Enabled
+                        End Using
+                    End Sub)
+        Assert.Equal("ZZGT NOMBRE False True", estado)
+    End Sub
+
     ' J167–J170: Nuevo Usuario creates a user with the menus checked in the tree (checking a menu
     ' checks its items); logging in as that user shows only those menus.
     <Fact>

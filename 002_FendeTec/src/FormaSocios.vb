@@ -649,6 +649,17 @@ Public Class FormaSocios
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Drops the edit: the member is shown again as stored and the form goes back to browsing.
+    ''' </summary>
+    Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
+        CargarDatos(Nuso)
+        btnAceptar.Enabled = False
+        btnCancelar.Enabled = False
+        habilitarTextos(False)
+        _modificando = False
+    End Sub
+
     Private Sub btnLimpiar_Click(sender As Object, e As EventArgs) Handles btnLimpiar.Click
         limpiar()
 
@@ -704,6 +715,9 @@ Public Class FormaSocios
         ' Clear empties the list bsSocios is bound to, so navigation has nothing left to move
         ' over.
         bsSocios.Clear()
+        ' The next save inserts a new member, and a photo waits for its number.
+        anterior = Nothing
+        Nuso = 0
         btnAceptar.Enabled = True
     End Sub
 
