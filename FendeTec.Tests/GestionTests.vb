@@ -455,10 +455,12 @@ Public Class GestionTests
         Assert.Equal(1, visibles.Where(Function(v) Not v.StartsWith("Ayuda")).Count())
     End Sub
 
-    ' J169: Eliminar in the user form deletes the user.
+    ' J169: Eliminar in the user form deletes the user and its permissions.
     <Fact>
     Public Sub J169_EliminarUsuario()
         Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar("zzgt", "", "clave"))
+        Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar_permiso("zzgt", "Ayuda"))
+        Dim id As Integer = (New Servicios.dataAccessHandler.DALUSUARIO).idusuario("zzgt")
         conDialogos(Sub()
                         Using forma As New FendeTec.FormaNuevoUsuario()
                             forma.Show()
@@ -468,6 +470,34 @@ Public Class GestionTests
                     End Sub)
         Assert.Equal(New String() {"Esta seguro de eliminar usuario", "Usuario eliminado con exito"}, mensajes.ToArray())
         Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
+        Using db As New syverexEntities
+            Assert.False(db.permisosusuario.Any(Function(p) p.Idusuario = id))
+        End Using
+    End Sub
+
+    ' J171: the icon beside the user name opens the user search; the user found by part of its
+    ' name and picked there is loaded.
+    <Fact>
+    Public Sub J171_LaLupaBuscaYCargaElUsuario()
+        Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar("zzgt", "zzgt@localhost", "clave"))
+        Dim cargado As String = Nothing
+        acciones("FormaBuscarUsuarios") = Sub(f)
+                                              control(f, "txtUsuario").Text = "zzg"
+                                              llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                                              llamar(f, "seleccionarUsuario")
+                                              f.Close()
+                                          End Sub
+        acciones("FormaNuevoUsuario") = Sub(f)
+                                            cargado = control(f, "txtUsuario").Text & " " & control(f, "txtEmail").Text
+                                            f.Close()
+                                        End Sub
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaNuevoUsuario()
+                            forma.Show()
+                            CType(control(forma, "Button1"), Button).PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Equal("zzgt zzgt@localhost", cargado)
     End Sub
 
     ' J125, J126: Marcar y Desmarcar marks the documents whose title lies in the range and shows

@@ -59,6 +59,8 @@ Public Class FormaNuevoUsuario
             Dim resultado As DialogResult = MessageBox.Show("Esta seguro de eliminar usuario", "Mensaje", MessageBoxButtons.OKCancel)
             If resultado = DialogResult.OK Then
                 Dim daousuario As Servicios.dataAccessHandler.DALUSUARIO = New Servicios.dataAccessHandler.DALUSUARIO
+                ' The permissions go first: the next user created takes this id again.
+                eliminarPermisos(txtUsuario.Text)
                 Dim respuesta As Boolean = daousuario.eliminar(txtUsuario.Text)
                 If respuesta Then
                     MessageBox.Show("Usuario eliminado con exito", "Mensaje", MessageBoxButtons.OK)
@@ -78,6 +80,14 @@ Public Class FormaNuevoUsuario
         Catch ex As Exception
             MessageBox.Show("Error:" + ex.Message)
         End Try
+    End Sub
+    ''' <summary>
+    ''' The icon beside the user name opens the user search; the user picked there opens for editing.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim forma As New FormaBuscarUsuarios
+        forma.tipodePantalla = 2
+        forma.ShowDialog()
     End Sub
     Private Sub limpiarTextos()
         ' Only direct children of the form are visited, so a TextBox inside another container
