@@ -374,6 +374,44 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J112, J115: Limpiar on the member being edited starts a new one: Aceptar adds it with the photo
+    ' chosen, named by its new number, and the member shown before stays as it was.
+    <Fact>
+    Public Sub J112_LimpiarYAceptarAgregaUnSocioNuevo()
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Nuso = 970001
+                            forma.Show()
+                            CType(control(forma, "btnLimpiar"), Button).PerformClick()
+                            control(forma, "txtNOMB").Text = "ZZGT NUEVA"
+                            control(forma, "txtAPEL").Text = "ZZGT LIMPIO"
+                            elegirArchivo(forma, "Button1_Click")
+                            forma.btnAceptar_Click(forma, EventArgs.Empty)
+                        End Using
+                    End Sub)
+        Using db As New syverexEntities
+            Assert.Equal("ZZGT APELLIDO", db.SOCIOS.Find(970001.0).APEL)
+            Dim s = db.SOCIOS.Single(Function(x) x.APEL = "ZZGT LIMPIO")
+            Assert.True(IO.File.Exists(IO.Path.Combine(carpeta, CInt(s.NUSO).ToString().PadLeft(8, "0"c) & ".gif")), "sin foto")
+        End Using
+    End Sub
+
+    ' J116: Cancelar drops the edit: the member is shown as stored and the form is back to browsing.
+    <Fact>
+    Public Sub J116_CancelarMuestraElSocioGuardado()
+        Dim estado As String = Nothing
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaSocios()
+                            forma.Nuso = 970001
+                            forma.Show()
+                            control(forma, "txtNOMB").Text = "ZZGT CAMBIO"
+                            CType(control(forma, "btnCancelar"), Button).PerformClick()
+                            estado = control(forma, "txtNOMB").Text & " " & control(forma, "txtNOMB").Enabled & " " & control(forma, "btnModificar").Enabled
+                        End Using
+                    End Sub)
+        Assert.Equal("ZZGT NOMBRE False True", estado)
+    End Sub
+
     ' J167–J170: Nuevo Usuario creates a user with the menus checked in the tree (checking a menu
     ' checks its items); logging in as that user shows only those menus.
     <Fact>
@@ -417,10 +455,12 @@ Public Class GestionTests
         Assert.Equal(1, visibles.Where(Function(v) Not v.StartsWith("Ayuda")).Count())
     End Sub
 
-    ' J169: Eliminar in the user form deletes the user.
+    ' J169: Eliminar in the user form deletes the user and its permissions.
     <Fact>
     Public Sub J169_EliminarUsuario()
         Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar("zzgt", "", "clave"))
+        Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar_permiso("zzgt", "Ayuda"))
+        Dim id As Integer = (New Servicios.dataAccessHandler.DALUSUARIO).idusuario("zzgt")
         conDialogos(Sub()
                         Using forma As New FendeTec.FormaNuevoUsuario()
                             forma.Show()
@@ -430,6 +470,34 @@ Public Class GestionTests
                     End Sub)
         Assert.Equal(New String() {"Esta seguro de eliminar usuario", "Usuario eliminado con exito"}, mensajes.ToArray())
         Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
+        Using db As New syverexEntities
+            Assert.False(db.permisosusuario.Any(Function(p) p.Idusuario = id))
+        End Using
+    End Sub
+
+    ' J171: the icon beside the user name opens the user search; the user found by part of its
+    ' name and picked there is loaded.
+    <Fact>
+    Public Sub J171_LaLupaBuscaYCargaElUsuario()
+        Assert.True((New Servicios.dataAccessHandler.DALUSUARIO).insertar("zzgt", "zzgt@localhost", "clave"))
+        Dim cargado As String = Nothing
+        acciones("FormaBuscarUsuarios") = Sub(f)
+                                              control(f, "txtUsuario").Text = "zzg"
+                                              llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                                              llamar(f, "seleccionarUsuario")
+                                              f.Close()
+                                          End Sub
+        acciones("FormaNuevoUsuario") = Sub(f)
+                                            cargado = control(f, "txtUsuario").Text & " " & control(f, "txtEmail").Text
+                                            f.Close()
+                                        End Sub
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaNuevoUsuario()
+                            forma.Show()
+                            CType(control(forma, "Button1"), Button).PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Equal("zzgt zzgt@localhost", cargado)
     End Sub
 
     ' J125, J126: Marcar y Desmarcar marks the documents whose title lies in the range and shows
