@@ -10,6 +10,8 @@ Public Class CirculacionTests
     Implements IDisposable
 
     Private Const Privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    ' What ctrlSeleccionCurso builds for 2º ESO, group B, day shift (elegirCurso).
+    Private Const Curso As String = "2º ESO B D"
     ' The database keeps whole seconds.
     Private ReadOnly inicio As Date = Now.AddSeconds(-1)
     Private ReadOnly mensajes As New List(Of String)
@@ -60,9 +62,9 @@ Public Class CirculacionTests
         cambiarBaja(bajaSocio)
     End Sub
 
-    ' J19: from the record card, Prestar picks a member and lends; Comprobar then names the member;
-    ' a second member's Reservar on the lent document records a reservation that Listados ›
-    ' Reservas reads.
+    ' J19: from the record card, Prestar picks a member and lends, for the course
+    ' picked in the dialog; Comprobar then names the member; a second member's Reservar on the lent
+    ' document records a reservation, with its course, that Listados › Reservas reads.
     <Fact>
     Public Sub FichaPrestaYLuegoReservaParaOtroSocio()
         Dim nomb As String = Nothing
@@ -71,8 +73,14 @@ Public Class CirculacionTests
                                             llamar(f, "cargarDatos", buscado.ToString())
                                             llamar(f, "seleccionarSocio")
                                         End Sub
-        acciones("FormaPrestamoSocio") = Sub(f) llamar(f, "btnPrestar_Click", f, EventArgs.Empty)
-        acciones("FormaReservarLibro") = Sub(f) llamar(f, "btnReservar_Click", f, EventArgs.Empty)
+        acciones("FormaPrestamoSocio") = Sub(f)
+                                             elegirCurso(f)
+                                             llamar(f, "btnPrestar_Click", f, EventArgs.Empty)
+                                         End Sub
+        acciones("FormaReservarLibro") = Sub(f)
+                                             elegirCurso(f)
+                                             llamar(f, "btnReservar_Click", f, EventArgs.Empty)
+                                         End Sub
         acciones("FormaComprobar") = Sub(f)
                                          nomb = control(f, "txtNomb").Text
                                          llamar(f, "btnSalir_Click", f, EventArgs.Empty)
@@ -91,9 +99,13 @@ Public Class CirculacionTests
         Assert.Equal(socio.NUSO, prestamo.NUSO)
         Assert.Equal(Today, prestamo.FEPE.Value.Date)
         Assert.Equal(Today.AddDays(15), prestamo.FEDE.Value)
+        Assert.Equal(Curso, prestamo.CURS)
         Assert.Equal(socio.NOMB & ", " & socio.APEL, nomb)
         Assert.Contains(New Servicios.dataAccessHandler.DALVReservas().listar(),
                         Function(r) r.NULI = libro AndAlso r.NUSO = socio2.NUSO)
+        Using db As New syverexEntities
+            Assert.Equal(Curso, db.RESERVAS.Single(Function(r) r.NULI = libro).CURS)
+        End Using
     End Sub
 
     ' J21: FormaBuscarSocios in mode 6 opens the loan screen for the chosen member.
@@ -181,14 +193,15 @@ Public Class CirculacionTests
         Assert.Equal(New String() {"Préstamo renovado hasta el " & Today.AddDays(7).ToShortDateString()}, mensajes.ToArray())
     End Sub
 
-    ' J31: Gestión › Proceso Rápido lends a free document to the chosen member and returns it when
-    ' it is typed again.
+    ' J31: Gestión › Proceso Rápido lends a free document to the chosen member, for the course
+    ' picked, and returns it when it is typed again.
     <Fact>
     Public Sub ProcesoRapidoPrestaYDevuelve()
         Dim lineas As String() = Nothing
         acciones("FormaRapido") = Sub(f)
                                       control(f, "txtNuso").Text = socio.NUSO.ToString()
                                       llamar(f, "txtNuso_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                                      elegirCurso(f)
                                       For i = 1 To 2
                                           control(f, "txtNuli").Text = libro.ToString()
                                           llamar(f, "txtNuli_KeyDown", f, New KeyEventArgs(Keys.Enter))
@@ -204,7 +217,7 @@ Public Class CirculacionTests
         Assert.StartsWith("Devuelto " & libro & " ", lineas(1))
         Assert.Null(prestamoDe(libro))
         Using db As New syverexEntities
-            Assert.True(db.ARCHPRES.Any(Function(a) a.NULI = libro AndAlso a.NUSO = socio.NUSO AndAlso a.FEDE >= inicio))
+            Assert.Equal(Curso, db.ARCHPRES.Single(Function(a) a.NULI = libro AndAlso a.NUSO = socio.NUSO AndAlso a.FEDE >= inicio).CURS)
         End Using
     End Sub
 
@@ -293,6 +306,13 @@ Public Class CirculacionTests
     End Sub
 
     ' --- helpers ---
+
+    ' Picks 2º ESO and group B in the form's ctrlSeleccionCurso, as a user does.
+    Private Sub elegirCurso(f As Form)
+        Dim selector As Control = control(f, "CtrlSeleccionCurso1")
+        CType(control(selector, "ListView1"), ListView).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "2º ESO").Selected = True
+        CType(control(selector, "RadioButton2"), RadioButton).PerformClick()
+    End Sub
 
     ' Picks the first member in FormaAsignacionReserva's grid and lends to them.
     Private Sub asignarReserva(f As Form)

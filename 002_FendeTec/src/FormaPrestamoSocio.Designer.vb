@@ -23,6 +23,7 @@ Partial Class FormaPrestamoSocio
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.CtrlSeleccionCurso1 = New FendeTec.ctrlSeleccionCurso()
         Me.btnSalir = New System.Windows.Forms.Button()
         Me.btnPrestar = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -47,7 +48,7 @@ Partial Class FormaPrestamoSocio
         Me.Panel1.Controls.Add(Me.btnSalir)
         Me.Panel1.Controls.Add(Me.btnPrestar)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel1.Location = New System.Drawing.Point(0, 140)
+        Me.Panel1.Location = New System.Drawing.Point(0, 284)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(464, 34)
         Me.Panel1.TabIndex = 1
@@ -69,6 +70,13 @@ Partial Class FormaPrestamoSocio
         Me.btnPrestar.TabIndex = 0
         Me.btnPrestar.Text = "Prestar"
         Me.btnPrestar.UseVisualStyleBackColor = True
+        '
+        'CtrlSeleccionCurso1
+        '
+        Me.CtrlSeleccionCurso1.Location = New System.Drawing.Point(0, 137)
+        Me.CtrlSeleccionCurso1.Name = "CtrlSeleccionCurso1"
+        Me.CtrlSeleccionCurso1.Size = New System.Drawing.Size(350, 141)
+        Me.CtrlSeleccionCurso1.TabIndex = 2
         '
         'GroupBox1
         '
@@ -209,8 +217,9 @@ Partial Class FormaPrestamoSocio
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(464, 174)
+        Me.ClientSize = New System.Drawing.Size(464, 318)
         Me.ControlBox = False
+        Me.Controls.Add(Me.CtrlSeleccionCurso1)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "FormaPrestamoSocio"
@@ -223,6 +232,7 @@ Partial Class FormaPrestamoSocio
 
     End Sub
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents CtrlSeleccionCurso1 As FendeTec.ctrlSeleccionCurso
     Friend WithEvents btnSalir As System.Windows.Forms.Button
     Friend WithEvents btnPrestar As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -1,8 +1,9 @@
 Imports Servicios.dataAccessHandler
 
 ''' <summary>
-''' Lends document NULI to member NUSO. Set both before showing the form. The loan runs from now
-''' to the due date given by the loan days of the library's parameters.
+''' Lends document NULI to member NUSO for the course picked in CtrlSeleccionCurso1. Set both
+''' before showing the form. The loan runs from now to the due date given by the loan days of
+''' the library's parameters.
 ''' </summary>
 Public Class FormaPrestamoSocio
     Public Property NULI As Double
@@ -19,6 +20,9 @@ Public Class FormaPrestamoSocio
         txtNuli.Text = NULI
         txtNomb.Text = socio.NOMB & ", " & socio.APEL
         txtNuso.Text = NUSO
+        Dim dalCursos As New DALCURSOS
+        CtrlSeleccionCurso1.DatosCurso = dalCursos.listaCURSOS
+        CtrlSeleccionCurso1.cargarDatos()
 
         fepe = Now
         fede = DateAdd(DateInterval.Day, rutinasComunes.nroDiasPrestamo, Today)
@@ -36,7 +40,7 @@ Public Class FormaPrestamoSocio
                 Exit Sub
             End If
             Dim dal As New DALALUMNOS
-            If dal.insertar(NULI, NUSO, String.Empty, fepe, fede) Then
+            If dal.insertar(NULI, NUSO, CtrlSeleccionCurso1.curso, fepe, fede) Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
             End If

@@ -23,6 +23,7 @@ Partial Class FormaRapido
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.CtrlSeleccionCurso1 = New FendeTec.ctrlSeleccionCurso()
         Me.btnSalir = New System.Windows.Forms.Button()
         Me.txtNuso = New System.Windows.Forms.TextBox()
         Me.txtNuli = New System.Windows.Forms.TextBox()
@@ -37,7 +38,7 @@ Partial Class FormaRapido
         '
         Me.Panel1.Controls.Add(Me.btnSalir)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel1.Location = New System.Drawing.Point(0, 236)
+        Me.Panel1.Location = New System.Drawing.Point(0, 377)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(384, 34)
         Me.Panel1.TabIndex = 9
@@ -50,6 +51,13 @@ Partial Class FormaRapido
         Me.btnSalir.TabIndex = 2
         Me.btnSalir.Text = "Salir"
         Me.btnSalir.UseVisualStyleBackColor = True
+        '
+        'CtrlSeleccionCurso1
+        '
+        Me.CtrlSeleccionCurso1.Location = New System.Drawing.Point(3, 66)
+        Me.CtrlSeleccionCurso1.Name = "CtrlSeleccionCurso1"
+        Me.CtrlSeleccionCurso1.Size = New System.Drawing.Size(350, 141)
+        Me.CtrlSeleccionCurso1.TabIndex = 2
         '
         'txtNuso
         '
@@ -77,7 +85,7 @@ Partial Class FormaRapido
         'lstOperaciones
         '
         Me.lstOperaciones.FormattingEnabled = True
-        Me.lstOperaciones.Location = New System.Drawing.Point(9, 70)
+        Me.lstOperaciones.Location = New System.Drawing.Point(9, 211)
         Me.lstOperaciones.Name = "lstOperaciones"
         Me.lstOperaciones.Size = New System.Drawing.Size(366, 160)
         Me.lstOperaciones.TabIndex = 6
@@ -105,10 +113,11 @@ Partial Class FormaRapido
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(384, 270)
+        Me.ClientSize = New System.Drawing.Size(384, 411)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.CtrlSeleccionCurso1)
         Me.Controls.Add(Me.lstOperaciones)
         Me.Controls.Add(Me.lblSocio)
         Me.Controls.Add(Me.txtNuli)
@@ -123,6 +132,7 @@ Partial Class FormaRapido
 
     End Sub
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents CtrlSeleccionCurso1 As FendeTec.ctrlSeleccionCurso
     Friend WithEvents btnSalir As System.Windows.Forms.Button
     Friend WithEvents txtNuso As System.Windows.Forms.TextBox
     Friend WithEvents txtNuli As System.Windows.Forms.TextBox

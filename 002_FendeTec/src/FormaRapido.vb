@@ -2,10 +2,17 @@ Imports Servicios.dataAccessHandler
 
 ''' <summary>
 ''' Quick loans and returns. Each document number typed in txtNuli is returned when it is on loan,
-''' and otherwise lent to the member chosen in txtNuso. lstOperaciones lists what was done.
+''' and otherwise lent to the member chosen in txtNuso, for the course picked in
+''' CtrlSeleccionCurso1. lstOperaciones lists what was done.
 ''' </summary>
 Public Class FormaRapido
     Private NUSO As Double
+
+    Private Sub FormaRapido_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim dalCursos As New DALCURSOS
+        CtrlSeleccionCurso1.DatosCurso = dalCursos.listaCURSOS
+        CtrlSeleccionCurso1.cargarDatos()
+    End Sub
 
     Private Sub txtNuso_KeyDown(sender As Object, e As KeyEventArgs) Handles txtNuso.KeyDown
         If e.KeyCode = Keys.Enter Then
@@ -69,7 +76,7 @@ Public Class FormaRapido
                 End If
             End If
             Dim fede As Date = DateAdd(DateInterval.Day, rutinasComunes.nroDiasPrestamo, Today)
-            dal.insertar(NULI, NUSO, String.Empty, Now, fede)
+            dal.insertar(NULI, NUSO, CtrlSeleccionCurso1.curso, Now, fede)
             lstOperaciones.Items.Add("Prestado " & NULI & " " & libro.TITU & ". Devolver el " & fede.ToShortDateString)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)

@@ -23,6 +23,7 @@ Partial Class FormaReservarLibro
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.CtrlSeleccionCurso1 = New FendeTec.ctrlSeleccionCurso()
         Me.btnSalir = New System.Windows.Forms.Button()
         Me.btnReservar = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
@@ -45,7 +46,7 @@ Partial Class FormaReservarLibro
         Me.Panel1.Controls.Add(Me.btnSalir)
         Me.Panel1.Controls.Add(Me.btnReservar)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel1.Location = New System.Drawing.Point(0, 140)
+        Me.Panel1.Location = New System.Drawing.Point(0, 284)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(464, 34)
         Me.Panel1.TabIndex = 1
@@ -67,6 +68,13 @@ Partial Class FormaReservarLibro
         Me.btnReservar.TabIndex = 0
         Me.btnReservar.Text = "Reservar"
         Me.btnReservar.UseVisualStyleBackColor = True
+        '
+        'CtrlSeleccionCurso1
+        '
+        Me.CtrlSeleccionCurso1.Location = New System.Drawing.Point(0, 137)
+        Me.CtrlSeleccionCurso1.Name = "CtrlSeleccionCurso1"
+        Me.CtrlSeleccionCurso1.Size = New System.Drawing.Size(350, 141)
+        Me.CtrlSeleccionCurso1.TabIndex = 2
         '
         'GroupBox1
         '
@@ -186,8 +194,9 @@ Partial Class FormaReservarLibro
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(464, 174)
+        Me.ClientSize = New System.Drawing.Size(464, 318)
         Me.ControlBox = False
+        Me.Controls.Add(Me.CtrlSeleccionCurso1)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "FormaReservarLibro"
@@ -200,6 +209,7 @@ Partial Class FormaReservarLibro
 
     End Sub
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents CtrlSeleccionCurso1 As FendeTec.ctrlSeleccionCurso
     Friend WithEvents btnSalir As System.Windows.Forms.Button
     Friend WithEvents btnReservar As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

@@ -1,7 +1,8 @@
 Imports Servicios.dataAccessHandler
 
 ''' <summary>
-''' Reserves document NULI, which is on loan, for member NUSO. Set both before showing the form.
+''' Reserves document NULI, which is on loan, for member NUSO and the course picked in
+''' CtrlSeleccionCurso1. Set both before showing the form.
 ''' </summary>
 Public Class FormaReservarLibro
     Public Property NULI As Double
@@ -17,6 +18,9 @@ Public Class FormaReservarLibro
         txtNuli.Text = NULI
         txtNomb.Text = socio.NOMB & ", " & socio.APEL
         txtNuso.Text = NUSO
+        Dim dalCursos As New DALCURSOS
+        CtrlSeleccionCurso1.DatosCurso = dalCursos.listaCURSOS
+        CtrlSeleccionCurso1.cargarDatos()
 
         fede = Now
         txtFede.Text = fede.ToShortDateString
@@ -29,7 +33,7 @@ Public Class FormaReservarLibro
                 MessageBox.Show("El socio ya tiene reservado este documento", "Mensaje", MessageBoxButtons.OK)
                 Exit Sub
             End If
-            If dal.insertar(NULI, NUSO, String.Empty, fede) Then
+            If dal.insertar(NULI, NUSO, CtrlSeleccionCurso1.curso, fede) Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
             End If
