@@ -62,7 +62,7 @@ Public Class CirculacionTests
         cambiarBaja(bajaSocio)
     End Sub
 
-    ' J19: from the record card, Prestar picks a member and lends, for the course
+    ' J19: from the record card, Prestar picks a member and lends, dated today, for the course
     ' picked in the dialog; Comprobar then names the member; a second member's Reservar on the lent
     ' document records a reservation, with its course, that Listados › Reservas reads.
     <Fact>
@@ -97,7 +97,7 @@ Public Class CirculacionTests
 
         Dim prestamo = prestamoDe(libro)
         Assert.Equal(socio.NUSO, prestamo.NUSO)
-        Assert.Equal(Today, prestamo.FEPE.Value.Date)
+        Assert.Equal(Today, prestamo.FEPE.Value)
         Assert.Equal(Today.AddDays(15), prestamo.FEDE.Value)
         Assert.Equal(Curso, prestamo.CURS)
         Assert.Equal(socio.NOMB & ", " & socio.APEL, nomb)

@@ -2,7 +2,7 @@ Imports Servicios.dataAccessHandler
 
 ''' <summary>
 ''' Lends document NULI to member NUSO for the course picked in CtrlSeleccionCurso1. Set both
-''' before showing the form. The loan runs from now to the due date given by the loan days of
+''' before showing the form. The loan runs from today to the due date given by the loan days of
 ''' the library's parameters.
 ''' </summary>
 Public Class FormaPrestamoSocio
@@ -24,7 +24,7 @@ Public Class FormaPrestamoSocio
         CtrlSeleccionCurso1.DatosCurso = dalCursos.listaCURSOS
         CtrlSeleccionCurso1.cargarDatos()
 
-        fepe = Now
+        fepe = Today
         fede = DateAdd(DateInterval.Day, rutinasComunes.nroDiasPrestamo, Today)
         txtFepe.Text = fepe.ToShortDateString
         txtFede.Text = fede.ToShortDateString

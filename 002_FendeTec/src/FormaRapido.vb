@@ -76,7 +76,7 @@ Public Class FormaRapido
                 End If
             End If
             Dim fede As Date = DateAdd(DateInterval.Day, rutinasComunes.nroDiasPrestamo, Today)
-            dal.insertar(NULI, NUSO, CtrlSeleccionCurso1.curso, Now, fede)
+            dal.insertar(NULI, NUSO, CtrlSeleccionCurso1.curso, Today, fede)
             lstOperaciones.Items.Add("Prestado " & NULI & " " & libro.TITU & ". Devolver el " & fede.ToShortDateString)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
