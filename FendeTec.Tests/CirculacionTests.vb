@@ -221,6 +221,27 @@ Public Class CirculacionTests
         End Using
     End Sub
 
+    ' J31: returning a reserved document in Proceso Rápido offers it to the member who reserved it,
+    ' as Devolver Préstamos does.
+    <Fact>
+    Public Sub ProcesoRapidoOfreceLaReservaAlDevolver()
+        prestar(socio.NUSO, Today.AddDays(-5), Today.AddDays(10))
+        Using db As New syverexEntities
+            db.RESERVAS.Add(New RESERVAS With {.NULI = libro, .NUSO = socio2.NUSO, .FEDE = Now})
+            db.SaveChanges()
+        End Using
+        acciones("FormaRapido") = Sub(f)
+                                      control(f, "txtNuli").Text = libro.ToString()
+                                      llamar(f, "txtNuli_KeyDown", f, New KeyEventArgs(Keys.Enter))
+                                      llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+                                  End Sub
+        acciones("FormaAsignacionReserva") = AddressOf asignarReserva
+        acciones("FormaPrestamoSocio") = Sub(f) llamar(f, "btnPrestar_Click", f, EventArgs.Empty)
+        menu("ProcesoRápidoToolStripMenuItem_Click")
+
+        Assert.Equal(socio2.NUSO, prestamoDe(libro).NUSO)
+    End Sub
+
     ' The gate of J29/J30 (and J165, J166, J173): a wrong password refuses the job, the right one
     ' lets it open.
     <Fact>
