@@ -31,6 +31,27 @@ Public Class ConexionTests
         Assert.Equal(New String() {"Servidor no existe o está desconectado"}, mensajes.ToArray())
     End Sub
 
+    ' J08: the wizard reaches the server with a login typed in place of Windows authentication; a
+    ' wrong password gets the program's message.
+    <Fact>
+    Public Sub ElAsistenteConectaConElLoginEscrito()
+        Dim bueno, malo As Boolean
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaConfigurarConexion()
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = False
+                       CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
+                       CType(miembro(forma, "txtUsuario"), TextBox).Text = "syverex"
+                       CType(miembro(forma, "txtClave"), TextBox).Text = "syverex"
+                       bueno = CBool(llamar(forma, "ChequearConexion"))
+                       CType(miembro(forma, "txtClave"), TextBox).Text = "otra"
+                       malo = CBool(llamar(forma, "ChequearConexion"))
+                   End Using
+               End Sub, mensajes, DialogResult.Yes)
+        Assert.True(bueno)
+        Assert.False(malo)
+        Assert.Equal(New String() {"Servidor no existe o está desconectado"}, mensajes.ToArray())
+    End Sub
+
     ' J163-J164: Parámetros de Conexión lists the databases, the tables and a table's row count,
     ' and Probar connects.
     <Fact>
@@ -61,6 +82,59 @@ Public Class ConexionTests
         Assert.True(aceptar)
         Assert.Equal(New String() {"Prueba de conexión satisfactoria"}, mensajes.ToArray())
         Assert.Equal(libros & " Filas", filas)
+    End Sub
+
+    ' J175-J176: Parámetros de Conexión with a typed login lists the databases and tables and
+    ' Probar connects; a wrong password gets the server's refusal in the program's message box.
+    <Fact>
+    Public Sub ParametrosDeConexionConElLoginEscrito()
+        Dim bases, tablas As New List(Of String)
+        Dim aceptar As Boolean
+        Dim base As String = New MySql.Data.MySqlClient.MySqlConnectionStringBuilder(New dataAccessHandler.DALPARAMETROSBD().StringDeConexionBD).Database
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaParametrosConexion()
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = False
+                       CType(miembro(forma, "txtUsuario"), TextBox).Text = "syverex"
+                       CType(miembro(forma, "txtClave"), TextBox).Text = "syverex"
+                       CType(miembro(forma, "cmbServers"), ComboBox).Text = servidor
+                       forma.connection(servidor)
+                       bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
+                       CType(miembro(forma, "cmbBD"), ComboBox).Text = base
+                       llamar(forma, "Button6_Click", Nothing, EventArgs.Empty)
+                       aceptar = CType(miembro(forma, "btnOK"), Button).Enabled
+                       tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
+                       CType(miembro(forma, "txtClave"), TextBox).Text = "otra"
+                       forma.connection(servidor)
+                   End Using
+               End Sub, mensajes, DialogResult.Yes)
+        Assert.Contains(base, bases)
+        Assert.Contains("libros", tablas)
+        Assert.True(aceptar)
+        Assert.Equal(2, mensajes.Count)
+        Assert.Equal("Prueba de conexión satisfactoria", mensajes(0))
+        Assert.Contains("Access denied", mensajes(1))
+    End Sub
+
+    ' J162: Respaldar Base de Datos with a typed login lists the databases and the tables.
+    <Fact>
+    Public Sub RespaldarListaConElLoginEscrito()
+        Dim bases, tablas As New List(Of String)
+        Dim base As String = New MySql.Data.MySqlClient.MySqlConnectionStringBuilder(New dataAccessHandler.DALPARAMETROSBD().StringDeConexionBD).Database
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaRespaldarBD()
+                       forma.Show()
+                       CType(miembro(forma, "CheckBox1"), CheckBox).Checked = False
+                       CType(miembro(forma, "txtUsuario"), TextBox).Text = "syverex"
+                       CType(miembro(forma, "txtClave"), TextBox).Text = "syverex"
+                       llamar(forma, "Button1_Click", Nothing, EventArgs.Empty)
+                       bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
+                       llamar(forma, "Button2_Click", Nothing, EventArgs.Empty)
+                       tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
+                   End Using
+               End Sub, mensajes, DialogResult.Yes)
+        Assert.Contains(base, bases)
+        Assert.Contains("libros", tablas)
+        Assert.Empty(mensajes)
     End Sub
 
     ' J162 and J185: Herramientas › Respaldar Base de Datos writes a dump; Ayuda › Borrar Datos

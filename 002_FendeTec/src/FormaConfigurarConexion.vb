@@ -185,7 +185,6 @@ Public Class FormaConfigurarConexion
         Dim csSection As ConnectionStringsSection
 
         If CheckBox1.CheckState = CheckState.Unchecked Then
-            strp.IntegratedSecurity = False
             strp.UserID = txtUsuario.Text
             strp.Password = txtClave.Text
         Else

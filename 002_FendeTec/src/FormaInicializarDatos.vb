@@ -60,7 +60,6 @@ Public Class FormaInicializarDatos
         ' Unchecked means a sign-in with the typed user and password. Checked uses the saved
         ' login.
         If CheckBox1.CheckState = CheckState.Unchecked Then
-            CStringSQL.IntegratedSecurity = False
             CStringSQL.UserID = txtUsuario.Text
             CStringSQL.Password = txtClave.Text
         Else

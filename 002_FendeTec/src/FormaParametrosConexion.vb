@@ -29,7 +29,6 @@ Public Class FormaParametrosConexion
         'indicamos que se utilice la autenticación de windows integrada
         If CheckBox1.CheckState = Windows.Forms.CheckState.Unchecked Then
             'si no, establecemos el nombre de usuario y contraseña
-            ConexionSQL.IntegratedSecurity = False
             ConexionSQL.UserID = txtUsuario.Text
             ConexionSQL.Password = txtClave.Text
         Else
@@ -150,7 +149,6 @@ Public Class FormaParametrosConexion
         'indicamos que se utilice la autenticación de windows integrada
         If CheckBox1.CheckState = Windows.Forms.CheckState.Unchecked Then
             'si no, establecemos el nombre de usuario y contraseña
-            ConexionSQL.IntegratedSecurity = False
             ConexionSQL.UserID = txtUsuario.Text
             ConexionSQL.Password = txtClave.Text
         Else

@@ -84,7 +84,6 @@ Public Class FormaRespaldarBD
 
 
         If CheckBox1.CheckState = CheckState.Unchecked Then
-            sBuilder.IntegratedSecurity = False
             sBuilder.UserID = txtUsuario.Text
             sBuilder.Password = txtClave.Text
         Else

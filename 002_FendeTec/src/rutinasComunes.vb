@@ -462,7 +462,6 @@ Module rutinasComunes
         Dim CS As New MySqlConnectionStringBuilder()
 
         If Not validacionIntegrada Then
-            CS.IntegratedSecurity = False
             CS.UserID = userid
             CS.Password = clave
         Else
