@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 
@@ -81,6 +82,39 @@ Public Class PantallasTests
                    End Using
                End Sub, mensajes)
         Assert.Equal(New String() {"Licencia no valida"}, mensajes.ToArray())
+    End Sub
+
+    ' FormaInicio › Licencia en Línea (J02): a browser opens on the licence page, and the program
+    ' goes on. The browser and the xdg-open that started it are closed again.
+    <Fact>
+    Public Sub LicenciaEnLineaAbreLaPaginaEnUnNavegador()
+        Const pagina As String = "https://forms.example/licencia/solicitud"
+        enHilo(Sub()
+                   Using forma As New FendeTec.FormaInicio()
+                       llamar(forma, "Button1_Click", Nothing, EventArgs.Empty)
+                   End Using
+               End Sub, mensajes)
+        Dim abiertos As New List(Of Integer)
+        Dim navegador As Boolean
+        For intento As Integer = 1 To 50
+            For Each d As String In Directory.GetDirectories("/proc")
+                Try
+                    Dim orden As String = File.ReadAllText(d & "/cmdline")
+                    If orden.Contains(pagina) Then abiertos.Add(CInt(Path.GetFileName(d)))
+                    navegador = navegador Or (orden.Contains(pagina) And Not orden.Contains("xdg-open"))
+                Catch ex As Exception
+                End Try
+            Next
+            If navegador Then Exit For
+            Thread.Sleep(200)
+        Next
+        For Each pid As Integer In abiertos.Distinct()
+            Try
+                Process.GetProcessById(pid).Kill()
+            Catch ex As Exception
+            End Try
+        Next
+        Assert.True(navegador)
     End Sub
 
     ' The evaluation copy (the licence component accepts no key) takes 5 members: FormaSocios

@@ -5,7 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export DEBIAN_FRONTEND=noninteractive
 
-paquetes="mono-complete xvfb mariadb-server"
+# xdg-utils and dillo: xdg-open shows the web pages the program opens in Dillo, a small X browser.
+paquetes="mono-complete xvfb mariadb-server xdg-utils dillo"
 faltan=""
 for p in $paquetes; do dpkg -s "$p" >/dev/null 2>&1 || faltan="$faltan $p"; done
 if [ -n "$faltan" ]; then

@@ -359,6 +359,8 @@ Module rutinasComunes
 
     Sub gbWinWeb(ByVal url As String)
         Dim sInfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo(url)
+        ' Mono on Unix no longer hands a URL to xdg-open: it is started with the URL.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then sInfo = New System.Diagnostics.ProcessStartInfo("xdg-open", url)
         System.Diagnostics.Process.Start(sInfo)
     End Sub
 
