@@ -115,7 +115,8 @@ Public Class ConexionTests
         Assert.Contains("Access denied", mensajes(1))
     End Sub
 
-    ' J162: Respaldar Base de Datos with a typed login lists the databases and the tables.
+    ' J162: Respaldar Base de Datos with a typed login lists the databases and the tables, Probar
+    ' succeeds and OK writes the backup.
     <Fact>
     Public Sub RespaldarListaConElLoginEscrito()
         Dim bases, tablas As New List(Of String)
@@ -124,17 +125,24 @@ Public Class ConexionTests
                    Using forma As New FendeTec.FormaRespaldarBD()
                        forma.Show()
                        CType(miembro(forma, "CheckBox1"), CheckBox).Checked = False
+                       llamar(forma, "CheckBox1_Click", Nothing, EventArgs.Empty)
                        CType(miembro(forma, "txtUsuario"), TextBox).Text = "syverex"
                        CType(miembro(forma, "txtClave"), TextBox).Text = "syverex"
                        llamar(forma, "Button1_Click", Nothing, EventArgs.Empty)
                        bases.AddRange(CType(miembro(forma, "cmbBD"), ComboBox).Items.Cast(Of String)())
                        llamar(forma, "Button2_Click", Nothing, EventArgs.Empty)
                        tablas.AddRange(CType(miembro(forma, "cmbTablas"), ComboBox).Items.Cast(Of String)())
+                       llamar(forma, "Button6_Click", Nothing, EventArgs.Empty)
+                       llamar(forma, "btnOK_Click", Nothing, EventArgs.Empty)
                    End Using
                End Sub, mensajes, DialogResult.Yes)
+        Dim carpeta As String = Path.Combine("c:", "misrespaldos")
+        Dim respaldos As Integer = Directory.GetFiles(carpeta, base & "_backup_*.bak").Length
+        Directory.Delete(carpeta, True)
         Assert.Contains(base, bases)
         Assert.Contains("libros", tablas)
-        Assert.Empty(mensajes)
+        Assert.Equal(New String() {"Prueba de conexión satisfactoria", "Respaldo realizado con éxito"}, mensajes.ToArray())
+        Assert.Equal(1, respaldos)
     End Sub
 
     ' J162 and J185: Herramientas › Respaldar Base de Datos writes a dump; Ayuda › Borrar Datos

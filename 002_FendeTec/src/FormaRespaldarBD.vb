@@ -127,8 +127,8 @@ Public Class FormaRespaldarBD
             Exit Sub
         End If
 
-        ' Probar only succeeds while lblConexion has text. That text is filled on load and cleared
-        ' when the authentication choice changes.
+        ' Probar only succeeds while lblConexion has text. That text is filled on load and by
+        ' listing the tables, and cleared when the authentication choice changes.
         If lblConexion.Text.Length > 0 Then
             btnOK.Enabled = True
             MessageBox.Show("Prueba de conexión satisfactoria", "Mensaje", MessageBoxButtons.OK)
@@ -182,7 +182,7 @@ Public Class FormaRespaldarBD
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         cmbTablas.Items.Clear()
-        connectionBD(cmbServers.Text, cmbBD.Text)
+        lblConexion.Text = connectionBD(cmbServers.Text, cmbBD.Text)
     End Sub
 
     Private Sub cmbBD_SelectedValueChanged(sender As System.Object, e As System.EventArgs) Handles cmbBD.SelectedValueChanged
