@@ -106,6 +106,22 @@ Public Class GestionTests
         Assert.Equal(New String() {"970001", "PRESTADO", "ZZGT ISLA", "ZZGT CONTENIDO", "Aventuras", "970002", ""}, vistos.ToArray())
     End Sub
 
+    ' J18: the card of a film, which Catalogar stores with no class (FORM NULL), shows it.
+    <Fact>
+    Public Sub J18_LaFichaDeUnaPeliculaSinClaseSeMuestra()
+        ejecutar("INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, TIPO, FORM, FICH, CONS, DESI) VALUES (970003, 'ZZGT DIRECTOR', 'ZZGT PELICULA', '7', 2, NULL, 0, 0, 0)")
+        Dim texto As String = Nothing
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaConsultarFichas()
+                            forma.Nuli = 970003
+                            forma.Show()
+                            texto = control(forma, "RichTextBox1").Text
+                        End Using
+                    End Sub)
+        Assert.Empty(mensajes)
+        Assert.StartsWith("ZZGT PELICULA", texto)
+    End Sub
+
     ' J24: Comprobar on the card of a lent document names the member who has it and the dates.
     <Fact>
     Public Sub J24_ComprobarDiceQuienTieneElDocumento()

@@ -434,7 +434,7 @@ Public Class FormaConsultarFichas
     ''' CLASICA, 3 DIAPO, 4 MULTI, 5 Perio, 6 POP and 7 OTROS. TIPO 2, 4 and 5 ignore form. Any
     ''' combination not listed leaves the picture unchanged.
     ''' </summary>
-    Private Sub colocarImagenTipo(ByVal imagenTipo As PictureBox, ByVal tipo As Integer, ByVal form As Integer)
+    Private Sub colocarImagenTipo(ByVal imagenTipo As PictureBox, ByVal tipo As Integer?, ByVal form As Integer?)
         If tipo = 0 And form = 1 Then
             imagenTipo.Image = ImageList2.Images(0) ' Lite
         End If
