@@ -106,6 +106,29 @@ Public Class GestionTests
         Assert.Equal(New String() {"970001", "PRESTADO", "ZZGT ISLA", "ZZGT CONTENIDO", "Aventuras", "970002", ""}, vistos.ToArray())
     End Sub
 
+    ' J17, J18: Siguiente on the card goes on from the row that was opened, not from the first.
+    <Fact>
+    Public Sub J17_J18_SiguientePasaDeLaFilaAbiertaALaQueLeSigue()
+        ejecutar("INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, TIPO, FORM, FICH, CONS, DESI) VALUES (970003, 'ZZGT AUTOR', 'ZZGT TERCERO', '82', 0, 1, 0, 0, 0)")
+        Dim vistos As New List(Of String)
+        acciones("FormaConsultarFicheros") = Sub(f)
+                                                 control(f, "txtBusqueda").Text = "ZZGT"
+                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                 Dim grid = CType(control(f, "dgvLibros"), DataGridView)
+                                                 grid.CurrentCell = grid.Rows(1).Cells(1)
+                                                 llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 1))
+                                                 f.Close()
+                                             End Sub
+        acciones("FormaConsultarFichas") = Sub(f)
+                                               vistos.Add(control(f, "lblNuli").Text)
+                                               llamar(f, "btnProximo_Click", f, EventArgs.Empty)
+                                               vistos.Add(control(f, "lblNuli").Text)
+                                               f.Close()
+                                           End Sub
+        menu("ConsultarFicherosToolStripMenuItem_Click")
+        Assert.Equal(New String() {"970002", "970003"}, vistos.ToArray())
+    End Sub
+
     ' J18: the card of a film, which Catalogar stores with no class (FORM NULL), shows it.
     <Fact>
     Public Sub J18_LaFichaDeUnaPeliculaSinClaseSeMuestra()

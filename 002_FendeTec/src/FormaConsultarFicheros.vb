@@ -55,6 +55,7 @@ Public Class FormaConsultarFicheros
 
                 Dim consulta As New FormaConsultarFichas
                 consulta.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
+                consulta.bsLibros.Position = filaActual.Index
                 consulta.Nuli = nuli
                 consulta.ShowDialog()
 
@@ -76,6 +77,7 @@ Public Class FormaConsultarFicheros
 
                 Dim consulta As New FormaConsultarFichas
                 consulta.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
+                consulta.bsLibros.Position = filaActual.Index
                 consulta.Nuli = nuli
                 consulta.ShowDialog()
 
