@@ -196,6 +196,34 @@ Public Class GestionTests
         Assert.Equal(970001, ficha)
     End Sub
 
+    ' J27: criteria on look-ups (Idioma = Español y Adecuado para = Juvenil) list the documents
+    ' that match them.
+    <Fact>
+    Public Sub J27_BuscarPorIdiomaYAdecuadoPara()
+        Dim criterio As String = Nothing
+        Dim encontrados As New List(Of Double)
+        acciones("FormaBuscarEnCatalogo") = Sub(f)
+                                                Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
+                                                elegir(f, panel.Controls(0), "IDIO", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(1), "=", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(2), 1, "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(3), "AND", "ComboBoxOperandos_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(4), "PUBL", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(5), "=", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(6), 3S, "ComboBox_SelectionChangeCommitted")
+                                                criterio = control(f, "lblCriterios").Text
+                                                CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                encontrados.AddRange(CType(control(f, "DataGridView1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
+                                                f.Close()
+                                            End Sub
+        menu("BuscarElCatalogoToolStripMenuItem_Click")
+        Assert.Equal("IDIO = 1 AND PUBL = 3", criterio)
+        Using db As New syverexEntities
+            Assert.Equal(db.LIBROS.Where(Function(l) l.IDIO = 1 And l.PUBL = 3).Select(Function(l) l.NULI).OrderBy(Function(n) n).ToArray(), encontrados.OrderBy(Function(n) n).ToArray())
+        End Using
+        Assert.NotEmpty(encontrados)
+    End Sub
+
     ' J50–J53, J56, J61, J62: Catalogar opens the last document as a pattern with no number;
     ' Limpiar empties it, the type chosen (Libros) sets the layout, and Aceptar saves the new
     ' document with its contents, the cover chosen with Cargar Imagen and its valuation; the
@@ -624,7 +652,7 @@ Public Class GestionTests
     ' --- helpers ---
 
     ' Picks the combo's row with the given value and runs its selection handler, as a click does.
-    Private Shared Sub elegir(f As Form, combo As Control, valor As String, manejador As String)
+    Private Shared Sub elegir(f As Form, combo As Control, valor As Object, manejador As String)
         Dim c = CType(combo, ComboBox)
         c.SelectedValue = valor
         llamar(f, manejador, c, EventArgs.Empty)

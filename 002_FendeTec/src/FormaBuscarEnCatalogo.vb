@@ -223,7 +223,7 @@ Public Class FormaBuscarEnCatalogo
                     lblCriterios.Text &= " " & combo.SelectedValue
                 End If
             End If
-            If combo.SelectedValue = "CONTMEMO" Or combo.SelectedValue = "NOTA" Then
+            If CStr(combo.SelectedValue) = "CONTMEMO" Or CStr(combo.SelectedValue) = "NOTA" Then
                 lblCriterios.Text &= " LIKE"
                 ultimoTextoCriterio &= " LIKE"
                 ultimoOperando = "LIKE"
