@@ -106,6 +106,45 @@ Public Class GestionTests
         Assert.Equal(New String() {"970001", "PRESTADO", "ZZGT ISLA", "ZZGT CONTENIDO", "Aventuras", "970002", ""}, vistos.ToArray())
     End Sub
 
+    ' J17, J18: Siguiente on the card goes on from the row that was opened, not from the first.
+    <Fact>
+    Public Sub J17_J18_SiguientePasaDeLaFilaAbiertaALaQueLeSigue()
+        ejecutar("INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, TIPO, FORM, FICH, CONS, DESI) VALUES (970003, 'ZZGT AUTOR', 'ZZGT TERCERO', '82', 0, 1, 0, 0, 0)")
+        Dim vistos As New List(Of String)
+        acciones("FormaConsultarFicheros") = Sub(f)
+                                                 control(f, "txtBusqueda").Text = "ZZGT"
+                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                 Dim grid = CType(control(f, "dgvLibros"), DataGridView)
+                                                 grid.CurrentCell = grid.Rows(1).Cells(1)
+                                                 llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 1))
+                                                 f.Close()
+                                             End Sub
+        acciones("FormaConsultarFichas") = Sub(f)
+                                               vistos.Add(control(f, "lblNuli").Text)
+                                               llamar(f, "btnProximo_Click", f, EventArgs.Empty)
+                                               vistos.Add(control(f, "lblNuli").Text)
+                                               f.Close()
+                                           End Sub
+        menu("ConsultarFicherosToolStripMenuItem_Click")
+        Assert.Equal(New String() {"970002", "970003"}, vistos.ToArray())
+    End Sub
+
+    ' J18: the card of a film, which Catalogar stores with no class (FORM NULL), shows it.
+    <Fact>
+    Public Sub J18_LaFichaDeUnaPeliculaSinClaseSeMuestra()
+        ejecutar("INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, TIPO, FORM, FICH, CONS, DESI) VALUES (970003, 'ZZGT DIRECTOR', 'ZZGT PELICULA', '7', 2, NULL, 0, 0, 0)")
+        Dim texto As String = Nothing
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaConsultarFichas()
+                            forma.Nuli = 970003
+                            forma.Show()
+                            texto = control(forma, "RichTextBox1").Text
+                        End Using
+                    End Sub)
+        Assert.Empty(mensajes)
+        Assert.StartsWith("ZZGT PELICULA", texto)
+    End Sub
+
     ' J24: Comprobar on the card of a lent document names the member who has it and the dates.
     <Fact>
     Public Sub J24_ComprobarDiceQuienTieneElDocumento()
@@ -155,6 +194,34 @@ Public Class GestionTests
         Assert.Equal("TITU LIKE '%ZZGT IS%'", criterio)
         Assert.Equal(New Double() {970001}, encontrados.ToArray())
         Assert.Equal(970001, ficha)
+    End Sub
+
+    ' J27: criteria on look-ups (Idioma = Español y Adecuado para = Juvenil) list the documents
+    ' that match them.
+    <Fact>
+    Public Sub J27_BuscarPorIdiomaYAdecuadoPara()
+        Dim criterio As String = Nothing
+        Dim encontrados As New List(Of Double)
+        acciones("FormaBuscarEnCatalogo") = Sub(f)
+                                                Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
+                                                elegir(f, panel.Controls(0), "IDIO", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(1), "=", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(2), 1, "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(3), "AND", "ComboBoxOperandos_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(4), "PUBL", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(5), "=", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(6), 3S, "ComboBox_SelectionChangeCommitted")
+                                                criterio = control(f, "lblCriterios").Text
+                                                CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                encontrados.AddRange(CType(control(f, "DataGridView1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
+                                                f.Close()
+                                            End Sub
+        menu("BuscarElCatalogoToolStripMenuItem_Click")
+        Assert.Equal("IDIO = 1 AND PUBL = 3", criterio)
+        Using db As New syverexEntities
+            Assert.Equal(db.LIBROS.Where(Function(l) l.IDIO = 1 And l.PUBL = 3).Select(Function(l) l.NULI).OrderBy(Function(n) n).ToArray(), encontrados.OrderBy(Function(n) n).ToArray())
+        End Using
+        Assert.NotEmpty(encontrados)
     End Sub
 
     ' J50–J53, J56, J61, J62: Catalogar opens the last document as a pattern with no number;
@@ -653,7 +720,7 @@ Public Class GestionTests
     ' --- helpers ---
 
     ' Picks the combo's row with the given value and runs its selection handler, as a click does.
-    Private Shared Sub elegir(f As Form, combo As Control, valor As String, manejador As String)
+    Private Shared Sub elegir(f As Form, combo As Control, valor As Object, manejador As String)
         Dim c = CType(combo, ComboBox)
         c.SelectedValue = valor
         llamar(f, manejador, c, EventArgs.Empty)
