@@ -108,6 +108,19 @@ Public Class MaestrosTests
                  preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1", buscarEn:="txtNUCO")
     End Sub
 
+    ' Limpiar after a row was chosen leaves a grid that can still paint itself (under Mono its
+    ' paint failed once the columns were gone, and the program closed).
+    <Fact>
+    Public Sub LimpiarDejaUnaRejillaQueSePinta()
+        abrir("MaestroDeReferenciasToolStripMenuItem_Click", Sub(f)
+                                                                 llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                                                 Dim grid = rejilla(f)
+                                                                 grid.CurrentCell = grid.Rows(1).Cells("REFE")
+                                                                 CType(control(f, "btnLimpiar"), Button).PerformClick()
+                                                                 grid.DrawToBitmap(New System.Drawing.Bitmap(grid.Width, grid.Height), grid.ClientRectangle)
+                                                             End Sub)
+    End Sub
+
     ' A name already in the master is not added again: each screen says so (references and
     ' courses in their own words), and the CDU keeps one row per code and subject.
     <Fact>
