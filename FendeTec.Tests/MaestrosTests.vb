@@ -121,6 +121,32 @@ Public Class MaestrosTests
                                                              End Sub)
     End Sub
 
+    ' J68, J75, J81, J89, J95, J102, J119: after Modificar and Cancelar on a row, Limpiar, a new name
+    ' and Enter add it in every master.
+    <Fact>
+    Public Sub TrasModificarLimpiarYEnterCreanElRegistro()
+        Dim casos = {({"MaestroDeReferenciasToolStripMenuItem_Click", "txtREFE", "txtRefe_KeyDown", "REFERENC", "REFE"}),
+                     ({"CursosToolStripMenuItem_Click", "txtOCUP", "txtocup_KeyDown", "CURSOS", "OCUP"}),
+                     ({"GénerosCinematográficosToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "GENECINE", "NOMB"}),
+                     ({"FormátosGráficosToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "FORMATOS", "NOMB"}),
+                     ({"IdiomasToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "IDIOMAS", "NOMB"}),
+                     ({"PersonasAdecuadasToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "CALIFICACION", "NOMB"}),
+                     ({"CDUToolStripMenuItem1_Click", "txtMATE", "txtNUCO_KeyDown", "CDU", "MATE"})}
+        For Each c In casos
+            abrir(c(0), Sub(f)
+                            llamar(f, "Button1_Click", f, EventArgs.Empty)
+                            elegirPrimeraFila(f)
+                            CType(control(f, "btnModificar"), Button).PerformClick()
+                            CType(control(f, "btnCancelar"), Button).PerformClick()
+                            CType(control(f, "btnLimpiar"), Button).PerformClick()
+                            If c(3) = "CDU" Then control(f, "txtNUCO").Text = "97.2"
+                            control(f, c(1)).Text = "ZZGT NUEVO"
+                            llamar(f, c(2), control(f, c(1)), New KeyEventArgs(Keys.Enter))
+                        End Sub)
+            Assert.True(cuantos(c(3), c(4), "ZZGT NUEVO") = 1, c(0))
+        Next
+    End Sub
+
     ' A name already in the master is not added again: each screen says so (references and
     ' courses in their own words), and the CDU keeps one row per code and subject.
     <Fact>

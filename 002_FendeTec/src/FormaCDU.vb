@@ -45,10 +45,8 @@ Public Class FormaCDU
         AddHandler Me.btnAceptar.Click, AddressOf Aceptar_Click
         AddHandler Me.btnCancelar.Click, AddressOf Cancelar_Click
         AddHandler Me.btnEliminar.Click, AddressOf Eliminar_Click
-        AddHandler Me.btnCambiar.Click, AddressOf Limpiar_Click
+        AddHandler Me.btnLimpiar.Click, AddressOf Limpiar_Click
         AddHandler Me.btnImprimir.Click, AddressOf Imprimir_Click
-        ' btnCambiar has two handlers, and they run in the order added: txtMATE gets focus, then
-        ' the FormaCambiarCDU dialog opens.
         AddHandler Me.btnCambiar.Click, AddressOf cambiar_Click
 
     End Sub
@@ -91,6 +89,7 @@ Public Class FormaCDU
     Private Sub Limpiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Me.txtMATE.Focus()
+            OLDCDU = Nothing
 
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)

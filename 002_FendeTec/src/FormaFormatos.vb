@@ -40,7 +40,7 @@ Public Class FormaFormatos
         AddHandler btnAceptar.Click, AddressOf Me.Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Me.Cancelar_Click
         AddHandler btnEliminar.Click, AddressOf Me.Eliminar_Click
-        AddHandler btnCambiar.Click, AddressOf Me.Limpiar_Click
+        AddHandler btnLimpiar.Click, AddressOf Me.Limpiar_Click
         AddHandler btnImprimir.Click, AddressOf Me.Imprimir_Click
     End Sub
     Private Sub Imprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -76,6 +76,7 @@ Public Class FormaFormatos
     Private Sub Limpiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             txtNomb.Focus()
+            anterior = Nothing
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)
         End Try
@@ -141,8 +142,8 @@ Public Class FormaFormatos
             limpiarTextos()
 
             DataGridView1.Enabled = True
-            ' anterior is cleared only here, so after Cancelar the Enter key in txtNomb does not
-            ' create a record.
+            ' anterior is cleared here and by Limpiar, so that the Enter key in txtNomb creates a
+            ' record again.
             anterior = Nothing
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)

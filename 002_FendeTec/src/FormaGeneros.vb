@@ -47,7 +47,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         AddHandler btnAceptar.Click, AddressOf Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Cancelar_Click
         AddHandler btnEliminar.Click, AddressOf Eliminar_Click
-        AddHandler btnCambiar.Click, AddressOf Limpiar_Click
+        AddHandler btnLimpiar.Click, AddressOf Limpiar_Click
         AddHandler btnImprimir.Click, AddressOf Imprimir_Click
 
     End Sub
@@ -213,6 +213,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         Try
 
             txtNomb.Focus()
+            anterior = Nothing
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)
         End Try

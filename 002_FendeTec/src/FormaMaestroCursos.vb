@@ -28,7 +28,7 @@ Public Class FormaMaestroCursos
         AddHandler btnAceptar.Click, AddressOf Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Cancelar_Click
         AddHandler btnEliminar.Click, AddressOf Eliminar_Click
-        AddHandler btnCambiar.Click, AddressOf limpiar_Click
+        AddHandler btnLimpiar.Click, AddressOf limpiar_Click
         AddHandler btnImprimir.Click, AddressOf Imprimir_Click
 
     End Sub

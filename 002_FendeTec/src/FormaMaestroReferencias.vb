@@ -34,6 +34,7 @@ Public Class FormaMaestroReferencias
         AddHandler btnCancelar.Click, AddressOf Cancelar_Click
         AddHandler btnEliminar.Click, AddressOf Eliminar_Click
         AddHandler btnImprimir.Click, AddressOf Imprimir_Click
+        AddHandler btnLimpiar.Click, AddressOf Limpiar_Click
 
 
         AddHandler btnCambiar.Click, AddressOf cambiarRefencia_Click
@@ -69,6 +70,10 @@ Public Class FormaMaestroReferencias
         Dim cambiarRef As New FormaCambiarReferencia
 
         cambiarRef.ShowDialog()
+    End Sub
+
+    Private Sub Limpiar_Click(ByVal sender As Object, ByVal e As EventArgs)
+        OLDReferenc = Nothing
     End Sub
 
     Private Sub Cancelar_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -305,8 +310,7 @@ Public Class FormaMaestroReferencias
         ' modificando comes from the base form and blocks this path while an edit is in progress.
         If e.KeyCode = Windows.Forms.Keys.Enter And Not modificando Then
 
-            ' OLDReferenc is assigned only in Modificar_Click, so after the first edit this branch
-            ' no longer inserts.
+            ' OLDReferenc is assigned in Modificar_Click and cleared by Limpiar.
             If OLDReferenc Is Nothing And txtREFE.TextLength > 0 Then
 
                 Dim bd As New Servicios.dataAccessHandler.DALREFERENC

@@ -26,7 +26,7 @@ Public Class FormaPersonasAdecuadas
         AddHandler btnAceptar.Click, AddressOf Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Cancelar_Click
         AddHandler btnEliminar.Click, AddressOf Eliminar_Click
-        AddHandler btnCambiar.Click, AddressOf Limpiar_Click
+        AddHandler btnLimpiar.Click, AddressOf Limpiar_Click
         AddHandler btnImprimir.Click, AddressOf Imprimir_Click
     End Sub
     Private Sub Imprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -56,6 +56,7 @@ Public Class FormaPersonasAdecuadas
     Private Sub Limpiar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Me.txtNomb.Focus()
+            anterior = Nothing
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)
         End Try
