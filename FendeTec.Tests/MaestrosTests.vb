@@ -100,12 +100,12 @@ Public Class MaestrosTests
         Assert.Equal("Registro creado con éxito", mensajes(0))
     End Sub
 
-    ' J118–J122: CDU; a code and its subject, added with Enter in the code box; Buscar looks for
-    ' the text of the code box among the subjects.
+    ' J118–J122: CDU; a code and its subject, added with Enter in the code box; Buscar finds the
+    ' subject typed in its box.
     <Fact>
     Public Sub J118_J122_CDU()
         mantener("CDUToolStripMenuItem1_Click", "txtMATE", "txtNUCO_KeyDown", "CDU", "MATE",
-                 preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1", buscarEn:="txtNUCO")
+                 preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1")
     End Sub
 
     ' Limpiar after a row was chosen leaves a grid that can still paint itself (under Mono its
@@ -177,7 +177,7 @@ Public Class MaestrosTests
     ' it to "ZZGT CAMBIADO" with Modificar and Aceptar, and deletes it with Eliminar, checking the
     ' table after each step.
     Private Sub mantener(menu As String, texto As String, alPulsarEnter As String, tabla As String, columna As String,
-                         Optional comprobar As Action(Of String) = Nothing, Optional preparar As Action(Of Form) = Nothing, Optional buscarEn As String = Nothing)
+                         Optional comprobar As Action(Of String) = Nothing, Optional preparar As Action(Of Form) = Nothing)
         Dim encontrados As String = Nothing
         Dim pasos As New List(Of Integer)
         abrir(menu, Sub(f)
@@ -186,7 +186,7 @@ Public Class MaestrosTests
                         llamar(f, alPulsarEnter, control(f, texto), New KeyEventArgs(Keys.Enter))
                         pasos.Add(cuantos(tabla, columna, "ZZGT ALTA"))
                         If comprobar IsNot Nothing Then comprobar("ZZGT ALTA")
-                        control(f, If(buscarEn, texto)).Text = "ZZGT AL"
+                        control(f, texto).Text = "ZZGT AL"
                         llamar(f, "Button1_Click", f, EventArgs.Empty)
                         encontrados = String.Join(",", rejilla(f).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(columna).Value)))
                         elegirPrimeraFila(f)
@@ -195,7 +195,7 @@ Public Class MaestrosTests
                         CType(control(f, "btnAceptar"), Button).PerformClick()
                         pasos.Add(cuantos(tabla, columna, "ZZGT ALTA"))
                         pasos.Add(cuantos(tabla, columna, "ZZGT CAMBIADO"))
-                        control(f, If(buscarEn, texto)).Text = "ZZGT CAMBIADO"
+                        control(f, texto).Text = "ZZGT CAMBIADO"
                         llamar(f, "Button1_Click", f, EventArgs.Empty)
                         elegirPrimeraFila(f)
                         CType(control(f, "btnEliminar"), Button).PerformClick()

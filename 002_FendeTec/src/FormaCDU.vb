@@ -283,8 +283,8 @@ Public Class FormaCDU
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            ' Searches with the code box text. cargarDatos shows its own errors.
-            cargarDatos(txtNUCO.Text)
+            ' Searches with the subject box text. cargarDatos shows its own errors.
+            cargarDatos(txtMATE.Text)
         Catch ex As Exception
 
         End Try
