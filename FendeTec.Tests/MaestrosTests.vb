@@ -22,7 +22,7 @@ Public Class MaestrosTests
 
     Private Sub borrar()
         Using dc As New syverexEntities
-            For Each s In {"DELETE FROM REFERENC WHERE REFE LIKE 'ZZGT%'", "DELETE FROM CURSOS WHERE OCUP LIKE 'ZZGT%'", "DELETE FROM GENECINE WHERE NOMB LIKE 'ZZGT%'",
+            For Each s In {"DELETE FROM CL_REFE WHERE NURE IN (SELECT NURE FROM REFERENC WHERE REFE LIKE 'ZZGT%')", "DELETE FROM REFERENC WHERE REFE LIKE 'ZZGT%'", "DELETE FROM CURSOS WHERE OCUP LIKE 'ZZGT%'", "DELETE FROM GENECINE WHERE NOMB LIKE 'ZZGT%'",
                            "DELETE FROM FORMATOS WHERE NOMB LIKE 'ZZGT%'", "DELETE FROM IDIOMAS WHERE NOMB LIKE 'ZZGT%'", "DELETE FROM CALIFICACION WHERE NOMB LIKE 'ZZGT%'",
                            "DELETE FROM CDU WHERE MATE LIKE 'ZZGT%'"}
                 dc.Database.ExecuteSqlCommand(s)
@@ -106,6 +106,25 @@ Public Class MaestrosTests
     Public Sub J118_J122_CDU()
         mantener("CDUToolStripMenuItem1_Click", "txtMATE", "txtNUCO_KeyDown", "CDU", "MATE",
                  preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1")
+    End Sub
+
+    ' J70: a reference that a document uses is not deleted: the screen says so and the link stays.
+    <Fact>
+    Public Sub J70_UnaReferenciaEnUsoNoSeBorra()
+        Dim nure As Double
+        Using db As New syverexEntities
+            nure = db.Database.SqlQuery(Of Double)("SELECT MAX(NURE) + 1 FROM REFERENC").Single()
+            db.Database.ExecuteSqlCommand("INSERT INTO REFERENC (NURE, REFE) VALUES ({0}, 'ZZGT EN USO')", nure)
+            db.Database.ExecuteSqlCommand("INSERT INTO CL_REFE (NURE, NULI) SELECT {0}, MIN(NULI) FROM LIBROS", nure)
+        End Using
+        abrir("MaestroDeReferenciasToolStripMenuItem_Click", Sub(f)
+                                                                 control(f, "txtREFE").Text = "ZZGT EN USO"
+                                                                 llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                                                 elegirPrimeraFila(f)
+                                                                 CType(control(f, "btnEliminar"), Button).PerformClick()
+                                                             End Sub)
+        Assert.Contains("Error al eliminar referencia, está contenida en un documento", mensajes)
+        Assert.Equal(1, cuantos("CL_REFE", "NURE", CStr(nure)))
     End Sub
 
     ' Limpiar after a row was chosen leaves a grid that can still paint itself (under Mono its
