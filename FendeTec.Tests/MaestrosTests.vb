@@ -22,7 +22,7 @@ Public Class MaestrosTests
 
     Private Sub borrar()
         Using dc As New syverexEntities
-            For Each s In {"DELETE FROM REFERENC WHERE REFE LIKE 'ZZGT%'", "DELETE FROM CURSOS WHERE OCUP LIKE 'ZZGT%'", "DELETE FROM GENECINE WHERE NOMB LIKE 'ZZGT%'",
+            For Each s In {"DELETE FROM CL_REFE WHERE NURE IN (SELECT NURE FROM REFERENC WHERE REFE LIKE 'ZZGT%')", "DELETE FROM REFERENC WHERE REFE LIKE 'ZZGT%'", "DELETE FROM CURSOS WHERE OCUP LIKE 'ZZGT%'", "DELETE FROM GENECINE WHERE NOMB LIKE 'ZZGT%'",
                            "DELETE FROM FORMATOS WHERE NOMB LIKE 'ZZGT%'", "DELETE FROM IDIOMAS WHERE NOMB LIKE 'ZZGT%'", "DELETE FROM CALIFICACION WHERE NOMB LIKE 'ZZGT%'",
                            "DELETE FROM CDU WHERE MATE LIKE 'ZZGT%'"}
                 dc.Database.ExecuteSqlCommand(s)
@@ -100,12 +100,70 @@ Public Class MaestrosTests
         Assert.Equal("Registro creado con éxito", mensajes(0))
     End Sub
 
-    ' J118–J122: CDU; a code and its subject, added with Enter in the code box; Buscar looks for
-    ' the text of the code box among the subjects.
+    ' J118–J122: CDU; a code and its subject, added with Enter in the code box; Buscar finds the
+    ' subject typed in its box.
     <Fact>
     Public Sub J118_J122_CDU()
         mantener("CDUToolStripMenuItem1_Click", "txtMATE", "txtNUCO_KeyDown", "CDU", "MATE",
-                 preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1", buscarEn:="txtNUCO")
+                 preparar:=Sub(f) control(f, "txtNUCO").Text = "97.1")
+    End Sub
+
+    ' J70: a reference that a document uses is not deleted: the screen says so and the link stays.
+    <Fact>
+    Public Sub J70_UnaReferenciaEnUsoNoSeBorra()
+        Dim nure As Double
+        Using db As New syverexEntities
+            nure = db.Database.SqlQuery(Of Double)("SELECT MAX(NURE) + 1 FROM REFERENC").Single()
+            db.Database.ExecuteSqlCommand("INSERT INTO REFERENC (NURE, REFE) VALUES ({0}, 'ZZGT EN USO')", nure)
+            db.Database.ExecuteSqlCommand("INSERT INTO CL_REFE (NURE, NULI) SELECT {0}, MIN(NULI) FROM LIBROS", nure)
+        End Using
+        abrir("MaestroDeReferenciasToolStripMenuItem_Click", Sub(f)
+                                                                 control(f, "txtREFE").Text = "ZZGT EN USO"
+                                                                 llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                                                 elegirPrimeraFila(f)
+                                                                 CType(control(f, "btnEliminar"), Button).PerformClick()
+                                                             End Sub)
+        Assert.Contains("Error al eliminar referencia, está contenida en un documento", mensajes)
+        Assert.Equal(1, cuantos("CL_REFE", "NURE", CStr(nure)))
+    End Sub
+
+    ' Limpiar after a row was chosen leaves a grid that can still paint itself (under Mono its
+    ' paint failed once the columns were gone, and the program closed).
+    <Fact>
+    Public Sub LimpiarDejaUnaRejillaQueSePinta()
+        abrir("MaestroDeReferenciasToolStripMenuItem_Click", Sub(f)
+                                                                 llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                                                 Dim grid = rejilla(f)
+                                                                 grid.CurrentCell = grid.Rows(1).Cells("REFE")
+                                                                 CType(control(f, "btnLimpiar"), Button).PerformClick()
+                                                                 grid.DrawToBitmap(New System.Drawing.Bitmap(grid.Width, grid.Height), grid.ClientRectangle)
+                                                             End Sub)
+    End Sub
+
+    ' J68, J75, J81, J89, J95, J102, J119: after Modificar and Cancelar on a row, Limpiar, a new name
+    ' and Enter add it in every master.
+    <Fact>
+    Public Sub TrasModificarLimpiarYEnterCreanElRegistro()
+        Dim casos = {({"MaestroDeReferenciasToolStripMenuItem_Click", "txtREFE", "txtRefe_KeyDown", "REFERENC", "REFE"}),
+                     ({"CursosToolStripMenuItem_Click", "txtOCUP", "txtocup_KeyDown", "CURSOS", "OCUP"}),
+                     ({"GénerosCinematográficosToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "GENECINE", "NOMB"}),
+                     ({"FormátosGráficosToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "FORMATOS", "NOMB"}),
+                     ({"IdiomasToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "IDIOMAS", "NOMB"}),
+                     ({"PersonasAdecuadasToolStripMenuItem_Click", "txtNomb", "txtnomb_KeyDown", "CALIFICACION", "NOMB"}),
+                     ({"CDUToolStripMenuItem1_Click", "txtMATE", "txtNUCO_KeyDown", "CDU", "MATE"})}
+        For Each c In casos
+            abrir(c(0), Sub(f)
+                            llamar(f, "Button1_Click", f, EventArgs.Empty)
+                            elegirPrimeraFila(f)
+                            CType(control(f, "btnModificar"), Button).PerformClick()
+                            CType(control(f, "btnCancelar"), Button).PerformClick()
+                            CType(control(f, "btnLimpiar"), Button).PerformClick()
+                            If c(3) = "CDU" Then control(f, "txtNUCO").Text = "97.2"
+                            control(f, c(1)).Text = "ZZGT NUEVO"
+                            llamar(f, c(2), control(f, c(1)), New KeyEventArgs(Keys.Enter))
+                        End Sub)
+            Assert.True(cuantos(c(3), c(4), "ZZGT NUEVO") = 1, c(0))
+        Next
     End Sub
 
     ' A name already in the master is not added again: each screen says so (references and
@@ -138,7 +196,7 @@ Public Class MaestrosTests
     ' it to "ZZGT CAMBIADO" with Modificar and Aceptar, and deletes it with Eliminar, checking the
     ' table after each step.
     Private Sub mantener(menu As String, texto As String, alPulsarEnter As String, tabla As String, columna As String,
-                         Optional comprobar As Action(Of String) = Nothing, Optional preparar As Action(Of Form) = Nothing, Optional buscarEn As String = Nothing)
+                         Optional comprobar As Action(Of String) = Nothing, Optional preparar As Action(Of Form) = Nothing)
         Dim encontrados As String = Nothing
         Dim pasos As New List(Of Integer)
         abrir(menu, Sub(f)
@@ -147,7 +205,7 @@ Public Class MaestrosTests
                         llamar(f, alPulsarEnter, control(f, texto), New KeyEventArgs(Keys.Enter))
                         pasos.Add(cuantos(tabla, columna, "ZZGT ALTA"))
                         If comprobar IsNot Nothing Then comprobar("ZZGT ALTA")
-                        control(f, If(buscarEn, texto)).Text = "ZZGT AL"
+                        control(f, texto).Text = "ZZGT AL"
                         llamar(f, "Button1_Click", f, EventArgs.Empty)
                         encontrados = String.Join(",", rejilla(f).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(columna).Value)))
                         elegirPrimeraFila(f)
@@ -156,7 +214,7 @@ Public Class MaestrosTests
                         CType(control(f, "btnAceptar"), Button).PerformClick()
                         pasos.Add(cuantos(tabla, columna, "ZZGT ALTA"))
                         pasos.Add(cuantos(tabla, columna, "ZZGT CAMBIADO"))
-                        control(f, If(buscarEn, texto)).Text = "ZZGT CAMBIADO"
+                        control(f, texto).Text = "ZZGT CAMBIADO"
                         llamar(f, "Button1_Click", f, EventArgs.Empty)
                         elegirPrimeraFila(f)
                         CType(control(f, "btnEliminar"), Button).PerformClick()
