@@ -88,9 +88,12 @@ Public Class ReportesTests
         muestra(Sub() menu("ReservasToolStripMenuItem_Click"), "Información sobre Reservas", "No. Soc", "ZZRP TITULO DOS")
     End Sub
 
+    ' J42 lists only the documents marked as requested (DESI).
     <Fact>
     Public Sub J42_Desiderata()
+        ejecutar("UPDATE LIBROS SET DESI = 1 WHERE NULI = 980001")
         muestra(Sub() menu("DesiderataToolStripMenuItem_Click"), "Documentos Solicitados", "Editorial", "ZZRP TITULO UNO")
+        Assert.DoesNotContain("ZZRP TITULO DOS", documentos(0).ToString())
     End Sub
 
     <Fact>

@@ -91,7 +91,7 @@ Partial Public Class FormaMenuPrincipal
         reporte.FileName = rutinasComunes.directorioReportes & "DESIDERA.rpt"
         Dim dtp As New DataTable
         Dim dalv As New dataAccessHandler.DALVlIBROS
-        lista = dalv.listar.ToList()
+        lista = dalv.listar.Where(Function(l) l.DESI).ToList()
 
         If lista.Count <> 0 Then
             dtp = ConvertToDataTable(lista)
