@@ -432,13 +432,15 @@ Public Class GestionTests
         Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
     End Sub
 
-    ' J125, J126: Marcar y Desmarcar marks the documents whose title lies in the range and shows
-    ' how many are marked; Desmarcar on the same range takes the mark off again.
+    ' J125, J126: Marcar y Desmarcar opens on the first field, named in the range labels; it marks
+    ' the documents whose title lies in the range and shows how many are marked; Desmarcar on the
+    ' same range takes the mark off again.
     <Fact>
     Public Sub J126_MarcarYDesmarcarUnRango()
         Dim contados As New List(Of String)
         Dim marcados As New List(Of Boolean)
         acciones("FormaMarcarDesmarcar") = Sub(f)
+                                               contados.Add(control(f, "lblEmpezarCon").Text)
                                                CType(control(f, "cmbSeleccion"), ComboBox).SelectedValue = 2L
                                                control(f, "txtDesde").Text = "ZZGT I"
                                                control(f, "txtHasta").Text = "ZZGT I"
@@ -453,7 +455,7 @@ Public Class GestionTests
                                            End Sub
         ejecutar("UPDATE LIBROS SET FICH = 0")
         menu("MarcarYDesmarcarToolStripMenuItem_Click")
-        Assert.Equal(New String() {"1", "0"}, contados.ToArray())
+        Assert.Equal(New String() {"Autor: empezar con", "1", "0"}, contados.ToArray())
         Assert.Equal(New Boolean() {True, False, False, False}, marcados.ToArray())
     End Sub
 

@@ -153,8 +153,8 @@ Public Class ReportesTests
         CType(miembro(forma, "rhasta"), NumericUpDown).Value = 980002
     End Sub
 
-    ' J38: the catalogue listing between two authors. It first checks that LAUTOR.RPT is in the
-    ' reports folder (the one the parameters name).
+    ' J37, J38: the catalogue listing between two authors, the default field, named in the header.
+    ' It first checks that LAUTOR.RPT is in the reports folder (the one the parameters name).
     <Fact>
     Public Sub J38_CatalogoPorAutor()
         Dim carpeta As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reportes")
@@ -166,11 +166,12 @@ Public Class ReportesTests
         Try
             muestra(Sub()
                         Using forma As New FendeTec.FormaCatalogo()
+                            llamar(forma, "FormaCatalogo_Load", Nothing, EventArgs.Empty)
                             CType(miembro(forma, "txtDesde"), TextBox).Text = "ZZRP"
                             CType(miembro(forma, "txtHasta"), TextBox).Text = "ZZRQ"
                             llamar(forma, "btnBuscar_Click", Nothing, EventArgs.Empty)
                         End Using
-                    End Sub, "LAUTOR.RPT", "Autor/Director/Artista/Compositor", " de ZZRP a ZZRQ", "ZZRP TITULO UNO", "ZZRP TITULO DOS")
+                    End Sub, "LAUTOR.RPT", "Autor/Director/Artista/Compositor", "Autor de ZZRP a ZZRQ", "ZZRP TITULO UNO", "ZZRP TITULO DOS")
         Finally
             Using dc As New datos.syverexEntities
                 dc.Database.ExecuteSqlCommand("UPDATE parametros SET rutaReportes = @p0", antes)

@@ -15,9 +15,9 @@ Public Class FormaCatalogo
     Private Sub llenarCombos()
         Dim adCampos As New dataAccessHandler.DALCAMPOSSELECCION
         With cmbCampo
-            .DataSource = adCampos.listar().ToList
             .DisplayMember = "NOMB"
             .ValueMember = "COLU"
+            .DataSource = adCampos.listar().ToList
         End With
         Dim adCampoOrdenamiento As New dataAccessHandler.DALCAMPOSORDEN
         With cmbOrdenamiento

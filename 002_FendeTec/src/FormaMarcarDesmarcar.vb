@@ -22,9 +22,9 @@ Public Class FormaMarcarDesmarcar
 
         Dim dalCampos As New DALCAMPOSSELECCION
 
-        cmbSeleccion.DataSource = dalCampos.listar.ToList
         cmbSeleccion.ValueMember = "NURE"
         cmbSeleccion.DisplayMember = "NOMB"
+        cmbSeleccion.DataSource = dalCampos.listar.ToList
 
         Dim dalTipo As New DALFORM
         cmbTipo.DataSource = dalTipo.listar.ToList
