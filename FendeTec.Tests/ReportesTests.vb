@@ -14,6 +14,8 @@ Public Class ReportesTests
     Private Const privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Private ReadOnly mensajes As New List(Of String)
     Private ReadOnly documentos As New List(Of ReportDocument)
+    ' When set, the print button of each viewer that opens is pressed before it is closed.
+    Private imprimirEnVisor As Boolean
 
     Public Sub New()
         MySqlGlue.Utf8mb3.Registrar()
@@ -285,9 +287,7 @@ Public Class ReportesTests
     ' which writes the pages to a PDF file in ~/PDF).
     <Fact>
     Public Sub J131_CarnetsAceptarImprime()
-        Dim carpeta As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        IO.Directory.CreateDirectory(carpeta)
-        Dim antes As New HashSet(Of String)(IO.Directory.GetFiles(carpeta, "*.pdf"))
+        Dim antes = pdfs()
         conCarnet(Sub() enHilo(Sub()
                                    Using forma As New FendeTec.FormaImprimirCarnets()
                                        carnets(forma)
@@ -296,16 +296,51 @@ Public Class ReportesTests
                                    End Using
                                End Sub))
         Assert.Empty(mensajes)
-        ' Other print jobs may land in the same folder: the one that holds the member is ours.
-        Dim impreso As String = Nothing
+        IO.File.Delete(impreso(antes, "ZZRP APELLIDO"))
+    End Sub
+
+    ' J128: on a fresh install no printer was chosen (the setting is empty); Imprimir Fichas prints
+    ' the marked documents' cards on the default printer.
+    <Fact>
+    Public Sub J128_FichasSinImpresoraElegidaImprimeEnLaPredeterminada()
+        Dim antes = pdfs()
+        conAjuste("defaultPrinter", "", Sub() enHilo(Sub()
+                                                        Using forma As New FendeTec.FormaImprimirFichas()
+                                                            llamar(forma, "FormaImprimirFichas_Load", Nothing, EventArgs.Empty)
+                                                            llamar(forma, "btnAceptar_Click", Nothing, EventArgs.Empty)
+                                                        End Using
+                                                    End Sub))
+        Assert.Empty(mensajes)
+        IO.File.Delete(impreso(antes, "ZZRP TITULO UNO"))
+    End Sub
+
+    ' The print button of the viewer prints the report shown on the default printer.
+    <Fact>
+    Public Sub ElVisorImprimeElReporteMostrado()
+        Dim antes = pdfs()
+        imprimirEnVisor = True
+        muestra(Sub() menu("ReservasToolStripMenuItem_Click"), "Información sobre Reservas")
+        IO.File.Delete(impreso(antes, "ZZRP TITULO DOS"))
+    End Sub
+
+    Private Shared ReadOnly carpetaPdf As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Private Shared Function pdfs() As HashSet(Of String)
+        IO.Directory.CreateDirectory(carpetaPdf)
+        Return New HashSet(Of String)(IO.Directory.GetFiles(carpetaPdf, "*.pdf"))
+    End Function
+
+    ' The new PDF that holds the text: other print jobs may land in the same folder.
+    Private Shared Function impreso(antes As HashSet(Of String), texto As String) As String
+        Dim archivo As String = Nothing
         For i As Integer = 1 To 120
             Thread.Sleep(500)
-            impreso = IO.Directory.GetFiles(carpeta, "*.pdf").Where(Function(f) Not antes.Contains(f)).FirstOrDefault(Function(f) textoPdf(f).Contains("ZZRP APELLIDO"))
-            If impreso IsNot Nothing Then Exit For
+            archivo = IO.Directory.GetFiles(carpetaPdf, "*.pdf").Where(Function(f) Not antes.Contains(f)).FirstOrDefault(Function(f) textoPdf(f).Contains(texto))
+            If archivo IsNot Nothing Then Exit For
         Next
-        Assert.NotNull(impreso)
-        IO.File.Delete(impreso)
-    End Sub
+        Assert.NotNull(archivo)
+        Return archivo
+    End Function
 
     Private Shared Function textoPdf(archivo As String) As String
         Dim pdftotext As New Process With {.StartInfo = New ProcessStartInfo("pdftotext", """" & archivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}}
@@ -322,13 +357,17 @@ Public Class ReportesTests
     End Sub
 
     Private Sub conCarnet(cuerpo As Action)
+        conAjuste("carnet", "cnt1.rpt", cuerpo)
+    End Sub
+
+    Private Sub conAjuste(nombre As String, valor As String, cuerpo As Action)
         Dim ajustes As Configuration.ApplicationSettingsBase = GetType(FendeTec.FormaLibros).Assembly.GetType("FendeTec.My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Dim antes As String = ajustes("carnet")
-        ajustes("carnet") = "cnt1.rpt"
+        Dim antes As String = ajustes(nombre)
+        ajustes(nombre) = valor
         Try
             cuerpo()
         Finally
-            ajustes("carnet") = antes
+            ajustes(nombre) = antes
         End Try
     End Sub
 
@@ -443,7 +482,9 @@ Public Class ReportesTests
         For Each f As System.Windows.Forms.Form In Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToArray()
             If f.DialogResult <> DialogResult.None Then Continue For
             If TypeOf f Is FendeTec.FormaReporte Then
-                documentos.Add(CType(f.Controls.OfType(Of CrystalReportViewer)().Single().ReportSource, ReportDocument))
+                Dim visor = f.Controls.OfType(Of CrystalReportViewer)().Single()
+                documentos.Add(CType(visor.ReportSource, ReportDocument))
+                If imprimirEnVisor Then visor.Controls.OfType(Of ToolStrip)().FirstOrDefault()?.Items(0).PerformClick()
                 f.DialogResult = DialogResult.Cancel
             ElseIf f.GetType().Name = "MessageBoxForm" Then
                 mensajes.Add(CStr(f.GetType().GetField("msgbox_text", privado).GetValue(f)))

@@ -829,7 +829,8 @@ Module rutinasComunes
     End Sub
     ReadOnly Property impresoraPorDefecto()
         Get
-            Return My.Settings.defaultPrinter
+            ' Until a printer is chosen the setting is empty: the machine's default printer.
+            Return If(My.Settings.defaultPrinter = "", New Printing.PrinterSettings().PrinterName, My.Settings.defaultPrinter)
 
         End Get
     End Property
