@@ -104,6 +104,21 @@ Public Class CorrespondenciaTests
         Assert.Contains(modelo.PAR1.Substring(0, 30), carta)
     End Sub
 
+    ' J154: cancelling the password prompt sends nothing and says nothing was sent.
+    <Fact>
+    Public Sub EnviarPorCorreoCanceladoNoDiceQueSeEnvio()
+        porCorreo(Sub(f) CType(control(f, "btnSalir"), Button).PerformClick())
+        Assert.Empty(mensajes)
+        Assert.Empty(recibidos(Direccion))
+    End Sub
+
+    Private Sub porCorreo(clave As Action(Of Form))
+        acciones("FormaBuscarSocios") = AddressOf elegirSocio
+        acciones("FormaCorrespondencia") = Sub(f) aceptarCarta(f, True)
+        acciones("FormaClaveEmail") = clave
+        menu("UnSocioToolStripMenuItem_Click")
+    End Sub
+
     ' A member whose loan is not yet due gets no letter: the form says there is nothing to report,
     ' and no mail goes out.
     <Fact>

@@ -157,10 +157,10 @@ Public Class FormaCorrespondencia
 
         ' When the box is checked, the letter is exported and mailed instead of previewed.
         If Me.CheckBox1.Checked = True Then
-            enviarCorreo(reporte, CInt(nuso))
+            Dim enviado As Boolean = enviarCorreo(reporte, CInt(nuso))
             ' In the all-members loop no message appears per member; enviarCorreo shows one
             ' message once the loop ends.
-            If Me.tipodeReporte = "unsocio" Then
+            If Me.tipodeReporte = "unsocio" And enviado Then
                 MessageBox.Show("Correo enviado con éxito", "Mensaje", MessageBoxButtons.OK)
                 Exit Sub
             End If
@@ -190,7 +190,7 @@ Public Class FormaCorrespondencia
         MessageBox.Show("Correos enviados con éxito", "Mensaje", MessageBoxButtons.OK)
         Me.ProgressBar1.Visible = False
     End Sub
-    Private Sub enviarCorreo(ByVal rd As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal nuso As Integer)
+    Private Function enviarCorreo(ByVal rd As CrystalDecisions.CrystalReports.Engine.ReportDocument, ByVal nuso As Integer) As Boolean
         Try
             Dim UserEmail As String = email
             Dim eMensaje As String = "Adjunto documento recordatorio por " & vbCrLf & "retraso en devolución de Documento"
@@ -226,17 +226,18 @@ Public Class FormaCorrespondencia
                         If FormaClaveEmail.ShowDialog = Windows.Forms.DialogResult.OK Then
                             LclaveEmail = FormaClaveEmail.Clave
                         Else
-                            Exit Sub
+                            Exit Function
                         End If
                     End If
                 End If
                 enviarEmail(servidorSMTP, SMTPPort, email, LclaveEmail, UserEmail, esocio.EMAIL, eMensaje, UserSubject, ePara, True)
+                Return True
             End If
         Catch ex As Exception
             ' Errors are reported per member; the calling loop carries on with the next one.
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try
-    End Sub
+    End Function
     ''' <summary>
     ''' All courses, one model.
     ''' </summary>
