@@ -104,6 +104,18 @@ Public Class CorrespondenciaTests
         Assert.Contains(modelo.PAR1.Substring(0, 30), carta)
     End Sub
 
+    ' J154: the server refuses a wrong mail password; the program shows the refusal, not a success,
+    ' and goes on.
+    <Fact>
+    Public Sub EnviarPorCorreoConClaveErroneaMuestraElRechazo()
+        porCorreo(Sub(f)
+                      control(f, "txtClaveEmail").Text = "otra"
+                      CType(control(f, "btnAceptar"), Button).PerformClick()
+                  End Sub)
+        Assert.Contains("Authentication", Assert.Single(mensajes))
+        Assert.Empty(recibidos(Direccion))
+    End Sub
+
     ' J154: cancelling the password prompt sends nothing and says nothing was sent.
     <Fact>
     Public Sub EnviarPorCorreoCanceladoNoDiceQueSeEnvio()

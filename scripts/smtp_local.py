@@ -21,7 +21,8 @@ class Buzones:
 def autenticar(server, session, envelope, mechanism, auth_data):
     ok = (isinstance(auth_data, LoginPassword) and auth_data.login.decode() == usuario
           and auth_data.password.decode() == clave)
-    return AuthResult(success=ok)
+    # handled=False: aiosmtpd itself answers a refused login (535), which it leaves to us otherwise.
+    return AuthResult(success=ok, handled=False)
 
 
 tls = ssl.create_default_context(ssl.Purpose.CLIENT_AUTH)
