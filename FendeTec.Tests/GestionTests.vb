@@ -234,6 +234,28 @@ Public Class GestionTests
         Assert.Empty(mensajes)
     End Sub
 
+    ' J54, J59: after Buscar by number, or Buscar with no number and a move to the last document,
+    ' Aceptar saves the document shown and leaves the one opened first as it was.
+    <Fact>
+    Public Sub J54_J59_AceptarGuardaElDocumentoMostradoTrasBuscarYRecorrer()
+        editar(970001, Sub(f)
+                           control(f, "txtNuli").Text = "970002"
+                           llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                           f.btnModificar_Click(f, EventArgs.Empty)
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                           control(f, "txtNuli").Text = ""
+                           llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                           llamar(f, "Button2_Click", f, EventArgs.Empty)
+                           f.btnModificar_Click(f, EventArgs.Empty)
+                           control(f, "txtTITU").Text = "ZZGT OTRO EDITADO"
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Assert.Empty(mensajes)
+        Using db As New syverexEntities
+            Assert.Equal({"ZZGT ISLA", "ZZGT OTRO EDITADO"}, {db.LIBROS.Find(970001.0).TITU, db.LIBROS.Find(970002.0).TITU})
+        End Using
+    End Sub
+
     ' J57: Eliminar deletes a document that is not on loan.
     <Fact>
     Public Sub J57_EliminarBorraElDocumento()
@@ -600,16 +622,20 @@ Public Class GestionTests
         llamar(f, manejador, f, EventArgs.Empty)
     End Sub
 
-    ' Opens FormaLibros on a document as FormaBuscarLibro does and runs one of its buttons; returns
-    ' the number shown afterwards.
+    ' Opens FormaLibros on a document as FormaBuscarLibro does and runs one of its buttons (or the
+    ' steps given); returns the number shown afterwards.
     Private Function editar(nuli As Double, manejador As String) As Double
+        Return editar(nuli, Sub(f) llamar(f, manejador, f, EventArgs.Empty))
+    End Function
+
+    Private Function editar(nuli As Double, pasos As Action(Of FendeTec.FormaLibros)) As Double
         Dim numero As Double
         conDialogos(Sub()
                         Using forma As New FendeTec.FormaLibros()
                             forma.Nuli = nuli
                             forma.modificando = True
                             forma.Show()
-                            llamar(forma, manejador, forma, EventArgs.Empty)
+                            pasos(forma)
                             numero = CDbl("0" & control(forma, "txtNuli").Text)
                         End Using
                     End Sub)

@@ -383,6 +383,7 @@ Partial Public Class FormaLibros
             ' If no book has this number, registro(0) throws. The catch shows the message and
             ' leaves the controls with their previous values.
             tipo = registro(0).TIPO
+            Me.Nuli = nuli
             'recorremos la tabla y sus registros e iremos poniendo valores a las componentes
             llenarControles(dt)
 
@@ -471,6 +472,8 @@ Partial Public Class FormaLibros
         ' bsLibros must already be assigned, because the bindings below attach to it.
         bsLibros.DataSource = lista
         asignarBindingSource()
+        ' The first document of the list is loaded as the arrows load one, so it is the one saved.
+        If bsLibros.Count Then CargarDatos(CType(bsLibros.Current, LIBROS).NULI)
         habiliTarBotones(True)
     End Sub
 

@@ -49,7 +49,7 @@ Partial Public Class FormaLibros
     ''' </summary>
     Private Sub btnProx_Click(sender As Object, e As EventArgs) Handles btnProx.Click
         Try
-            Dim li As splistalibrosprestados_Result
+            Dim li As Object
             If Not bsLibros Is Nothing Then
                 ' A nonzero count counts as True, so an empty list does nothing.
                 If bsLibros.Count Then
@@ -74,7 +74,7 @@ Partial Public Class FormaLibros
     ''' </summary>
     Private Sub btnAnt_Click(sender As Object, e As EventArgs) Handles btnAnt.Click
         Try
-            Dim li As splistalibrosprestados_Result
+            Dim li As Object
             If Not bsLibros Is Nothing Then
                 If bsLibros.Count Then
                     bsLibros.MovePrevious()

@@ -93,9 +93,9 @@ Partial Public Class FormaLibros
         If bsLibros IsNot Nothing Then
             If bsLibros.Count <> 0 Then
                 bsLibros.MoveLast()
-                ' bsLibros must hold splistalibrosprestados_Result items; any other type makes
-                ' this cast throw, the empty Catch absorbs it, and the button then does nothing.
-                Dim currenData As datos.splistalibrosprestados_Result = bsLibros.Current
+                ' bsLibros holds splistalibrosprestados_Result rows from the search, or LIBROS
+                ' after Buscar: NULI is read from either.
+                Dim currenData As Object = bsLibros.Current
                 Me.Nuli = currenData.NULI
                 If Len(Nuli) <> 0 Then
                     CargarDatos(Nuli)
@@ -117,7 +117,7 @@ Partial Public Class FormaLibros
             If bsLibros IsNot Nothing Then
                 If bsLibros.Count <> 0 Then
                     bsLibros.MoveFirst()
-                    Dim currenData As datos.splistalibrosprestados_Result = bsLibros.Current
+                    Dim currenData As Object = bsLibros.Current
                     Me.Nuli = currenData.NULI
                     If Len(Me.Nuli) <> 0 Then
                         CargarDatos(Nuli)
