@@ -256,6 +256,16 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J56, J66: a book opened for editing keeps its third author when saved.
+    <Fact>
+    Public Sub J56_AceptarConservaElTercerAutor()
+        ejecutar("UPDATE LIBROS SET AUT2 = 'ZZGT TERCERO' WHERE NULI = 970001")
+        editar(970001, "btnAceptar_Click")
+        Using db As New syverexEntities
+            Assert.Equal("ZZGT TERCERO", db.LIBROS.Find(970001.0).AUT2)
+        End Using
+    End Sub
+
     ' J57: Eliminar deletes a document that is not on loan.
     <Fact>
     Public Sub J57_EliminarBorraElDocumento()
