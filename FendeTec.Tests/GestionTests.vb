@@ -266,6 +266,25 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J56: the first item of the genre, audience and language lists (Novela, Todos los públicos,
+    ' Catalán) is stored when picked.
+    <Fact>
+    Public Sub J56_ElPrimerElementoDeCadaListaSeGuarda()
+        ejecutar("UPDATE LIBROS SET GENE = 5, PUBL = 2, IDIO = 1 WHERE NULI = 970001")
+        editar(970001, Sub(f)
+                           For Each par In {({"cmbGene", "cmbGene_SelectedValueChanged"}), ({"cmbPUBL", "cmbPUBL_SelectedValueChanged"}), ({"cmbIdio", "cmbIdio_SelectionChangeCommitted"})}
+                               llamar(f, par(0) & "_DropDown", f, EventArgs.Empty)
+                               CType(control(f, par(0)), ComboBox).SelectedIndex = 0
+                               llamar(f, par(1), f, EventArgs.Empty)
+                           Next
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Using db As New syverexEntities
+            Dim l = db.LIBROS.Find(970001.0)
+            Assert.Equal({4, 1, 4}, {l.GENE, l.PUBL, l.IDIO})
+        End Using
+    End Sub
+
     ' J57: Eliminar deletes a document that is not on loan.
     <Fact>
     Public Sub J57_EliminarBorraElDocumento()

@@ -601,7 +601,7 @@ Partial Public Class FormaLibros
 
 
     Private Sub cmbGene_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbGene.SelectedValueChanged
-        If cmbGene.SelectedIndex > 0 Then
+        If cmbGene.SelectedIndex <> -1 Then
             txtGENE.Text = cmbGene.SelectedValue
         End If
     End Sub
@@ -663,7 +663,7 @@ Partial Public Class FormaLibros
         llenaCombosPUBL()
     End Sub
     Private Sub cmbPUBL_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbPUBL.SelectedValueChanged
-        If cmbPUBL.SelectedIndex > 0 Then
+        If cmbPUBL.SelectedIndex <> -1 Then
             txtPUBL.Text = cmbPUBL.SelectedValue
         End If
     End Sub

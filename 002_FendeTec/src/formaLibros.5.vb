@@ -221,8 +221,7 @@ Partial Public Class FormaLibros
 
     Private Sub cmbIdio_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbIdio.SelectionChangeCommitted
 
-        ' Index 0 is never copied back, while the other combos accept any selected index.
-        If cmbIdio.SelectedIndex > 0 Then
+        If cmbIdio.SelectedIndex <> -1 Then
             txtIdio.Text = cmbIdio.SelectedValue
         End If
     End Sub
