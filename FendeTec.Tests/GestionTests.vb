@@ -205,6 +205,28 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J51, J61: two documents catalogued with a cover each keep each its own cover file.
+    <Fact>
+    Public Sub J61_CadaDocumentoCatalogadoGuardaSuPortada()
+        Dim nuevos As New List(Of Double)
+        acciones("FormaLibros") = Sub(f)
+                                      For Each manejador In {"Button6_Click", "btnOtro_Click"}
+                                          llamar(f, manejador, f, EventArgs.Empty)
+                                          control(f, "txtTITU").Text = "ZZGT CON PORTADA"
+                                          elegirArchivo(f, "Button1_Click_1")
+                                          llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                          nuevos.Add(CDbl(control(f, "txtNuli").Text))
+                                      Next
+                                      f.Close()
+                                  End Sub
+        menu("CatalogarCtrlCToolStripMenuItem_Click")
+        Using db As New syverexEntities
+            Dim fotos = nuevos.Select(Function(n) db.LIBROS.Find(n).FOTO).ToArray()
+            Assert.Equal(nuevos.Select(Function(n) CInt(n).ToString("00000000") & ".gif").ToArray(), fotos)
+            Assert.True(fotos.All(Function(x) IO.File.Exists(IO.Path.Combine(carpeta, x))), "sin portada")
+        End Using
+    End Sub
+
     ' J64–J66, J54–J56, J59: Modificar Catálogo finds the documents by a word of the title and a
     ' double click opens the first for editing; Aceptar saves the change, Siguiente loads the
     ' next one found, and Buscar by number loads that document again.

@@ -342,10 +342,10 @@ Partial Public Class FormaLibros
         ' reset of habilitarTextos and _modificando, so the form stays in its editing state.
         Me.btnOtro.Enabled = True
         Me.btnAceptar1.Enabled = False
-        ' The image is saved under the current number before grabarRegistro, so the stored record
-        ' carries the photo path.
-        If Me.txtNuli.TextLength > 0 And Me.PictureBox1 IsNot Nothing Then
-            Me.txtFOTO.Text = guardaImagen(Me.txtNuli.Text, PictureBox1)
+        ' The image is saved under the current number (or, with none yet, the number the insert
+        ' gives) before grabarRegistro, so the stored record carries its own photo path.
+        If Me.PictureBox1 IsNot Nothing Then
+            Me.txtFOTO.Text = guardaImagen(If(Me.txtNuli.TextLength > 0, CDbl(Me.txtNuli.Text), (New Servicios.dataAccessHandler.DALlIBROS).proximo), PictureBox1)
         End If
         Try
             grabarRegistro()
