@@ -307,6 +307,20 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J60: Imprimir shows the card of the document on screen, through Imprimir Fichas' report.
+    <Fact>
+    Public Sub J60_ImprimirMuestraLaFichaDelDocumento()
+        Dim reporte As String = Nothing
+        acciones("FormaReporte") = Sub(f)
+                                       reporte = miembro(f, "CrystalReportViewer1").ReportSource.ToString()
+                                       f.Close()
+                                   End Sub
+        editar(970001, "btnImprimir_Click")
+        Assert.Contains("AUTORI.rpt", reporte)
+        Assert.Contains("ZZGT ISLA", reporte)
+        Assert.DoesNotContain("ZZGT OTRO", reporte)
+    End Sub
+
     ' J57: Eliminar deletes a document that is not on loan.
     <Fact>
     Public Sub J57_EliminarBorraElDocumento()
