@@ -272,6 +272,28 @@ Public Class GestionTests
         End Using
     End Sub
 
+    ' J51, J61: two documents catalogued with a cover each keep each its own cover file.
+    <Fact>
+    Public Sub J61_CadaDocumentoCatalogadoGuardaSuPortada()
+        Dim nuevos As New List(Of Double)
+        acciones("FormaLibros") = Sub(f)
+                                      For Each manejador In {"Button6_Click", "btnOtro_Click"}
+                                          llamar(f, manejador, f, EventArgs.Empty)
+                                          control(f, "txtTITU").Text = "ZZGT CON PORTADA"
+                                          elegirArchivo(f, "Button1_Click_1")
+                                          llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                          nuevos.Add(CDbl(control(f, "txtNuli").Text))
+                                      Next
+                                      f.Close()
+                                  End Sub
+        menu("CatalogarCtrlCToolStripMenuItem_Click")
+        Using db As New syverexEntities
+            Dim fotos = nuevos.Select(Function(n) db.LIBROS.Find(n).FOTO).ToArray()
+            Assert.Equal(nuevos.Select(Function(n) CInt(n).ToString("00000000") & ".gif").ToArray(), fotos)
+            Assert.True(fotos.All(Function(x) IO.File.Exists(IO.Path.Combine(carpeta, x))), "sin portada")
+        End Using
+    End Sub
+
     ' J64–J66, J54–J56, J59: Modificar Catálogo finds the documents by a word of the title and a
     ' double click opens the first for editing; Aceptar saves the change, Siguiente loads the
     ' next one found, and Buscar by number loads that document again.
@@ -299,6 +321,71 @@ Public Class GestionTests
         menu("ModificarCatálogoToolStripMenuItem_Click")
         Assert.Equal(New String() {"970001 ZZGT ISLA", "970002 ZZGT OTRO", "970001 ZZGT ISLA EDITADA"}, pasos.ToArray())
         Assert.Empty(mensajes)
+    End Sub
+
+    ' J54, J59: after Buscar by number, or Buscar with no number and a move to the last document,
+    ' Aceptar saves the document shown and leaves the one opened first as it was.
+    <Fact>
+    Public Sub J54_J59_AceptarGuardaElDocumentoMostradoTrasBuscarYRecorrer()
+        editar(970001, Sub(f)
+                           control(f, "txtNuli").Text = "970002"
+                           llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                           f.btnModificar_Click(f, EventArgs.Empty)
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                           control(f, "txtNuli").Text = ""
+                           llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
+                           llamar(f, "Button2_Click", f, EventArgs.Empty)
+                           f.btnModificar_Click(f, EventArgs.Empty)
+                           control(f, "txtTITU").Text = "ZZGT OTRO EDITADO"
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Assert.Empty(mensajes)
+        Using db As New syverexEntities
+            Assert.Equal({"ZZGT ISLA", "ZZGT OTRO EDITADO"}, {db.LIBROS.Find(970001.0).TITU, db.LIBROS.Find(970002.0).TITU})
+        End Using
+    End Sub
+
+    ' J56, J66: a book opened for editing keeps its third author when saved.
+    <Fact>
+    Public Sub J56_AceptarConservaElTercerAutor()
+        ejecutar("UPDATE LIBROS SET AUT2 = 'ZZGT TERCERO' WHERE NULI = 970001")
+        editar(970001, "btnAceptar_Click")
+        Using db As New syverexEntities
+            Assert.Equal("ZZGT TERCERO", db.LIBROS.Find(970001.0).AUT2)
+        End Using
+    End Sub
+
+    ' J56: the first item of the genre, audience and language lists (Novela, Todos los públicos,
+    ' Catalán) is stored when picked.
+    <Fact>
+    Public Sub J56_ElPrimerElementoDeCadaListaSeGuarda()
+        ejecutar("UPDATE LIBROS SET GENE = 5, PUBL = 2, IDIO = 1 WHERE NULI = 970001")
+        editar(970001, Sub(f)
+                           For Each par In {({"cmbGene", "cmbGene_SelectedValueChanged"}), ({"cmbPUBL", "cmbPUBL_SelectedValueChanged"}), ({"cmbIdio", "cmbIdio_SelectionChangeCommitted"})}
+                               llamar(f, par(0) & "_DropDown", f, EventArgs.Empty)
+                               CType(control(f, par(0)), ComboBox).SelectedIndex = 0
+                               llamar(f, par(1), f, EventArgs.Empty)
+                           Next
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Using db As New syverexEntities
+            Dim l = db.LIBROS.Find(970001.0)
+            Assert.Equal({4, 1, 4}, {l.GENE, l.PUBL, l.IDIO})
+        End Using
+    End Sub
+
+    ' J60: Imprimir shows the card of the document on screen, through Imprimir Fichas' report.
+    <Fact>
+    Public Sub J60_ImprimirMuestraLaFichaDelDocumento()
+        Dim reporte As String = Nothing
+        acciones("FormaReporte") = Sub(f)
+                                       reporte = miembro(f, "CrystalReportViewer1").ReportSource.ToString()
+                                       f.Close()
+                                   End Sub
+        editar(970001, "btnImprimir_Click")
+        Assert.Contains("AUTORI.rpt", reporte)
+        Assert.Contains("ZZGT ISLA", reporte)
+        Assert.DoesNotContain("ZZGT OTRO", reporte)
     End Sub
 
     ' J57: Eliminar deletes a document that is not on loan.
@@ -737,16 +824,20 @@ Public Class GestionTests
         llamar(f, manejador, f, EventArgs.Empty)
     End Sub
 
-    ' Opens FormaLibros on a document as FormaBuscarLibro does and runs one of its buttons; returns
-    ' the number shown afterwards.
+    ' Opens FormaLibros on a document as FormaBuscarLibro does and runs one of its buttons (or the
+    ' steps given); returns the number shown afterwards.
     Private Function editar(nuli As Double, manejador As String) As Double
+        Return editar(nuli, Sub(f) llamar(f, manejador, f, EventArgs.Empty))
+    End Function
+
+    Private Function editar(nuli As Double, pasos As Action(Of FendeTec.FormaLibros)) As Double
         Dim numero As Double
         conDialogos(Sub()
                         Using forma As New FendeTec.FormaLibros()
                             forma.Nuli = nuli
                             forma.modificando = True
                             forma.Show()
-                            llamar(forma, manejador, forma, EventArgs.Empty)
+                            pasos(forma)
                             numero = CDbl("0" & control(forma, "txtNuli").Text)
                         End Using
                     End Sub)

@@ -93,9 +93,9 @@ Partial Public Class FormaLibros
         If bsLibros IsNot Nothing Then
             If bsLibros.Count <> 0 Then
                 bsLibros.MoveLast()
-                ' bsLibros must hold splistalibrosprestados_Result items; any other type makes
-                ' this cast throw, the empty Catch absorbs it, and the button then does nothing.
-                Dim currenData As datos.splistalibrosprestados_Result = bsLibros.Current
+                ' bsLibros holds splistalibrosprestados_Result rows from the search, or LIBROS
+                ' after Buscar: NULI is read from either.
+                Dim currenData As Object = bsLibros.Current
                 Me.Nuli = currenData.NULI
                 If Len(Nuli) <> 0 Then
                     CargarDatos(Nuli)
@@ -117,7 +117,7 @@ Partial Public Class FormaLibros
             If bsLibros IsNot Nothing Then
                 If bsLibros.Count <> 0 Then
                     bsLibros.MoveFirst()
-                    Dim currenData As datos.splistalibrosprestados_Result = bsLibros.Current
+                    Dim currenData As Object = bsLibros.Current
                     Me.Nuli = currenData.NULI
                     If Len(Me.Nuli) <> 0 Then
                         CargarDatos(Nuli)
@@ -221,8 +221,7 @@ Partial Public Class FormaLibros
 
     Private Sub cmbIdio_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbIdio.SelectionChangeCommitted
 
-        ' Index 0 is never copied back, while the other combos accept any selected index.
-        If cmbIdio.SelectedIndex > 0 Then
+        If cmbIdio.SelectedIndex <> -1 Then
             txtIdio.Text = cmbIdio.SelectedValue
         End If
     End Sub
@@ -343,10 +342,10 @@ Partial Public Class FormaLibros
         ' reset of habilitarTextos and _modificando, so the form stays in its editing state.
         Me.btnOtro.Enabled = True
         Me.btnAceptar1.Enabled = False
-        ' The image is saved under the current number before grabarRegistro, so the stored record
-        ' carries the photo path.
-        If Me.txtNuli.TextLength > 0 And Me.PictureBox1 IsNot Nothing Then
-            Me.txtFOTO.Text = guardaImagen(Me.txtNuli.Text, PictureBox1)
+        ' The image is saved under the current number (or, with none yet, the number the insert
+        ' gives) before grabarRegistro, so the stored record carries its own photo path.
+        If Me.PictureBox1 IsNot Nothing Then
+            Me.txtFOTO.Text = guardaImagen(If(Me.txtNuli.TextLength > 0, CDbl(Me.txtNuli.Text), (New Servicios.dataAccessHandler.DALlIBROS).proximo), PictureBox1)
         End If
         Try
             grabarRegistro()
