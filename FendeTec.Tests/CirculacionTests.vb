@@ -49,7 +49,7 @@ Public Class CirculacionTests
         Using db As New syverexEntities
             db.ALUMNOS.RemoveRange(db.ALUMNOS.Where(Function(a) a.NULI = libro))
             db.RESERVAS.RemoveRange(db.RESERVAS.Where(Function(r) r.NULI = libro))
-            db.ARCHPRES.RemoveRange(db.ARCHPRES.Where(Function(a) a.NULI = libro AndAlso a.FEDE >= inicio))
+            db.Database.ExecuteSqlCommand("DELETE FROM ARCHPRES WHERE NULI = @p0 AND FEDE >= @p1", libro, inicio)
             db.SaveChanges()
         End Using
         cambiarParametros(Sub(p)
@@ -194,7 +194,7 @@ Public Class CirculacionTests
     End Sub
 
     ' J31: Gestión › Proceso Rápido lends a free document to the chosen member, for the course
-    ' picked, and returns it when it is typed again.
+    ' picked, and returns it when it is typed again; twice on the same day.
     <Fact>
     Public Sub ProcesoRapidoPrestaYDevuelve()
         Dim lineas As String() = Nothing
@@ -202,7 +202,7 @@ Public Class CirculacionTests
                                       control(f, "txtNuso").Text = socio.NUSO.ToString()
                                       llamar(f, "txtNuso_KeyDown", f, New KeyEventArgs(Keys.Enter))
                                       elegirCurso(f)
-                                      For i = 1 To 2
+                                      For i = 1 To 4
                                           control(f, "txtNuli").Text = libro.ToString()
                                           llamar(f, "txtNuli_KeyDown", f, New KeyEventArgs(Keys.Enter))
                                       Next
@@ -211,13 +211,13 @@ Public Class CirculacionTests
                                   End Sub
         menu("ProcesoRápidoToolStripMenuItem_Click")
 
-        Assert.Equal(2, lineas.Length)
+        Assert.Equal(4, lineas.Length)
         Assert.StartsWith("Prestado " & libro & " ", lineas(0))
         Assert.EndsWith("Devolver el " & Today.AddDays(15).ToShortDateString(), lineas(0))
-        Assert.StartsWith("Devuelto " & libro & " ", lineas(1))
+        Assert.StartsWith("Devuelto " & libro & " ", lineas(3))
         Assert.Null(prestamoDe(libro))
         Using db As New syverexEntities
-            Assert.Equal(Curso, db.ARCHPRES.Single(Function(a) a.NULI = libro AndAlso a.NUSO = socio.NUSO AndAlso a.FEDE >= inicio).CURS)
+            Assert.Equal({Curso, Curso}, db.ARCHPRES.AsNoTracking().Where(Function(a) a.NULI = libro AndAlso a.NUSO = socio.NUSO AndAlso a.FEDE >= inicio).Select(Function(a) a.CURS).ToArray())
         End Using
     End Sub
 
