@@ -323,6 +323,24 @@ Public Class GestionTests
         Assert.Empty(mensajes)
     End Sub
 
+    ' Closing the document opened with a double click on its title leaves a list that can still
+    ' paint itself (under Mono its paint failed once the columns were gone, and the program closed).
+    <Fact>
+    Public Sub CerrarElDocumentoAbiertoDejaUnaListaQueSePinta()
+        acciones("FormaBuscarLibro") = Sub(f)
+                                           control(f, "txtBusqueda").Text = "970001"
+                                           CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button).PerformClick()
+                                           Dim grid = CType(control(f, "dgvLibros"), DataGridView)
+                                           grid.CurrentCell = grid.Rows(0).Cells(2)
+                                           llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(2, 0))
+                                           grid.DrawToBitmap(New System.Drawing.Bitmap(grid.Width, grid.Height), grid.ClientRectangle)
+                                           f.Close()
+                                       End Sub
+        acciones("FormaLibros") = Sub(f) llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+        menu("ModificarCatálogoToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+    End Sub
+
     ' J54, J59: after Buscar by number, or Buscar with no number and a move to the last document,
     ' Aceptar saves the document shown and leaves the one opened first as it was.
     <Fact>

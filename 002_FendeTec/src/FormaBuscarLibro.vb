@@ -120,6 +120,10 @@ Public Class FormaBuscarLibro
                     FormaLibros.CargarDatos(nuli)
                     FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
                     FormaLibros.ShowDialog()
+                    ' Mono's grid keeps painting from the column it last scrolled to, and fails once its
+                    ' columns are gone: the current cell goes back to the first column before they go.
+                    dgvLibros.Columns(0).Visible = True
+                    dgvLibros.CurrentCell = unRegistro.Cells(0)
                     ' The grid is emptied after editing, so a new search is needed to see the
                     ' changes.
                     dgvLibros.DataSource = Nothing
@@ -146,6 +150,9 @@ Public Class FormaBuscarLibro
                     FormaLibros.CargarDatos(nuli)
                     FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
                     FormaLibros.ShowDialog()
+                    ' Back to the first column before the columns go, as above.
+                    dgvLibros.Columns(0).Visible = True
+                    dgvLibros.CurrentCell = unRegistro.Cells(0)
                     dgvLibros.DataSource = Nothing
                 End If
             End If
