@@ -323,17 +323,23 @@ Public Class GestionTests
         Assert.Empty(mensajes)
     End Sub
 
-    ' Closing the document opened with a double click on its title leaves a list that can still
-    ' paint itself (under Mono its paint failed once the columns were gone, and the program closed).
+    ' Closing the document opened with a double click on its title, and a new search after a
+    ' click on a title, leave a list that can still paint itself (under Mono its paint failed once
+    ' the columns were gone, and the program closed).
     <Fact>
     Public Sub CerrarElDocumentoAbiertoDejaUnaListaQueSePinta()
         acciones("FormaBuscarLibro") = Sub(f)
                                            control(f, "txtBusqueda").Text = "970001"
-                                           CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button).PerformClick()
+                                           Dim buscar = CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button)
+                                           buscar.PerformClick()
                                            Dim grid = CType(control(f, "dgvLibros"), DataGridView)
                                            grid.CurrentCell = grid.Rows(0).Cells(2)
                                            llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(2, 0))
                                            grid.DrawToBitmap(New System.Drawing.Bitmap(grid.Width, grid.Height), grid.ClientRectangle)
+                                           buscar.PerformClick()
+                                           grid.CurrentCell = grid.Rows(0).Cells(2)
+                                           AddHandler Application.ThreadException, Sub(s, e) mensajes.Add(e.Exception.Message)
+                                           buscar.PerformClick()
                                            f.Close()
                                        End Sub
         acciones("FormaLibros") = Sub(f) llamar(f, "btnSalir_Click", f, EventArgs.Empty)

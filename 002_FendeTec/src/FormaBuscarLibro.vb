@@ -25,12 +25,21 @@ Public Class FormaBuscarLibro
         Me.Cursor = Cursors.WaitCursor
         ' Clearing DataSource first makes the grid drop the previous result's rows and columns
         ' before rebinding.
-        dgvLibros.DataSource = Nothing
+        vaciarLista()
         dgvLibros.Refresh()
         dgvLibros.DataSource = BarradeBusquedaLibros1.datosLibros
         adecuarColumnas()
 
         Me.Cursor = Cursors.Default
+    End Sub
+    ' Mono's grid keeps painting from the column it last scrolled to, and fails once its columns
+    ' are gone: the current cell goes back to the first column before they go.
+    Private Sub vaciarLista()
+        If dgvLibros.CurrentRow IsNot Nothing Then
+            dgvLibros.Columns(0).Visible = True
+            dgvLibros.CurrentCell = dgvLibros.CurrentRow.Cells(0)
+        End If
+        dgvLibros.DataSource = Nothing
     End Sub
     Private Sub adecuarColumnas()
 
@@ -120,13 +129,9 @@ Public Class FormaBuscarLibro
                     FormaLibros.CargarDatos(nuli)
                     FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
                     FormaLibros.ShowDialog()
-                    ' Mono's grid keeps painting from the column it last scrolled to, and fails once its
-                    ' columns are gone: the current cell goes back to the first column before they go.
-                    dgvLibros.Columns(0).Visible = True
-                    dgvLibros.CurrentCell = unRegistro.Cells(0)
                     ' The grid is emptied after editing, so a new search is needed to see the
                     ' changes.
-                    dgvLibros.DataSource = Nothing
+                    vaciarLista()
                 End If
             End If
         Catch ex As Exception
@@ -150,10 +155,7 @@ Public Class FormaBuscarLibro
                     FormaLibros.CargarDatos(nuli)
                     FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
                     FormaLibros.ShowDialog()
-                    ' Back to the first column before the columns go, as above.
-                    dgvLibros.Columns(0).Visible = True
-                    dgvLibros.CurrentCell = unRegistro.Cells(0)
-                    dgvLibros.DataSource = Nothing
+                    vaciarLista()
                 End If
             End If
         Catch ex As Exception
