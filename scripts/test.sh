@@ -5,8 +5,11 @@ cd "$(dirname "$0")/.."
 dotnet build FendeTec.slnx -nologo -v q -clp:ErrorsOnly || exit 1
 runner=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
-xvfb-run -a mono "$runner" FendeTec.Tests/bin/Debug/net48/FendeTec.Tests.dll "$@" 2>&1 | tee /tmp/fendetec-tests.log
-rc=${PIPESTATUS[0]}
+# Into a file, not a pipe: a daemon that a started program leaves behind (Dillo's dpid) keeps its
+# output open, and a pipe would never end.
+xvfb-run -a mono "$runner" FendeTec.Tests/bin/Debug/net48/FendeTec.Tests.dll "$@" >/tmp/fendetec-tests.log 2>&1
+rc=$?
+cat /tmp/fendetec-tests.log
 linea=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" /tmp/fendetec-tests.log | tail -n 1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$linea")
 errores=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$linea")
