@@ -111,14 +111,9 @@ Public Class FormaBaseCRUD
         
          Dim ctrl As Control
 
-         ' Mono's grid keeps painting from the column it last scrolled to, and fails once its
-         ' columns are gone: the current cell goes back to the first column while they are there,
-         ' before the fields below are cleared (moving it reloads them).
+         ' Before the fields below are cleared, as moving the current cell reloads them.
          For Each grid As DataGridView In Controls.OfType(Of DataGridView)()
-             If grid.CurrentRow IsNot Nothing Then
-                 grid.Columns(0).Visible = True
-                 grid.CurrentCell = grid.CurrentRow.Cells(0)
-             End If
+             volverAPrimeraColumna(grid)
          Next
 
          For Each ctrl In Controls

@@ -32,13 +32,8 @@ Public Class FormaBuscarLibro
 
         Me.Cursor = Cursors.Default
     End Sub
-    ' Mono's grid keeps painting from the column it last scrolled to, and fails once its columns
-    ' are gone: the current cell goes back to the first column before they go.
     Private Sub vaciarLista()
-        If dgvLibros.CurrentRow IsNot Nothing Then
-            dgvLibros.Columns(0).Visible = True
-            dgvLibros.CurrentCell = dgvLibros.CurrentRow.Cells(0)
-        End If
+        volverAPrimeraColumna(dgvLibros)
         dgvLibros.DataSource = Nothing
     End Sub
     Private Sub adecuarColumnas()

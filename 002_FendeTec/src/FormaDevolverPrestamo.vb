@@ -74,13 +74,7 @@ Public Class FormaDevolverPrestamo
             limpiar()
             MessageBox.Show("Documento devuelto", "Mensaje", MessageBoxButtons.OK)
 
-            ' A returned document that members have reserved is offered to one of them.
-            Dim dalReservas As New DALRESERVAS
-            If dalReservas.reservado(NULI) IsNot Nothing Then
-                Dim forma As New FormaAsignacionReserva
-                forma.NULI = NULI
-                forma.ShowDialog()
-            End If
+            ofrecerReserva(NULI)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try

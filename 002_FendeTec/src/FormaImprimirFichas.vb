@@ -1,11 +1,11 @@
-Imports CrystalDecisions.CrystalReports.Engine
 Imports Servicios.dataAccessHandler
-Imports System.Drawing.Printing
 Imports datos
 
 Public Class FormaImprimirFichas
     ' Orden de DALlIBROS.listar_ficha: 1 autor, 12 autor y título, 13 CDU y título, 14 autor y segundo autor.
     Dim ordenamiento As Integer = 1
+    ' The texts of the card report's formula fields, also used by FormaLibros' Imprimir.
+    Friend Shared ReadOnly formulasFicha As New Dictionary(Of String, String) From {{"xautor", """Autor/Director/Artista/Compositor"""}, {"cabecera", """Ficha de Libro """}}
 
     Private Sub FormaImprimirFichas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         btnImprimir.Text = impresoraPorDefecto
@@ -26,31 +26,9 @@ Public Class FormaImprimirFichas
 
     Private Sub reporteFichas(porPrinter As Boolean)
         Try
-            Dim reporte As New ReportDocument
-            reporte.FileName = directorioReportes & "AUTORI.rpt"
-            Dim DT As New DataTable
             Dim DALLibros As New DALlIBROS
             Dim listaMarcados As List(Of VLibros) = DALLibros.listar_ficha(ordenamiento).ToList()
-
-            If listaMarcados.Count <> 0 Then
-                DT = ConvertToDataTable(listaMarcados)
-                reporte.Load(reporte.FileName)
-                reporte.SetDataSource(DT)
-                reporte.DataDefinition.FormulaFields("xautor").Text = """Autor/Director/Artista/Compositor"""
-                reporte.DataDefinition.FormulaFields("cabecera").Text = """Ficha de Libro """
-            Else
-                MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
-                Exit Sub
-            End If
-
-            If porPrinter = False Then
-                Dim forma As New FormaReporte(reporte)
-                forma.ShowDialog()
-            Else
-                Dim printerName As New PrinterSettings
-                printerName.PrinterName = btnImprimir.Text
-                reporte.PrintToPrinter(printerName, New PageSettings(), False)
-            End If
+            reporteDeLibros(directorioReportes & "AUTORI.rpt", listaMarcados, formulasFicha, If(porPrinter, btnImprimir.Text, Nothing))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

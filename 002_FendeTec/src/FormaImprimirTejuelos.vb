@@ -1,6 +1,4 @@
-Imports CrystalDecisions.CrystalReports.Engine
 Imports Servicios.dataAccessHandler
-Imports System.Drawing.Printing
 Imports datos
 
 Public Class FormaImprimirTejuelos
@@ -24,31 +22,10 @@ Public Class FormaImprimirTejuelos
 
     Private Sub reporteTejuelos(porPrinter As Boolean)
         Try
-            Dim reporte As New ReportDocument
-            reporte.FileName = tejueloPorDefecto
-            Dim DT As New DataTable
             Dim DALLibros As New DALlIBROS
             ' Los marcados, en el orden de la CDU.
             Dim listaMarcados As List(Of VLibros) = DALLibros.listar_marcados(3).ToList()
-
-            If listaMarcados.Count <> 0 Then
-                DT = ConvertToDataTable(listaMarcados)
-                reporte.Load(reporte.FileName)
-                reporte.SetDataSource(DT)
-                reporte.DataDefinition.FormulaFields("centro").Text = """" & centro & """"
-            Else
-                MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
-                Exit Sub
-            End If
-
-            If porPrinter = False Then
-                Dim forma As New FormaReporte(reporte)
-                forma.ShowDialog()
-            Else
-                Dim printerName As New PrinterSettings
-                printerName.PrinterName = btnImprimir.Text
-                reporte.PrintToPrinter(printerName, New PageSettings(), False)
-            End If
+            reporteDeLibros(tejueloPorDefecto, listaMarcados, New Dictionary(Of String, String) From {{"centro", """" & centro & """"}}, If(porPrinter, btnImprimir.Text, Nothing))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -168,14 +168,7 @@ Partial Public Class FormaLibros
 
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
         ' The card of the document shown, through the report of Imprimir Fichas.
-        Dim reporte As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        reporte.FileName = directorioReportes & "AUTORI.rpt"
-        reporte.Load(reporte.FileName)
-        reporte.SetDataSource(ConvertToDataTable((New DALVlIBROS).listar_uno(Nuli).ToList))
-        reporte.DataDefinition.FormulaFields("xautor").Text = """Autor/Director/Artista/Compositor"""
-        reporte.DataDefinition.FormulaFields("cabecera").Text = """Ficha de Libro """
-        Dim forma As New FormaReporte(reporte)
-        forma.ShowDialog()
+        reporteDeLibros(directorioReportes & "AUTORI.rpt", (New DALVlIBROS).listar_uno(Nuli).ToList, FormaImprimirFichas.formulasFicha, Nothing)
     End Sub
 
 

@@ -53,13 +53,7 @@ Public Class FormaRapido
                 Dim multa As String = dal.calcularMulta(NULI, socioPrestamo)
                 dal.devolver(NULI, socioPrestamo)
                 lstOperaciones.Items.Add("Devuelto " & NULI & " " & libro.TITU & ". Multa: " & multa)
-                ' A returned document that members have reserved is offered to one of them.
-                Dim dalReservas As New DALRESERVAS
-                If dalReservas.reservado(NULI) IsNot Nothing Then
-                    Dim forma As New FormaAsignacionReserva
-                    forma.NULI = NULI
-                    forma.ShowDialog()
-                End If
+                ofrecerReserva(NULI)
                 Exit Sub
             End If
 

@@ -87,6 +87,56 @@ Module rutinasComunes
         End Try
         Return False
     End Function
+    ''' <summary>
+    ''' A returned document that members have reserved is offered to one of them.
+    ''' </summary>
+    Sub ofrecerReserva(NULI As Double)
+        Dim dalReservas As New DALRESERVAS
+        If dalReservas.reservado(NULI) IsNot Nothing Then
+            Dim forma As New FormaAsignacionReserva
+            forma.NULI = NULI
+            forma.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid keeps painting from the column it last scrolled to, and fails once its columns
+    ''' are gone: the current cell goes back to the first column while they are there.
+    ''' </summary>
+    Sub volverAPrimeraColumna(grid As DataGridView)
+        If grid.CurrentRow IsNot Nothing Then
+            grid.Columns(0).Visible = True
+            grid.CurrentCell = grid.CurrentRow.Cells(0)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Report file archivo with the documents given and the texts of its formula fields: shown in
+    ''' FormaReporte, or printed on the printer named by impresora. With no documents, only a
+    ''' message.
+    ''' </summary>
+    Sub reporteDeLibros(archivo As String, libros As List(Of VLibros), formulas As Dictionary(Of String, String), impresora As String)
+        If libros.Count = 0 Then
+            MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+            Exit Sub
+        End If
+        Dim reporte As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        reporte.FileName = archivo
+        reporte.Load(reporte.FileName)
+        reporte.SetDataSource(ConvertToDataTable(libros))
+        For Each formula In formulas
+            reporte.DataDefinition.FormulaFields(formula.Key).Text = formula.Value
+        Next
+        If impresora Is Nothing Then
+            Dim forma As New FormaReporte(reporte)
+            forma.ShowDialog()
+        Else
+            Dim printerName As New Printing.PrinterSettings
+            printerName.PrinterName = impresora
+            reporte.PrintToPrinter(printerName, New Printing.PageSettings(), False)
+        End If
+    End Sub
+
     ReadOnly Property nroMaxPrestamosPorSocio As Integer
         Get
             Dim bd As New DALPARAMETROS
