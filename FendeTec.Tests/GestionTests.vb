@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Threading
 Imports Form = System.Windows.Forms.Form
 
@@ -347,6 +347,31 @@ Public Class GestionTests
         Assert.Empty(mensajes)
     End Sub
 
+    ' J54, J66: Limpiar in a document opened from the list, then closing it, leaves no message,
+    ' and the next search lists the documents.
+    <Fact>
+    Public Sub J54_LimpiarEnElDocumentoAbiertoDesdeLaLista()
+        Dim filas As Integer
+        acciones("FormaBuscarLibro") = Sub(f)
+                                           control(f, "txtBusqueda").Text = "970001"
+                                           Dim buscar = CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button)
+                                           buscar.PerformClick()
+                                           Dim grid = CType(control(f, "dgvLibros"), DataGridView)
+                                           grid.CurrentCell = grid.Rows(0).Cells(2)
+                                           llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(2, 0))
+                                           buscar.PerformClick()
+                                           filas = CType(control(f, "dgvLibros"), DataGridView).Rows.Count
+                                           f.Close()
+                                       End Sub
+        acciones("FormaLibros") = Sub(f)
+                                      llamar(f, "btnLimpiar_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnSalir_Click", f, EventArgs.Empty)
+                                  End Sub
+        menu("ModificarCatálogoToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+        Assert.Equal(1, filas)
+    End Sub
+
     ' J54, J59: after Buscar by number, or Buscar with no number and a move to the last document,
     ' Aceptar saves the document shown and leaves the one opened first as it was.
     <Fact>
@@ -385,7 +410,7 @@ Public Class GestionTests
     Public Sub J56_ElPrimerElementoDeCadaListaSeGuarda()
         ejecutar("UPDATE LIBROS SET GENE = 5, PUBL = 2, IDIO = 1 WHERE NULI = 970001")
         editar(970001, Sub(f)
-                           For Each par In {({"cmbGene", "cmbGene_SelectedValueChanged"}), ({"cmbPUBL", "cmbPUBL_SelectedValueChanged"}), ({"cmbIdio", "cmbIdio_SelectionChangeCommitted"})}
+                           For Each par In {({"cmbGene", "cmbGene_SelectionChangeCommitted"}), ({"cmbPUBL", "cmbPUBL_SelectionChangeCommitted"}), ({"cmbIdio", "cmbIdio_SelectionChangeCommitted"})}
                                llamar(f, par(0) & "_DropDown", f, EventArgs.Empty)
                                CType(control(f, par(0)), ComboBox).SelectedIndex = 0
                                llamar(f, par(1), f, EventArgs.Empty)
@@ -396,6 +421,34 @@ Public Class GestionTests
             Dim l = db.LIBROS.Find(970001.0)
             Assert.Equal({4, 1, 4}, {l.GENE, l.PUBL, l.IDIO})
         End Using
+    End Sub
+
+    ' J51, J56, J59: a click on the genre, audience and language lists with no pick keeps what is
+    ' stored, and opening the language list keeps the genre picked.
+    <Fact>
+    Public Sub J56_AbrirUnaListaSinElegirNoCambiaElDocumento()
+        Dim genero As String = Nothing
+        ejecutar("UPDATE LIBROS SET GENE = 5, PUBL = 2, IDIO = 1 WHERE NULI = 970001")
+        editar(970001, Sub(f)
+                           For Each manejador In {"cmbGene_Click", "cmbGene_DropDown", "cmbPUBL_Click", "cmbPUBL_DropDown", "cmbIdio_DropDown"}
+                               llamar(f, manejador, f, EventArgs.Empty)
+                           Next
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        editar(970002, Sub(f)
+                           llamar(f, "cmbGene_DropDown", f, EventArgs.Empty)
+                           CType(control(f, "cmbGene"), ComboBox).SelectedValue = 7
+                           llamar(f, "cmbGene_SelectionChangeCommitted", f, EventArgs.Empty)
+                           llamar(f, "cmbIdio_DropDown", f, EventArgs.Empty)
+                           genero = control(f, "cmbGene").Text
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Using db As New syverexEntities
+            Dim l = db.LIBROS.Find(970001.0)
+            Assert.Equal({5, 2, 1}, {l.GENE, l.PUBL, l.IDIO})
+            Assert.Equal(7, db.LIBROS.Find(970002.0).GENE)
+        End Using
+        Assert.Equal("Ensayo", genero)
     End Sub
 
     ' J60: Imprimir shows the card of the document on screen, through Imprimir Fichas' report.

@@ -122,7 +122,7 @@ Public Class FormaBuscarLibro
                     ' Unlike Aceptar, this path loads the record and hands the editor the current
                     ' result list.
                     FormaLibros.CargarDatos(nuli)
-                    FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
+                    FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros.ToList
                     FormaLibros.ShowDialog()
                     ' The grid is emptied after editing, so a new search is needed to see the
                     ' changes.
@@ -148,7 +148,7 @@ Public Class FormaBuscarLibro
                     FormaLibros.Nuli = nuli
                     FormaLibros.modificando = True
                     FormaLibros.CargarDatos(nuli)
-                    FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros
+                    FormaLibros.bsLibros.DataSource = BarradeBusquedaLibros1.datosLibros.ToList
                     FormaLibros.ShowDialog()
                     vaciarLista()
                 End If

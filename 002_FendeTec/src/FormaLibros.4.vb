@@ -536,7 +536,7 @@ Partial Public Class FormaLibros
         Catch ex As Exception
 
         End Try
-        cmbGene.SelectedIndex = -1
+        cmbIdio.SelectedIndex = -1
     End Sub
 
     Private Sub llenaComboForm1()
@@ -600,7 +600,7 @@ Partial Public Class FormaLibros
     End Sub
 
 
-    Private Sub cmbGene_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbGene.SelectedValueChanged
+    Private Sub cmbGene_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbGene.SelectionChangeCommitted
         If cmbGene.SelectedIndex <> -1 Then
             txtGENE.Text = cmbGene.SelectedValue
         End If
@@ -662,7 +662,7 @@ Partial Public Class FormaLibros
     Private Sub cmbPUBL_DropDown(sender As Object, e As EventArgs) Handles cmbPUBL.DropDown
         llenaCombosPUBL()
     End Sub
-    Private Sub cmbPUBL_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbPUBL.SelectedValueChanged
+    Private Sub cmbPUBL_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbPUBL.SelectionChangeCommitted
         If cmbPUBL.SelectedIndex <> -1 Then
             txtPUBL.Text = cmbPUBL.SelectedValue
         End If
