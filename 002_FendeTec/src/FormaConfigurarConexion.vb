@@ -216,6 +216,7 @@ Public Class FormaConfigurarConexion
         ' other than 2 restart the application; option 2 exits.
         If opcionSeleccion <> 2 And MessageBox.Show("La aplicación se va a reiniciar", "Mensaje", MessageBoxButtons.OK) = Windows.Forms.DialogResult.OK Then
             Application.Restart()
+            End
         Else
             Application.Exit()
         End If

@@ -87,6 +87,7 @@ Public Class FormaInicializarDatos
         ' With only an OK button the result is always OK, so the restart always follows the save.
         If MessageBox.Show("La aplicación se va a reiniciar", "Mensaje", MessageBoxButtons.OK) = DialogResult.OK Then
             Application.Restart()
+            End
         End If
 
     End Sub

@@ -73,6 +73,7 @@ Public Class FormaParametrosConexion
         If MessageBox.Show("La aplicación se va a reiniciar", "Mensaje", MessageBoxButtons.OK) = Windows.Forms.DialogResult.OK Then
             ' Reiniciar para leer la nueva configuración
             System.Windows.Forms.Application.Restart()
+            End
         End If
 
     End Sub
