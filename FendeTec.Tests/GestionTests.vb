@@ -1,4 +1,4 @@
-﻿Imports System.Reflection
+Imports System.Reflection
 Imports System.Threading
 Imports Form = System.Windows.Forms.Form
 
@@ -360,7 +360,7 @@ Public Class GestionTests
                                            grid.CurrentCell = grid.Rows(0).Cells(2)
                                            llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(2, 0))
                                            buscar.PerformClick()
-                                           filas = CType(control(f, "dgvLibros"), DataGridView).Rows.Count
+                                           filas = grid.Rows.Count
                                            f.Close()
                                        End Sub
         acciones("FormaLibros") = Sub(f)
