@@ -456,7 +456,6 @@ Partial Class FormaLibros
         'cmbPUBL
         '
         Me.cmbPUBL.FormattingEnabled = True
-        Me.cmbPUBL.ItemHeight = 13
         Me.cmbPUBL.Location = New System.Drawing.Point(14, 270)
         Me.cmbPUBL.Name = "cmbPUBL"
         Me.cmbPUBL.Size = New System.Drawing.Size(340, 21)
