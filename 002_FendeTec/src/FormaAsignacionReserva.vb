@@ -10,7 +10,7 @@ Public Class FormaAsignacionReserva
     Private Sub cargarDatos()
         Dim Valor As VLibros
 
-        Dim fuenteNegrita As New System.Drawing.Font("New Times Roman", 11, FontStyle.Bold)
+        Dim fuenteNegrita As New System.Drawing.Font("Times New Roman", 11, FontStyle.Bold)
         Dim fuenteNormal As New System.Drawing.Font("Times New Roman", 10, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
         Dim DAFvlibros As New Servicios.dataAccessHandler.DALVlIBROS()
 
