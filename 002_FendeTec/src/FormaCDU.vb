@@ -3,7 +3,7 @@ Imports datos
 
 ''' <summary>
 ''' Maintenance screen for code–subject pairs. An edit keeps the pair as it was loaded in OLDCDU
-''' from Modificar_Click until Aceptar_Click.
+''' from Modificar_Click until Aceptar_Click or Cancelar_Click.
 ''' </summary>
 Public Class FormaCDU
     Inherits FormaBaseCRUD
@@ -114,6 +114,7 @@ Public Class FormaCDU
     Private Sub Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.bloquearTextos()
         Me.DataGridView1.Enabled = True
+        OLDCDU = Nothing
     End Sub
     Private Sub Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If txtNUCO.TextLength = 0 Then Exit Sub
