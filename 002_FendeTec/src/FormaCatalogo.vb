@@ -74,7 +74,7 @@ Public Class FormaCatalogo
                 ruta.DataDefinition.FormulaFields("xcol7").Text = "" + Chr(34) + "Ti." + Chr(34) + ""
                 ' The header takes the field name from GroupBox1.Text, which cmbCampo_TextChanged
                 ' sets to the chosen field.
-                ruta.DataDefinition.FormulaFields("cabecera").Text = "" + Chr(34) + Me.GroupBox1.Text + " de " + txtDesde.Text + " a " + txtHasta.Text + Chr(34) + ""
+                ruta.DataDefinition.FormulaFields("cabecera").Text = "" + Chr(34) + Me.GroupBox1.Text + " de " + txtDesde.Text.Replace(Chr(34), Chr(34) + Chr(34)) + " a " + txtHasta.Text.Replace(Chr(34), Chr(34) + Chr(34)) + Chr(34) + ""
                 ruta.DataDefinition.FormulaFields("centro").Text = "" + Chr(34) + rutinasComunes.centro + Chr(34) + ""
                 Dim frmr As New FormaReporte(ruta)
                 frmr.ShowDialog()
@@ -82,6 +82,7 @@ Public Class FormaCatalogo
                 Windows.Forms.MessageBox.Show("No se encontraron registros con los criterios seleccionados", "Mensaje", MessageBoxButtons.OK)
             End If
         Catch ex As Exception
+            Windows.Forms.MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub
 
