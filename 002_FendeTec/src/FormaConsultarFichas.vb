@@ -83,6 +83,7 @@ Public Class FormaConsultarFichas
         'Creamos el objeto brush para dibujar el gradiante
         Dim brushGradiant As Brush = New Global.System.Drawing.Drawing2D.LinearGradientBrush(rab, Color.White, colorLibro, Global.System.Drawing.Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(brushGradiant, rab)
+        brushGradiant.Dispose()
     End Sub
 
 
@@ -223,7 +224,8 @@ Public Class FormaConsultarFichas
                 RaterValoracion.CurrentRating = libro.VALO
                 RaterValoracion.Visible = True
 
-
+            Else
+                RaterValoracion.Visible = False
             End If
         Catch ex As Exception
 
@@ -257,6 +259,7 @@ Public Class FormaConsultarFichas
         '  21   VHS 
         '  23   DVD PERIODICOS 
         '///////////////Elijo la presentacion para libros y revistas
+        RichTextBox1.Clear()
         If (libro.TIPO = 0) Then
 
             detalleLibro = concatenar("", "", libro.CIUD, ". ", Nothing)
