@@ -55,10 +55,14 @@ Public Class FormaCumpleanerosMes
                 End With
             Else
                 MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+                reporteDoc.Dispose()
                 Exit Sub
             End If
             forma = New FormaReporte(reporteDoc)
             forma.ShowDialog()
+            forma.Dispose()
+            reporteDoc.Close()
+            reporteDoc.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

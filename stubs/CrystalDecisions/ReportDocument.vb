@@ -25,6 +25,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Me.FileName = filename
         End Sub
 
+        ' The engine's Close releases the loaded report; this stand-in holds no engine resources.
+        Public Sub Close()
+        End Sub
+
         Public Sub SetDataSource(ByVal dataSet As DataSet)
             tablas.Clear()
             tablas.AddRange(dataSet.Tables.Cast(Of DataTable)())
