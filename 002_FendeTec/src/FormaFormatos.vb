@@ -206,11 +206,12 @@ Public Class FormaFormatos
             Dim currentRow As DataGridViewRow = DataGridView1.CurrentRow
 
             If Not currentRow Is Nothing Then
-                txtNomb.Text = currentRow.Cells("NOMB").Value
-                lblNUFO.Text = currentRow.Cells("NUFO").Value
-                lblIDForm.Text = currentRow.Cells("IdForm").Value
+                txtNomb.Text = Convert.ToString(currentRow.Cells("NOMB").Value)
+                lblNUFO.Text = Convert.ToString(currentRow.Cells("NUFO").Value)
+                lblIDForm.Text = Convert.ToString(currentRow.Cells("IdForm").Value)
             End If
         Catch ex As Exception
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
 
@@ -233,6 +234,7 @@ Public Class FormaFormatos
 
         Catch ex As Exception
 
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
     Private Sub configurarGrid()
