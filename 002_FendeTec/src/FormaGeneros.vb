@@ -66,6 +66,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
 
         If Tabla.Count = 0 Then
             MessageBox.Show("No hay datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+            myReportDocument.Dispose()
             Exit Sub
         End If
 
@@ -79,6 +80,9 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         myReportDocument.DataDefinition.FormulaFields("centro").Text = """" & rutinasComunes.centro & """"
         myForm = New FormaReporte(myReportDocument)
         myForm.ShowDialog()
+        myForm.Dispose()
+        myReportDocument.Close()
+        myReportDocument.Dispose()
 
     End Sub
 
@@ -152,13 +156,14 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
     End Sub
 
     ''' <summary>
-    ''' Expects anterior to have been set by Modificar_Click.
+    ''' With anterior Nothing (no edit in progress) the typed name is inserted; otherwise the genre
+    ''' in the snapshot is modified.
     ''' </summary>
     Private Sub grabarRegistro()
         Try
             Dim dal As New Servicios.dataAccessHandler.DALGENECINE
 
-            If Len(anterior.NUGE) = 0 Then
+            If anterior Is Nothing Then
                 ' nuevo record
                 dal.insertar(txtNomb.Text, _tipoGenero)
             Else
