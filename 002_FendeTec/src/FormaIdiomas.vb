@@ -83,6 +83,7 @@ Public Class FormaIdiomas
     Private Sub Cancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         bloquearTextos()
         DataGridView1.Enabled = True
+        anterior = Nothing
     End Sub
     Private Sub Eliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If txtNomb.TextLength = 0 Then Exit Sub
@@ -129,8 +130,8 @@ Public Class FormaIdiomas
     Private Sub grabarRegistro()
         Dim DAL As New Servicios.dataAccessHandler.DALIDIOMAS
         Try
-            ' An empty NUID means the record is new, so it is inserted rather than modified.
-            If Len(anterior.NUID) = 0 Then
+            ' No snapshot (no edit in progress, or Limpiar pressed) means the name is inserted.
+            If anterior Is Nothing Then
                 DAL.insertar(txtNomb.Text)
             Else
                 Dim nuevo As New IDIOMAS
@@ -197,7 +198,7 @@ Public Class FormaIdiomas
                 configurarGrid()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
     Private Sub configurarGrid()
