@@ -43,8 +43,9 @@ Public Class FormaImprimirCarnets
     End Sub
 
     Private Sub reporteCarnets(porPrinter As Boolean, reporte As String)
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
-            Dim rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             rpt.FileName = directorioReportes & reporte
             Dim dt As New DataTable
             Dim lDal As New DALVSOCIOS
@@ -79,6 +80,11 @@ Public Class FormaImprimirCarnets
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            If rpt IsNot Nothing Then
+                rpt.Close()
+                rpt.Dispose()
+            End If
         End Try
 
     End Sub
