@@ -27,6 +27,7 @@ Public Class FormaInformacion
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
