@@ -27,6 +27,7 @@ Public Class FormaInformacionGeneral
             DataGridView1.Columns("orden").Visible = False
             DataGridView1.Columns("Ejemplares").DefaultCellStyle.Format = "0"
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
