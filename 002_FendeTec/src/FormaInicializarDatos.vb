@@ -242,6 +242,7 @@ Public Class FormaInicializarDatos
     ''' </summary>
     Private Sub cmbServers_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbServers.SelectedValueChanged
         chkSufijo.Checked = False
+        btnOK.Enabled = False
         btnProbar.Enabled = True ' Habilita botón al hacer algún cambio
     End Sub
 
@@ -318,16 +319,16 @@ Public Class FormaInicializarDatos
                 Try
 
                     eliminarLicencia("licencia.lic")
-                    ' Errors while dropping are swallowed, so creation is attempted anyway.
+                    ' Errors while dropping are passed on, so creation is not attempted.
                     eliminarBD(cmbBD.Text, cmbServers.Text)
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             End If
 
-            ' crearBaseDeDatos reports its own errors and does not throw, so the init script runs
-            ' even if creation failed.
+            ' crearBaseDeDatos reports its own errors and rethrows them, so the init script runs
+            ' only if creation succeeded.
             crearBaseDeDatos(cmbServers.Text, cmbBD.Text, "C:\datos", "c:\datos")
             ' Blocks the UI thread for 3 seconds before the script runs.
             Threading.Thread.Sleep(3000)
@@ -425,6 +426,7 @@ Public Class FormaInicializarDatos
             MessageBox.Show("Database is created successfully", "MyProgram", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As System.Exception
             MessageBox.Show(ex.ToString)
+            Throw
         Finally
             If cnn.State = ConnectionState.Open Then
                 cnn.Close()
