@@ -135,6 +135,7 @@ Partial Class FormaLibrodeREgistro
         'rdesde
         '
         Me.rdesde.Location = New System.Drawing.Point(28, 41)
+        Me.rdesde.Maximum = New Decimal(New Integer() {9999999, 0, 0, 0})
         Me.rdesde.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.rdesde.Name = "rdesde"
         Me.rdesde.Size = New System.Drawing.Size(120, 20)
