@@ -24,6 +24,7 @@ Public Class FormaLibrodeREgistro
         ' With an empty range the method stops here, so no report is loaded, shown or exported.
         If ls.Count = 0 Then
             MessageBox.Show("No hay datos para generar informe", "Mensaje", MessageBoxButtons.OK)
+            docu.Dispose()
             Exit Sub
         End If
         dt = ConvertToDataTable(ls)
@@ -57,6 +58,8 @@ Public Class FormaLibrodeREgistro
             Dim imp As New FormaReporte(docu)
             imp.ShowDialog()
         End If
+        docu.Close()
+        docu.Dispose()
 
 
     End Sub
