@@ -113,15 +113,18 @@ Partial Public Class FormaLibros
     End Sub
 
     Public Overridable Sub btnModificar_Click(sender As Object, e As EventArgs) Handles btnModificar.Click
-        ' If modificar throws partway, the buttons already switched stay switched and modificando
-        ' stays False.
+        ' If modificar throws after the snapshot, the buttons already switched stay switched and
+        ' modificando stays False.
         Try
             modificar()
         Catch ex As Exception
-
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
     Private Sub modificar()
+        Dim d As New DALlIBROS
+        ' Snapshot of the record for Nuli, taken before the fields become editable.
+        anterior = d.listar_libro(Me.Nuli)
         Me.btnAceptar.Enabled = True
         Me.btnCancelar.Enabled = True
         Me.btnModificar.Enabled = False
@@ -129,9 +132,6 @@ Partial Public Class FormaLibros
         Me.btnAddRef.Enabled = True
         Me.btnRemoveRef.Enabled = True
         Me.btnDuplicar.Enabled = False
-        Dim d As New DALlIBROS
-        ' Snapshot of the record for Nuli, taken before the fields become editable.
-        anterior = d.listar_libro(Me.Nuli)
         habilitarTextos(True)
         modificando = True
     End Sub
@@ -147,8 +147,8 @@ Partial Public Class FormaLibros
 
     Public Overridable Sub btnAceptar_Click(sender As Object, e As EventArgs) Handles btnAceptar.Click
         ' Buttons switch back before saving. If grabarRegistro or limpiarTextos throws, Exit Sub
-        ' leaves the fields enabled, modificando True and anterior kept, while Aceptar and
-        ' Cancelar stay disabled.
+        ' leaves the fields enabled, modificando True and anterior kept, with Aceptar and
+        ' Cancelar enabled again.
         Me.btnAceptar.Enabled = False
         Me.btnCancelar.Enabled = False
         Me.btnModificar.Enabled = True
@@ -160,6 +160,10 @@ Partial Public Class FormaLibros
 
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)
+            Me.btnAceptar.Enabled = True
+            Me.btnCancelar.Enabled = True
+            Me.btnModificar.Enabled = False
+            Me.btnDuplicar.Enabled = False
             Exit Sub
         End Try
         Me.habilitarTextos(False)
