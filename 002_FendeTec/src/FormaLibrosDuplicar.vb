@@ -65,7 +65,7 @@ Public Class FormaLibrosDuplicar
                     dtv.Enabled = True
                     ' Clears the grid's binding so rows from the previous record do not stay on
                     ' screen.
-                    dtv.DataSource = ""
+                    dtv.DataSource = Nothing
                     dtv.Refresh()
                 End If
                 If TypeOf c1 Is Label Then
@@ -167,9 +167,8 @@ Public Class FormaLibrosDuplicar
                     If txtCONTMEMO.TextLength > 0 Then
                         contenido = txtCONTMEMO.Text
                         Dim daContenido As New dataAccessHandler.DALCONTENIDO
-                        ' Contents are stored under the number in txtNuli at this moment, which is
-                        ' replaced by the inserted number only on the next line.
-                        daContenido.insertar(txtNuli.Text, contenido)
+                        ' Contents are stored under the number returned by the insert.
+                        daContenido.insertar(resultadoInsert, contenido)
                     End If
                     txtNuli.Text = resultadoInsert
                     Nuli = txtNuli.Text
@@ -246,7 +245,7 @@ Public Class FormaLibrosDuplicar
 
     Private Sub asignarValor(ByRef libro As LIBROS, ByVal fecha As DateTimePicker)
         Try
-            If fecha.Value = CType("SOLI", DateTime) Then
+            If fecha.Tag = "SOLI" Then
                 libro.SOLI = fecha.Value
             End If
         Catch ex As Exception
@@ -664,6 +663,11 @@ Public Class FormaLibrosDuplicar
             txtGENE.Text = cmbGene.SelectedValue
         End If
     End Sub
+    Private Sub cmbGene_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbGene.SelectionChangeCommitted
+        If cmbGene.SelectedIndex <> -1 Then
+            txtGENE.Text = cmbGene.SelectedValue
+        End If
+    End Sub
     Private Sub txtFORM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFORM.TextChanged
         Dim daFORMATO As New dataAccessHandler.DALFORM
         If txtFORM.TextLength > 0 Then
@@ -672,7 +676,7 @@ Public Class FormaLibrosDuplicar
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        If TextBox1.TextLength > 0 Then
+        If TextBox1.TextLength > 0 AndAlso IsDate(TextBox1.Text) Then
             DateTimePicker1.Value = CDate(TextBox1.Text)
         End If
     End Sub
@@ -712,6 +716,12 @@ Public Class FormaLibrosDuplicar
 
     Private Sub cmbPUBL_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPUBL.SelectedValueChanged
         If Me.cmbPUBL.SelectedIndex > 0 Then
+            Me.txtPUBL.Text = Me.cmbPUBL.SelectedValue
+        End If
+    End Sub
+
+    Private Sub cmbPUBL_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPUBL.SelectionChangeCommitted
+        If Me.cmbPUBL.SelectedIndex <> -1 Then
             Me.txtPUBL.Text = Me.cmbPUBL.SelectedValue
         End If
     End Sub
@@ -812,8 +822,8 @@ Public Class FormaLibrosDuplicar
             ' one.
             Dim nombreRandom As String = rutinasComunes.directorioPortadas + foto
             If txtFOTO.TextLength > 0 Then
-                ' Image.FromFile keeps the file open for as long as the image is in use.
-                PictureBox1.Image = Image.FromFile(nombreRandom)
+                ' The file is read into memory, so it is not kept open while the image is shown.
+                ponerImagen(nombreRandom)
             End If
         Catch ex As Exception
 
@@ -824,8 +834,14 @@ Public Class FormaLibrosDuplicar
         If OpenFileDialog1.ShowDialog = DialogResult.OK Then
             ' The chosen image is only shown here; it is written to disk under the record number
             ' when Aceptar is pressed.
-            PictureBox1.Image = Image.FromFile(OpenFileDialog1.FileName)
+            ponerImagen(OpenFileDialog1.FileName)
         End If
+    End Sub
+
+    Private Sub ponerImagen(ByVal ruta As String)
+        Dim previa As Image = PictureBox1.Image
+        PictureBox1.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(ruta)))
+        If previa IsNot Nothing Then previa.Dispose()
     End Sub
 
     Private Sub txtTipo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTipo.TextChanged
@@ -881,6 +897,7 @@ Public Class FormaLibrosDuplicar
             dalVcl_Refe.eliminar(numero, nuli)
             traerReferencias(numero)
         Catch ex As Exception
+            MessageBox.Show("Error:" & ex.Message)
 
         End Try
     End Sub
