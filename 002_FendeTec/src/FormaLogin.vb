@@ -29,6 +29,7 @@ Public Class FormaLogin
                 ' Any failure in the checks or the session record leaves the dialog open without
                 ' an OK result.
                 message = ex.Message
+                MessageBox.Show(message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
