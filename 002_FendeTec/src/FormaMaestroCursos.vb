@@ -200,7 +200,7 @@ Public Class FormaMaestroCursos
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
     Private Sub configurarGrid()
