@@ -59,17 +59,22 @@ Public Class FormaMaestroReferencias
         OLDReferenc = New datos.REFERENC
         OLDReferenc.REFE = txtREFE.Text
 
-        ' lblNURE must hold a number here; CargarTextos fills it from the current grid row just
-        ' above.
-        OLDReferenc.NURE = CDbl(lblNURE.Text)
+        ' CargarTextos fills lblNURE from the current grid row just above. When it is blank there
+        ' is no row to edit, so OLDReferenc is left empty and grabarRegistro inserts.
+        If lblNURE.Text.Length = 0 Then
+            OLDReferenc = Nothing
+        Else
+            OLDReferenc.NURE = CDbl(lblNURE.Text)
+        End If
 
     End Sub
 
     Private Sub cambiarRefencia_Click(ByVal sender As Object, ByVal e As EventArgs)
 
-        Dim cambiarRef As New FormaCambiarReferencia
+        Using cambiarRef As New FormaCambiarReferencia
 
-        cambiarRef.ShowDialog()
+            cambiarRef.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Limpiar_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -108,11 +113,14 @@ Public Class FormaMaestroReferencias
         Else
             System.Windows.Forms.MessageBox.Show("No hay datos para generar reporte", "Mensaje", System.Windows.Forms.MessageBoxButtons.OK)
 
+            cr.Dispose()
             Exit Sub
         End If
 
         forma_reporte = New FormaReporte(cr)
         forma_reporte.ShowDialog()
+        cr.Close()
+        cr.Dispose()
 
     End Sub
 
@@ -171,7 +179,7 @@ Public Class FormaMaestroReferencias
         Try
             Dim dataAccess As New Servicios.dataAccessHandler.DALREFERENC
 
-            If Len(OLDReferenc.NURE) = 0 Then
+            If OLDReferenc Is Nothing Then
 
 
                 dataAccess.insertarREFERENC(txtREFE.Text)
@@ -265,7 +273,7 @@ Public Class FormaMaestroReferencias
                 bloquearTextos()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error:" + ex.Message)
         End Try
     End Sub
     Private Sub configurarGrid()
