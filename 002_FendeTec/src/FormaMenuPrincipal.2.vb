@@ -303,7 +303,7 @@ Partial Public Class FormaMenuPrincipal
 
             Next
         Catch ex As Exception
-
+            MessageBox.Show("llenaListaCDU: " + ex.Message)
         End Try
 
     End Sub
