@@ -19,8 +19,8 @@ Partial Public Class FormaMenuPrincipal
         Dim dalv As New dataAccessHandler.DALVPRESTAMOSALUMNOS
         lista = dalv.listarporAula.ToList()
 
-        ' With no rows the document reaches FormaReporte without Load or SetDataSource and no
-        ' message is shown. The reservations and marked-books reports behave differently.
+        ' With no rows a message is shown and the viewer does not open, as in the reservations
+        ' and marked-books reports.
         If lista.Count <> 0 Then
             dtp = ConvertToDataTable(lista)
             reporte.Load(reporte.FileName)
@@ -38,6 +38,9 @@ Partial Public Class FormaMenuPrincipal
             ' The centro value is wrapped the same way. For centro = Biblioteca the formula text
             ' is "Biblioteca".
             reporte.DataDefinition.FormulaFields("centro").Text = """" & centro & """"
+        Else
+            MessageBox.Show("No hay datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+            Exit Sub
         End If
 
         Dim forma As New FormaReporte(reporte)
@@ -103,6 +106,9 @@ Partial Public Class FormaMenuPrincipal
             reporte.DataDefinition.FormulaFields("xcol4").Text = """Fecha"""
             reporte.DataDefinition.FormulaFields("xcol6").Text = """Documentos Solicitados"""
             reporte.DataDefinition.FormulaFields("centro").Text = """" & centro & """"
+        Else
+            MessageBox.Show("No hay datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+            Exit Sub
         End If
         Dim forma As New FormaReporte(reporte)
         forma.ShowDialog()
@@ -198,7 +204,7 @@ Partial Public Class FormaMenuPrincipal
                 forma.ShowDialog()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -224,7 +230,7 @@ Partial Public Class FormaMenuPrincipal
                 forma.ShowDialog()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -247,7 +253,7 @@ Partial Public Class FormaMenuPrincipal
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK)
         End Try
 
     End Sub
