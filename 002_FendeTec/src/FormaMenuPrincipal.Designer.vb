@@ -923,8 +923,7 @@ Partial Class FormaMenuPrincipal
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "F:\Maquina TORVOVAN\My Documents\Personal\Workana\ConvertirVB5 a .NET\Version NET\G" & _
-    "BWinNet\FendeTec\bin\Debug\index.html"
+        Me.HelpProvider1.HelpNamespace = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "index.html")
         '
         'PaneldeBotones1
         '
