@@ -37,7 +37,10 @@ Public Class FormaModelodeCorrespondencia
         Dim obj As New dataAccessHandler.DALMODELOS
         ' Stays empty while numo is 0 at load, so Previous/Next do nothing until a template has
         ' been loaded.
+        ' The position is kept, so Previous/Next go on from the template shown.
+        Dim posicion As Integer = bsModelos.Position
         bsModelos.DataSource = obj.listar
+        bsModelos.Position = posicion
     End Sub
 
     Private Sub cargarCombo()
@@ -134,6 +137,7 @@ Public Class FormaModelodeCorrespondencia
                 cargarDatos(current.numo)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mensaje", MessageBoxButtons.OK)
 
         End Try
     End Sub
@@ -146,6 +150,7 @@ Public Class FormaModelodeCorrespondencia
                 cargarDatos(current.numo)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mensaje", MessageBoxButtons.OK)
 
         End Try
     End Sub
@@ -166,13 +171,14 @@ Public Class FormaModelodeCorrespondencia
         Try
             If MessageBox.Show("Está seguro de eliminar el modelo", "Mensaje", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 Dim obj As New dataAccessHandler.DALMODELOS
-                ' Any failure skips the message and the clearing without telling the user.
+                ' Any failure skips the success message and the clearing.
                 obj.eliminar(txtNUMO.Text)
                 MessageBox.Show("Registro eliminado con exito", "Mensaje", MessageBoxButtons.OK)
                 limpiar(Me.GroupBox1, bsModelos)
                 cargarBindingSource()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mensaje", MessageBoxButtons.OK)
 
         End Try
     End Sub
