@@ -208,6 +208,7 @@ Public Class FormaParametrosConexion
         End If
         ' The label text is used as the success flag. connectionBD returns the tested connection
         ' string, or an empty string on failure or when there are no tables.
+        cmbTablas.Items.Clear()
         lblConexion.Text = connectionBD(cmbServers.Text, cmbBD.Text)
         If lblConexion.Text.Length > 0 Then
             btnOK.Enabled = True
