@@ -64,13 +64,14 @@ Public Class FormaPersonasAdecuadas
 
     Private Sub Modificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CargarTextos()
+        If Me.lblNUCA.Text.Length = 0 OrElse Me.lblIdCali.Text.Length = 0 Then Return
         desbloquearTextos()
         ' Disabling the grid keeps SelectionChanged from reloading the text boxes over the user's
         ' edits.
         Me.DataGridView1.Enabled = False
         anterior = New datos.CALIFICACION
         anterior.NOMB = Me.txtNomb.Text
-        ' CShort and CInt throw if the labels are empty, as happens when no row was selected.
+        ' The labels hold the row's numbers; with no row selected the edit stopped above.
         anterior.NUCA = CShort(Me.lblNUCA.Text)
         anterior.IdCali = CInt(Me.lblIdCali.Text)
     End Sub
@@ -78,6 +79,7 @@ Public Class FormaPersonasAdecuadas
     Private Sub Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         bloquearTextos()
         Me.DataGridView1.Enabled = True
+        anterior = Nothing
     End Sub
     Private Sub Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' An empty name means no record is selected, so there is nothing to delete.
@@ -131,7 +133,7 @@ Public Class FormaPersonasAdecuadas
         Try
 
             Dim oServicio As New Servicios.dataAccessHandler.DALCALIFICACION
-            If Len(anterior.NUCA) = 0 Then
+            If IsNothing(anterior) Then
                 oServicio.insertar(txtNomb.Text)
             Else
                 ' Only NOMB is set here; the record to change is identified by the snapshot in
