@@ -92,7 +92,7 @@ Public Class barradeBusquedaLibros
             End If
 
         Catch ex As Exception
-            'Nothing
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Return Nothing
