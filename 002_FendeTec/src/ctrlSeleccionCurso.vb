@@ -45,9 +45,10 @@ Public Class ctrlSeleccionCurso
     End Sub
 
     Public Sub cargarDatos()
-        ' DatosCurso must be set first, because a Nothing list throws here. Items are appended
-        ' without clearing, so a second call lists every course twice.
+        ' DatosCurso must be set first, because a Nothing list throws here. Items already listed
+        ' are cleared first, so a second call replaces them.
         Dim datos = _datoscurso.ToList.OrderBy(Function(x) x.OCUP)
+        Me.ListView1.Items.Clear()
         If datos.Count > 0 Then
             For Each item As CURSOS In datos
                 Dim i As New ListViewItem
@@ -63,6 +64,7 @@ Public Class ctrlSeleccionCurso
     End Sub
     Public Sub cargarDatos(ByVal datos As IEnumerable(Of CURSOS))
         Dim olistCursos = datos.ToList.OrderBy(Function(x) x.OCUP)
+        Me.ListView1.Items.Clear()
         If olistCursos.Count > 0 Then
             For Each item As CURSOS In olistCursos
                 Dim i As New ListViewItem
