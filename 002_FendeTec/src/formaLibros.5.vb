@@ -18,9 +18,13 @@ Partial Public Class FormaLibros
 
             End If
         Catch ex As Exception
-            ' Every exception from the delete is shown with this pending-loans message, whatever
-            ' its cause.
-            MessageBox.Show("No puede eliminar libro, ya que tiene prestamos pendientes", "Error", MessageBoxButtons.OK)
+            ' The database refuses the delete only for a document on loan; any other failure is
+            ' shown with its own message.
+            If TypeOf ex Is System.Data.Entity.Infrastructure.DbUpdateException Then
+                MessageBox.Show("No puede eliminar libro, ya que tiene prestamos pendientes", "Error", MessageBoxButtons.OK)
+            Else
+                MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
+            End If
         End Try
     End Sub
 
@@ -166,7 +170,7 @@ Partial Public Class FormaLibros
     Private Sub btnRemoveRef_Click(sender As Object, e As EventArgs) Handles btnRemoveRef.Click
         Try
             ' txtNuli and the cell value are converted implicitly. Empty or non-numeric text
-            ' throws, the Catch absorbs it, and nothing is removed.
+            ' throws, the Catch reports it, and nothing is removed.
             Dim prefeLibro As Double = Me.txtNuli.Text
 
 
@@ -181,7 +185,7 @@ Partial Public Class FormaLibros
             ' The list is reloaded so the grid shows what remains linked to this book.
             Me.traerReferencias(prefeLibro)
         Catch ex As Exception
-
+            MessageBox.Show("No se pudo quitar la referencia: " & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
 
     End Sub
@@ -399,8 +403,11 @@ Partial Public Class FormaLibros
         If txtAnoP.TextLength > 0 Then
             ' txtAnoP and NumericUpDown2 update each other. The loop stops because each raises its
             ' event only on a real change: "05" sets Value 5, which writes "5" back, and Value
-            ' stays 5. Text that is not numeric, or lies outside Minimum..Maximum, throws here.
-            NumericUpDown2.Value = txtAnoP.Text
+            ' stays 5. Text that is not numeric, or lies outside Minimum..Maximum, is ignored here.
+            Dim valorAno As Decimal
+            If Decimal.TryParse(txtAnoP.Text, valorAno) AndAlso valorAno >= NumericUpDown2.Minimum AndAlso valorAno <= NumericUpDown2.Maximum Then
+                NumericUpDown2.Value = valorAno
+            End If
         End If
 
     End Sub
@@ -433,8 +440,10 @@ Partial Public Class FormaLibros
     End Sub
 
     Private Sub CopiarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiarToolStripMenuItem.Click
-        ' An image must be loaded in PictureBox1. With none, SetImage throws.
-        Clipboard.SetImage(PictureBox1.Image)
+        ' An image must be loaded in PictureBox1. With none, nothing is copied.
+        If PictureBox1.Image IsNot Nothing Then
+            Clipboard.SetImage(PictureBox1.Image)
+        End If
 
     End Sub
 
