@@ -141,16 +141,18 @@ Partial Public Class dataAccessHandler
 
         ''' <summary>
         ''' The next NUCA is the highest existing value plus one. For example, a highest NUCA of 7
-        ''' gives 8.
+        ''' gives 8; an empty table gives 1. Errors reach the caller.
         ''' </summary>
         Public Function proximo() As Long
             Try
                 Using bd As New syverexEntities
+                    If Not bd.CALIFICACION.Any() Then Return 1
                     Dim max = (From q In bd.CALIFICACION
                                     Select q).Max(Function(x) x.NUCA)
                     Return max + 1
                 End Using
             Catch ex As Exception
+                Throw
             End Try
             Return Nothing
         End Function
