@@ -51,6 +51,7 @@ Partial Public Class dataAccessHandler
         Public Function proximo() As Long
             Try
                 Using bd As New syverexEntities
+                    If Not bd.IDIOMAS.Any() Then Return 1
                     Dim max = (From q In bd.IDIOMAS
                                     Select q).Max(Function(x) x.NUID)
                     Return max + 1
