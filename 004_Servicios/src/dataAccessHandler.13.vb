@@ -39,6 +39,11 @@ Partial Public Class dataAccessHandler
                                    Where q.FEDE >= fdesde And q.FEDE <= fhasta
                                    Order By q.FEDE
                                    Select q).ToList()
+                        Case "FEPE"
+                            Return (From q In bd.vprestamosalumnos
+                                   Where q.FEDE >= fdesde And q.FEDE <= fhasta
+                                   Order By q.FEPE
+                                   Select q).ToList()
                         Case "TITU"
                             Return (From q In bd.vprestamosalumnos
                                    Where q.FEDE >= fdesde And q.FEDE <= fhasta
@@ -51,7 +56,7 @@ Partial Public Class dataAccessHandler
                                    Select q).ToList()
                     End Select
                 Else
-                    ' Same six sort codes as the FEDE branch, filtering on FEPE instead.
+                    ' Same seven sort codes as the FEDE branch, filtering on FEPE instead.
                     Select Case ordenamiento
                         Case "NOMB"
                             Return (From q In bd.vprestamosalumnos
@@ -73,6 +78,11 @@ Partial Public Class dataAccessHandler
                                    Where q.FEPE >= fdesde And q.FEPE <= fhasta
                                    Order By q.FEDE
                                    Select q).ToList()
+                        Case "FEPE"
+                            Return (From q In bd.vprestamosalumnos
+                                   Where q.FEPE >= fdesde And q.FEPE <= fhasta
+                                   Order By q.FEPE
+                                   Select q).ToList()
                         Case "TITU"
                             Return (From q In bd.vprestamosalumnos
                                    Where q.FEPE >= fdesde And q.FEPE <= fhasta
@@ -86,7 +96,7 @@ Partial Public Class dataAccessHandler
                     End Select
                 End If
             End Using
-            ' Reached only when ordenamiento matches none of the six codes. The caller then gets
+            ' Reached only when ordenamiento matches none of the seven codes. The caller then gets
             ' Nothing, not an empty list.
             Return Nothing
         End Function
