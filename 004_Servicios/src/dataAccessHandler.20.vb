@@ -62,7 +62,7 @@ Partial Public Class dataAccessHandler
                 q.Add(New CAMPOSORDEN With {.NURE = 7, .COLU = "VALO", .NOMB = "Valoración"})
                 q.Add(New CAMPOSORDEN With {.NURE = 8, .COLU = "CIUD", .NOMB = "Publicado en"})
                 q.Add(New CAMPOSORDEN With {.NURE = 9, .COLU = "EDIT", .NOMB = "Editorial"})
-                q.Add(New CAMPOSORDEN With {.NURE = 9, .COLU = "ISBN", .NOMB = "ISBN"})
+                q.Add(New CAMPOSORDEN With {.NURE = 16, .COLU = "ISBN", .NOMB = "ISBN"})
                 q.Add(New CAMPOSORDEN With {.NURE = 10, .COLU = "OBSE", .NOMB = "Observaciones"})
                 q.Add(New CAMPOSORDEN With {.NURE = 11, .COLU = "NOTA", .NOMB = "Notas"})
                 q.Add(New CAMPOSORDEN With {.NURE = 12, .COLU = "COLE", .NOMB = "Colección"})

@@ -5,7 +5,7 @@ Partial Public Class dataAccessHandler
 
         ''' <summary>
         ''' Returns the rows of VLibros whose FICH is True, sorted ascending by the one column
-        ''' chosen by ordenamiento (1 to 15). Only that key is used, so rows with equal keys come
+        ''' chosen by ordenamiento (1 to 16). Only that key is used, so rows with equal keys come
         ''' back in no fixed order.
         ''' </summary>
         Public Function listar_marcados(ByVal ordenamiento As Integer) As IEnumerable(Of datos.VLibros)
@@ -57,8 +57,11 @@ Partial Public Class dataAccessHandler
                 If ordenamiento = 15 Then
                     Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.SOLI).ToList()
                 End If
+                If ordenamiento = 16 Then
+                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.ISBN).ToList()
+                End If
             End Using
-            ' Reached only when ordenamiento is outside 1 to 15. Callers get Nothing, not an empty
+            ' Reached only when ordenamiento is outside 1 to 16. Callers get Nothing, not an empty
             ' list.
             Return Nothing
         End Function
