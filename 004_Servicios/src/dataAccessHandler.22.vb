@@ -130,6 +130,9 @@ Partial Public Class dataAccessHandler
             Using db As New syverexEntities
                 Dim Respuesta As CALIDADMATERIAL = (From Q In db.CALIDADMATERIAL
                                                      Where Q.IDCAL = idCAL).SingleOrDefault
+                If Respuesta Is Nothing Then
+                    Return String.Empty
+                End If
                 Return Respuesta.NOMB
             End Using
         End Function
