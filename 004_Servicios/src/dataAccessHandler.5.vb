@@ -30,7 +30,7 @@ Partial Public Class dataAccessHandler
                     (From q In db.GENECINE
                      Where q.NUGE = NUGE
                      Select q).SingleOrDefault
-                Return query.NOMB
+                Return If(query Is Nothing, Nothing, query.NOMB)
             End Using
 
         End Function
