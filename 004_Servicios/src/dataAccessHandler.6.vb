@@ -37,12 +37,13 @@ Partial Public Class dataAccessHandler
         Public Function proximo() As Long
             Try
                 Using db As New syverexEntities
-                    ' On an empty table Max throws, so the catch returns 0 and the first genre is
-                    ' numbered 0. Any other error also gives 0.
-                    Dim actual As Integer = (From q In db.GENECINE Select q).Max(Function(x) x.NUGE)
-                    Return actual + 1
+                    ' On an empty table Max gives Nothing, so the first genre is numbered 1.
+                    ' Any other error reaches the caller.
+                    Dim actual As Integer? = (From q In db.GENECINE Select q).Max(Function(x) CType(x.NUGE, Integer?))
+                    Return If(actual, 0) + 1
                 End Using
             Catch ex As Exception
+                Throw
             End Try
             Return 0
         End Function
