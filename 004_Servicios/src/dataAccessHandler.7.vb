@@ -9,15 +9,17 @@ Partial Public Class dataAccessHandler
                 Using dc As New datos.syverexEntities
                     ' The maximum is read at call time. Two callers can get the same next ID
                     ' before either one inserts a row.
+                    If Not dc.CALIFICACION.Any() Then
+                        Return 1
+                    End If
                     Dim consulta = (From q In dc.CALIFICACION
                                 Select q.IdCali).Max
-                    ' An empty table or any error inside the Try returns 0, not 1. CInt throws
-                    ' once the maximum exceeds the Integer range, which also ends in 0. Example: a
-                    ' highest IdCali of 41 gives 42.
-                    Return CInt(consulta) + 1
+                    ' An empty table returns 1, and any error inside the Try is passed on to
+                    ' the caller. Example: a highest IdCali of 41 gives 42.
+                    Return CLng(consulta) + 1
                 End Using
             Catch ex As Exception
-
+                Throw
             End Try
             Return 0
         End Function
