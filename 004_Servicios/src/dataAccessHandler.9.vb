@@ -22,10 +22,10 @@ Partial Public Class dataAccessHandler
                     Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.NUCO).ToList()
                 End If
                 If ordenamiento = 4 Then
-                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.GENE).ToList()
+                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.UBIC).ToList()
                 End If
                 If ordenamiento = 5 Then
-                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.UBIC).ToList()
+                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.AUT1).ToList()
                 End If
                 If ordenamiento = 6 Then
                     Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.TIT1).ToList()
@@ -40,7 +40,7 @@ Partial Public Class dataAccessHandler
                     Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.EDIT).ToList()
                 End If
                 If ordenamiento = 10 Then
-                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.ISBN).ToList()
+                    Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.OBSE).ToList()
                 End If
                 If ordenamiento = 11 Then
                     Return ctx.VLibros.Where(Function(q) q.FICH = True).OrderBy(Function(q) q.NOTA).ToList()
