@@ -159,14 +159,14 @@ Public Class FormaCDU
 
     End Sub
     ''' <summary>
-    ''' Requires OLDCDU to be set. A snapshot whose code is empty means the pair is inserted rather
+    ''' No snapshot, or one whose code is empty, means the pair is inserted rather
     ''' than modified.
     ''' </summary>
     Private Sub grabarRegistro()
         Try
             Dim dal As New Servicios.dataAccessHandler.DALCDU
             ' Len gives 0 for Nothing as well as for an empty string.
-            If Len(OLDCDU.NUCO) = 0 Then
+            If OLDCDU Is Nothing OrElse Len(OLDCDU.NUCO) = 0 Then
                 dal.insertarCDU(Me.txtNUCO.Text, Me.txtMATE.Text)
             Else
                 Dim CDUnew As New CDU

@@ -154,9 +154,9 @@ Public Class FormaFormatos
     Private Sub grabarRegistro()
         Try
             Dim dal As New Servicios.dataAccessHandler.DALFORMATOS
-            ' anterior is set only by Modificar_Click. An empty NUFO inserts the typed name
+            ' anterior is set only by Modificar_Click. Without it the typed name is inserted
             ' instead of modifying a record.
-            If Len(anterior.NUFO) = 0 Then
+            If anterior Is Nothing Then
                 'no existe
                 dal.insertar(txtNomb.Text)
 
