@@ -104,6 +104,7 @@ Public Class FormaFormatos
     Private Sub Cancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         bloquearTextos()
         DataGridView1.Enabled = True
+        anterior = Nothing
     End Sub
     Private Sub Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not txtNomb.TextLength > 0 Then

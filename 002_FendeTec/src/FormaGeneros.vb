@@ -109,6 +109,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         'cancela el marco actual 
         bloquearTextos()
         DataGridView1.Enabled = True
+        anterior = Nothing
     End Sub
 
     Private Sub Eliminar_Click(sender As System.Object, e As System.EventArgs)

@@ -80,6 +80,7 @@ Public Class FormaMaestroCursos
     Private Sub Cancelar_Click(ByVal sender As Object, ByVal e As EventArgs)
         bloquearTextos()
         DataGridView1.Enabled = True
+        OLDCURSOS = Nothing
     End Sub
 
     Private Sub Eliminar_Click(ByVal sender As Object, ByVal e As EventArgs)
