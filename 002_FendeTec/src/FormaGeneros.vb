@@ -259,6 +259,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
                 configurarGrid()
             End If
         Catch ex As Exception
+            MessageBox.Show("Error:" & ex.Message)
         End Try
     End Sub
 
