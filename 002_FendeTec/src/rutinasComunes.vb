@@ -1348,6 +1348,7 @@ Module rutinasComunes
         Dim rect As Rectangle = New Rectangle(0, 0, ctrl.Width, ctrl.Height)
         Dim fillBrush As Brush = New Drawing2D.LinearGradientBrush(rect, Color.White, Color.SteelBlue, Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(fillBrush, rect)
+        fillBrush.Dispose()
     End Sub
 
     Public Sub colocarFondoConLeyenda(sender As Object, e As PaintEventArgs)
@@ -1355,6 +1356,7 @@ Module rutinasComunes
         Dim rect As Rectangle = New Rectangle(0, 0, ctrl.Width, ctrl.Height)
         Dim fillBrush As Brush = New Drawing2D.LinearGradientBrush(rect, Color.White, Color.SteelBlue, Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(fillBrush, rect)
+        fillBrush.Dispose()
         Dim font As Font = New Font("Times New Roman", 13, FontStyle.Bold)
         Dim diagonalPosition As Point = New Point()
         diagonalPosition.X = ctrl.Location.X + (ctrl.Width / 2)
@@ -1369,6 +1371,7 @@ Module rutinasComunes
         Dim rect As Rectangle = New Rectangle(0, 0, ctrl.Width, ctrl.Height)
         Dim fillBrush As Brush = New Drawing2D.LinearGradientBrush(rect, ctrl.ForeColor, ctrl.BackColor, Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(fillBrush, rect)
+        fillBrush.Dispose()
         Dim font As Font = New Font("Times New Roman", 13, FontStyle.Bold)
         Dim diagonalPosition As Point = New Point()
         diagonalPosition.X = ctrl.Location.X + (ctrl.Width / 2)
