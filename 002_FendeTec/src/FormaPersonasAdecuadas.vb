@@ -189,7 +189,7 @@ Public Class FormaPersonasAdecuadas
         End Try
     End Sub
     ''' <summary>
-    ''' An empty criterion lists everything. Errors are swallowed, leaving the grid on its previous
+    ''' An empty criterion lists everything. Errors are shown, leaving the grid on its previous
     ''' source.
     ''' </summary>
     Private Sub cargarDatos(ByVal criterioBusqueda As String)
@@ -209,7 +209,7 @@ Public Class FormaPersonasAdecuadas
                 configurarGrid()
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error:" & ex.Message)
         End Try
 
 
