@@ -67,6 +67,7 @@ Partial Public Class dataAccessHandler
         Public Function proximoID() As Long
             Try
                 Using bd As New syverexEntities
+                    If Not bd.IDIOMAS.Any() Then Return 1
                     Dim max = (From q In bd.IDIOMAS
                                     Select q).Max(Function(x) x.idIdio)
                     Return max + 1

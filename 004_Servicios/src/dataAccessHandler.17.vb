@@ -225,6 +225,7 @@ Partial Public Class dataAccessHandler
         Public Function proximo() As Long
             Try
                 Using db As New syverexEntities
+                    If Not db.SOCIOS.Any() Then Return 1
                     Dim maximo = (From q In db.SOCIOS
                           Select q).Max(Function(x) x.NUSO)
                     Return (maximo + 1)

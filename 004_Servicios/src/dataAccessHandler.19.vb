@@ -164,12 +164,13 @@ Partial Public Class dataAccessHandler
         End Function
 
         ''' <summary>
-        ''' Returns the highest numo plus one, e.g. 41 becomes 42. On an empty table Max has no
-        ''' value to return and throws, so the result is 0 and the first template gets number 0.
+        ''' Returns the highest numo plus one, e.g. 41 becomes 42. On an empty table the first
+        ''' template gets number 1.
         ''' </summary>
         Public Function proximo() As Double
             Try
                 Using contexto As New syverexEntities
+                    If Not contexto.MODELOS.Any() Then Return 1
                     Dim maximo As Double = contexto.MODELOS.Select(Function(q) q).Max(Function(x) x.numo)
                     Return maximo + 1
 
