@@ -161,7 +161,7 @@ Public Class FormaConsultarFichas
         '//////////// Definimos el idioma del libro
         If libro.IDIO IsNot Nothing Then
             Dim dalIdioma As New DALIDIOMAS
-            idioma = dalIdioma.listarI(libro.IDIO).NOMB
+            idioma = dalIdioma.listar_nombre(libro.IDIO)
         End If
 
         '///////////Definimos la editorial o productora

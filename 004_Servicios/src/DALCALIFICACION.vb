@@ -29,14 +29,15 @@ Partial Public Class dataAccessHandler
         End Function
 
         ''' <summary>
-        ''' NUCA arrives as text and is converted with CDbl before comparing. Single throws when
-        ''' zero or several rows match, and nothing here catches that.
+        ''' NUCA arrives as text and is converted with CDbl before comparing. A missing NUCA gives
+        ''' Nothing; SingleOrDefault throws when several rows match, and nothing here catches that.
         ''' </summary>
         Public Function listar_Nomb(NUCA As String) As String
             Using bd As New syverexEntities
-                Return (From q In bd.CALIFICACION
+                Dim fila = (From q In bd.CALIFICACION
                         Where q.NUCA = CDbl(NUCA)
-                         Select q).Single.NOMB
+                         Select q).SingleOrDefault
+                Return If(fila Is Nothing, Nothing, fila.NOMB)
             End Using
         End Function
 

@@ -145,7 +145,7 @@ Partial Public Class dataAccessHandler
         End Function
 
         ''' <summary>
-        ''' There is no Try here, so a missing NUFO raises an exception in the caller.
+        ''' A missing NUFO gives Nothing.
         ''' </summary>
         Public Function listar_NOMB(ByVal NUFO As Long) As String
             Dim oFORMATOS As FORMATOS
@@ -156,7 +156,7 @@ Partial Public Class dataAccessHandler
                                Select q).SingleOrDefault()
             End Using
 
-            Return oFORMATOS.NOMB
+            Return If(oFORMATOS Is Nothing, Nothing, oFORMATOS.NOMB)
         End Function
 
         Public Function eliminar(nufo As Long) As Boolean
