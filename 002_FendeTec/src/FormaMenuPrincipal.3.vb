@@ -144,6 +144,9 @@ Partial Public Class FormaMenuPrincipal
                 reporte.DataDefinition.FormulaFields("xcol3").Text = """Materia"""
                 reporte.DataDefinition.FormulaFields("cabecera").Text = """Relacion por CDU"""
                 reporte.DataDefinition.FormulaFields("centro").Text = """" & centro & """"
+            Else
+                MessageBox.Show("No hay datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+                Exit Sub
             End If
 
             Dim forma As New FormaReporte(reporte)
