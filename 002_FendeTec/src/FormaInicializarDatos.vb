@@ -189,6 +189,7 @@ Public Class FormaInicializarDatos
         ' An empty result here means the database was not found. Panel2 is enabled either way so
         ' the database can still be created, and the timer blinks the initialise button to point
         ' at it.
+        cmbTablas.Items.Clear()
         lblConexion.Text = connectionBD(cmbTablas, cmbServers.Text, cmbBD.Text, W, txtUsuario.Text, txtClave.Text)
         If lblConexion.Text.Length > 0 Then
             Panel2.Enabled = True
