@@ -285,6 +285,7 @@ Public Class FormaParametrosConexion
 
     Private Sub cmbServers_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbServers.SelectedValueChanged
         chkSufijo.Checked = False
+        btnOK.Enabled = False
     End Sub
 
     Private Sub cmbTablas_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbTablas.SelectedValueChanged
