@@ -343,7 +343,8 @@ Partial Public Class FormaLibros
         End If
 
         ' Both buttons are switched before saving. If grabarRegistro fails, Exit Sub skips the
-        ' reset of habilitarTextos and _modificando, so the form stays in its editing state.
+        ' reset of habilitarTextos and _modificando, so the form stays in its editing state, with
+        ' Aceptar enabled again.
         Me.btnOtro.Enabled = True
         Me.btnAceptar1.Enabled = False
         ' The image is saved under the current number (or, with none yet, the number the insert
@@ -357,6 +358,7 @@ Partial Public Class FormaLibros
             anterior = Nothing
         Catch ex As Exception
             MessageBox.Show("Error:" & ex.Message)
+            Me.btnAceptar1.Enabled = True
             Exit Sub
         End Try
 
