@@ -98,10 +98,10 @@ Public Class FormaLibrosDuplicar
 
     Public Overridable Sub btnModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnModificar.Click
         Try
-            ' Any error while switching to edit mode is ignored.
+            ' Any error while switching to edit mode is shown.
             modificar()
         Catch ex As Exception
-
+            MessageBox.Show("Error:" & ex.Message)
         End Try
 
     End Sub
