@@ -95,8 +95,13 @@ Public Class FormaFormatos
         ' anterior keeps the values from before the edit, and modificar receives them together
         ' with the new name.
         anterior.NOMB = txtNomb.Text 'llave en la busqueda
-        anterior.NUFO = lblNUFO.Text
-        anterior.idForm = lblIDForm.Text
+        ' Blank labels mean no row to edit, so anterior is left empty and grabarRegistro inserts.
+        If lblNUFO.Text.Length = 0 Then
+            anterior = Nothing
+        Else
+            anterior.NUFO = lblNUFO.Text
+            anterior.idForm = lblIDForm.Text
+        End If
 
 
     End Sub

@@ -98,9 +98,14 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         DataGridView1.Enabled = False
         anterior = New datos.GENECINE
         anterior.NOMB = Me.txtNomb.Text
-        ' The labels must hold the numeric text put there by CargarTextos, or CInt throws.
-        anterior.NUGE = CInt(Me.lblNUGE.Text)
-        anterior.IdGene = CInt(Me.lblIdGene.Text)
+        ' CargarTextos fills the labels from the current grid row. When they are blank there is no
+        ' row to edit, so anterior is left empty and grabarRegistro inserts.
+        If Me.lblNUGE.Text.Length = 0 Then
+            anterior = Nothing
+        Else
+            anterior.NUGE = CInt(Me.lblNUGE.Text)
+            anterior.IdGene = CInt(Me.lblIdGene.Text)
+        End If
 
 
     End Sub

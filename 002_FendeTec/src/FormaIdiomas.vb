@@ -76,8 +76,13 @@ Public Class FormaIdiomas
         ' These old values are passed to DAL.modificar as the original record.
         anterior = New IDIOMAS
         anterior.NOMB = txtNomb.Text
-        anterior.NUID = lblNUID.Text
-        anterior.idIdio = lblIDIdio.Text
+        ' Blank labels mean no row to edit, so anterior is left empty and grabarRegistro inserts.
+        If lblNUID.Text.Length = 0 Then
+            anterior = Nothing
+        Else
+            anterior.NUID = lblNUID.Text
+            anterior.idIdio = lblIDIdio.Text
+        End If
 
     End Sub
     Private Sub Cancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs)

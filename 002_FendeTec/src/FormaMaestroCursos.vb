@@ -73,7 +73,8 @@ Public Class FormaMaestroCursos
         OLDCURSOS = New CURSOS
         OLDCURSOS.OCUP = txtOCUP.Text
         OLDCURSOS.SIN = cmbSIN.SelectedItem
-        OLDCURSOS.NUCU = lblNUCU.Text
+        ' A blank label means no row to edit; NUCU stays 0 and grabarRegistro inserts.
+        If lblNUCU.Text.Length > 0 Then OLDCURSOS.NUCU = lblNUCU.Text
 
     End Sub
 
