@@ -145,6 +145,26 @@ Public Class GestionTests
         Assert.StartsWith("ZZGT PELICULA", texto)
     End Sub
 
+    ' J18: the card of the next document shows its own rating and text, none left from the one
+    ' before, and names no genre, language or rating that no longer exists.
+    <Fact>
+    Public Sub J18_LaFichaSiguienteNoConservaNadaDeLaAnterior()
+        ejecutar("INSERT INTO LIBROS (NULI, AUTO, TITU, NUCO, TIPO, FORM, GENE, PUBL, IDIO, FICH, CONS, DESI) VALUES (970003, 'ZZGT AUTOR', 'ZZGT DISCO', '82', 1, 1, 979999, 99, 99, 0, 0, 0)")
+        Dim vistos As New List(Of Boolean)
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaConsultarFichas()
+                            forma.Nuli = 970001
+                            forma.Show()
+                            vistos.Add(control(forma, "RaterValoracion").Visible)
+                            llamar(forma, "cargarDatos", 970003.0)
+                            vistos.Add(control(forma, "RaterValoracion").Visible)
+                            vistos.Add(control(forma, "RichTextBox1").Text.Contains("ZZGT ISLA"))
+                        End Using
+                    End Sub)
+        Assert.Empty(mensajes)
+        Assert.Equal(New Boolean() {True, False, False}, vistos.ToArray())
+    End Sub
+
     ' J24: Comprobar on the card of a lent document names the member who has it and the dates.
     <Fact>
     Public Sub J24_ComprobarDiceQuienTieneElDocumento()
@@ -472,6 +492,41 @@ Public Class GestionTests
         Assert.Equal(New String() {"Está seguro de eliminar este registro", "Registro eliminado con exito"}, mensajes.ToArray())
         Using db As New syverexEntities
             Assert.Null(db.LIBROS.Find(970002.0))
+        End Using
+    End Sub
+
+    ' J56: a document whose year is not a number ("s.f.") opens and is saved with that year.
+    <Fact>
+    Public Sub J56_UnAnoQueNoEsNumeroSeAbreYSeGuarda()
+        ejecutar("UPDATE LIBROS SET ANOP = 's.f.' WHERE NULI = 970001")
+        editar(970001, Sub(f)
+                           f.btnModificar_Click(f, EventArgs.Empty)
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Assert.Empty(mensajes)
+        Using db As New syverexEntities
+            Assert.Equal("s.f.", db.LIBROS.Find(970001.0).ANOP)
+        End Using
+    End Sub
+
+    ' J56: Copiar on a document with no cover copies nothing and doesn't fail.
+    <Fact>
+    Public Sub J56_CopiarSinPortadaNoFalla()
+        editar(970002, "CopiarToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+    End Sub
+
+    ' Eliminar that fails for another reason than a loan says so, not that loans are pending.
+    <Fact>
+    Public Sub EliminarSinNumeroNoCulpaALosPrestamos()
+        editar(970002, Sub(f)
+                           control(f, "txtNuli").Text = ""
+                           llamar(f, "btnEliminar_Click", f, EventArgs.Empty)
+                       End Sub)
+        Assert.Equal(2, mensajes.Count)
+        Assert.StartsWith("Error:", mensajes(1))
+        Using db As New syverexEntities
+            Assert.NotNull(db.LIBROS.Find(970002.0))
         End Using
     End Sub
 

@@ -166,6 +166,28 @@ Public Class MaestrosTests
         Next
     End Sub
 
+    ' J68, J75, J81, J89, J95, J102: after Limpiar, with no row chosen, a new name, Modificar and
+    ' Aceptar add it in every master.
+    <Fact>
+    Public Sub TrasLimpiarModificarYAceptarCreanElRegistro()
+        Dim casos = {({"MaestroDeReferenciasToolStripMenuItem_Click", "txtREFE", "REFERENC", "REFE"}),
+                     ({"CursosToolStripMenuItem_Click", "txtOCUP", "CURSOS", "OCUP"}),
+                     ({"GénerosCinematográficosToolStripMenuItem_Click", "txtNomb", "GENECINE", "NOMB"}),
+                     ({"FormátosGráficosToolStripMenuItem_Click", "txtNomb", "FORMATOS", "NOMB"}),
+                     ({"IdiomasToolStripMenuItem_Click", "txtNomb", "IDIOMAS", "NOMB"}),
+                     ({"PersonasAdecuadasToolStripMenuItem_Click", "txtNomb", "CALIFICACION", "NOMB"})}
+        For Each c In casos
+            abrir(c(0), Sub(f)
+                            CType(control(f, "btnLimpiar"), Button).PerformClick()
+                            control(f, c(1)).Text = "ZZGT NUEVO"
+                            CType(control(f, "btnModificar"), Button).PerformClick()
+                            CType(control(f, "btnAceptar"), Button).PerformClick()
+                        End Sub)
+            Assert.True(cuantos(c(2), c(3), "ZZGT NUEVO") = 1, c(0))
+        Next
+        Assert.Empty(mensajes)
+    End Sub
+
     ' A name already in the master is not added again: each screen says so (references and
     ' courses in their own words), and the CDU keeps one row per code and subject.
     <Fact>

@@ -150,6 +150,19 @@ Public Class ReportesTests
         End Try
     End Sub
 
+    ' J36: the register can start from a number above 100.
+    <Fact>
+    Public Sub J36_LibroDeRegistroDesdeUnNumeroAlto()
+        muestra(Sub()
+                    Using forma As New FendeTec.FormaLibrodeREgistro()
+                        rango(forma)
+                        CType(miembro(forma, "rdesde"), NumericUpDown).Value = 980002
+                        llamar(forma, "btnAceptar_Click", Nothing, EventArgs.Empty)
+                    End Using
+                End Sub, "Libro de Registro", "ZZRP TITULO DOS")
+        Assert.DoesNotContain("ZZRP TITULO UNO", documentos(0).ToString())
+    End Sub
+
     Private Sub rango(forma As FendeTec.FormaLibrodeREgistro)
         llamar(forma, "FormaLibrodeREgistro_Load", Nothing, EventArgs.Empty)
         CType(miembro(forma, "rhasta"), NumericUpDown).Value = 980002
@@ -249,6 +262,23 @@ Public Class ReportesTests
                         llamar(forma, "Imprimir_Click", Nothing, EventArgs.Empty)
                     End Using
                 End Sub, textos)
+    End Sub
+
+    ' J127: ordered by ISBN, the marked documents follow their ISBN, not their publisher.
+    <Fact>
+    Public Sub J127_MarcadosPorIsbn()
+        ejecutar("UPDATE LIBROS SET EDIT = 'ZZRP A', ISBN = '2' WHERE NULI = 980001",
+                 "UPDATE LIBROS SET EDIT = 'ZZRP B', ISBN = '1', FICH = 1 WHERE NULI = 980002")
+        muestra(Sub()
+                    Using forma As New FendeTec.FormaMarcarDesmarcar()
+                        llamar(forma, "FormaMarcarDesmarcar_Load", Nothing, EventArgs.Empty)
+                        Dim orden = CType(miembro(forma, "cmbOrden"), ComboBox)
+                        orden.SelectedIndex = orden.FindStringExact("ISBN")
+                        llamar(forma, "btnVer_Click", Nothing, EventArgs.Empty)
+                    End Using
+                End Sub, "ZZRP TITULO DOS", "ZZRP TITULO UNO")
+        Dim texto As String = documentos(0).ToString()
+        Assert.True(texto.IndexOf("ZZRP TITULO DOS") < texto.IndexOf("ZZRP TITULO UNO"))
     End Sub
 
     ' J127: the marked documents from Marcar/Desmarcar, in the order chosen.
