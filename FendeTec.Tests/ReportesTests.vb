@@ -381,7 +381,7 @@ Public Class ReportesTests
     End Function
 
     Private Sub carnets(forma As FendeTec.FormaImprimirCarnets)
-        llamar(forma, "FormaMarcarDesmarcar_Load", Nothing, EventArgs.Empty)
+        llamar(forma, "FormaImprimirCarnets_Load", Nothing, EventArgs.Empty)
         CType(miembro(forma, "txtNUSODesde"), TextBox).Text = "980001"
         CType(miembro(forma, "txtNUSOHasta"), TextBox).Text = "980001"
     End Sub

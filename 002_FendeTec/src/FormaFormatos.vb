@@ -35,7 +35,7 @@ Public Class FormaFormatos
     ''' The edit buttons belong to the base form, so their handlers are attached here rather than
     ''' with Handles clauses.
     ''' </summary>
-    Private Sub FormaReferenc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaFormatos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler btnModificar.Click, AddressOf Me.Modificar_Click
         AddHandler btnAceptar.Click, AddressOf Me.Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Me.Cancelar_Click

@@ -39,7 +39,7 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
 
     End Sub
-    Private Sub FormaReferenc_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaGeneros_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Each AddHandler adds another subscription, so this must run once per form instance or
         ' each click fires twice.

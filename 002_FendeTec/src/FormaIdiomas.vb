@@ -21,7 +21,7 @@ Public Class FormaIdiomas
         password = clave_admin
     End Sub
 
-    Private Sub FormaReferenc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaIdiomas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The action buttons belong to FormaBaseCRUD, so their handlers are attached here rather
         ' than with Handles.
         AddHandler btnModificar.Click, AddressOf Modificar_Click

@@ -8,7 +8,7 @@ Public Class FormaImprimirCarnets
     Private reporte As String
     Public Property NUSO As Integer = 0
 
-    Private Sub FormaMarcarDesmarcar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormaImprimirCarnets_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         btnRPT.Text = My.Settings("carnet")
         ' Only the file name is kept here; reporteCarnets prefixes directorioReportes when
         ' loading, so the template must sit in that folder.

@@ -8,7 +8,7 @@ Public Class FormaInformacion
 
     Private desmarcar As Integer = 1
     Private ordenamiento As Integer
-    Private Sub FormaMarcarDesmarcar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormaInformacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim DALLibros As New dataAccessHandler.DALlIBROS
             Dim listaMarcados As List(Of VLibros)

@@ -478,7 +478,7 @@ Public Class FormaLibrosDuplicar
         Next
     End Sub
 
-    Private Sub FormaLibros_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaLibrosDuplicar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             duplicarRegistro()
         Catch ex As Exception

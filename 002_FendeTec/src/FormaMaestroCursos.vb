@@ -22,7 +22,7 @@ Public Class FormaMaestroCursos
         password = clave_admin
     End Sub
 
-    Private Sub Forma_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaMaestroCursos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These buttons come from FormaBaseCRUD, so their handlers are attached here at load.
         AddHandler btnModificar.Click, AddressOf Modificar_Click
         AddHandler btnAceptar.Click, AddressOf Aceptar_Click

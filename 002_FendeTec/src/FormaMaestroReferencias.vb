@@ -25,7 +25,7 @@ Public Class FormaMaestroReferencias
         password = clave_admin
     End Sub
 
-    Private Sub FormaReferenc_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaMaestroReferencias_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' The buttons are declared on FormaBaseCRUD, so their handlers are attached here with
         ' AddHandler instead of Handles.

@@ -21,7 +21,7 @@ Public Class FormaPersonasAdecuadas
     ''' These buttons come from FormaBaseCRUD. Load runs once per instance, so each handler is
     ''' attached once.
     ''' </summary>
-    Private Sub FormaReferenc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormaPersonasAdecuadas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AddHandler btnModificar.Click, AddressOf Modificar_Click
         AddHandler btnAceptar.Click, AddressOf Aceptar_Click
         AddHandler btnCancelar.Click, AddressOf Cancelar_Click
