@@ -87,7 +87,7 @@ Public Class FormaBuscarLibro
         If Not unRegistro Is Nothing Then
             nuli = unRegistro.Cells(0).Value
             ' Mode 4 prints the loan history; any other value opens the editor.
-            If tipodePantalla = 4 Then
+            If tipodePantalla = tipoPantalla.reporte Then
                 reporteHistoricoLibros()
             Else
                 Dim FormaLibros = New FormaLibros
@@ -113,7 +113,7 @@ Public Class FormaBuscarLibro
             Dim unRegistro As System.Windows.Forms.DataGridViewRow = dgvLibros.CurrentRow
             If Not unRegistro Is Nothing Then
                 nuli = unRegistro.Cells(0).Value
-                If tipodePantalla = 4 Then
+                If tipodePantalla = tipoPantalla.reporte Then
                     reporteHistoricoLibros()
                 Else
                     Dim FormaLibros = New FormaLibros
@@ -141,7 +141,7 @@ Public Class FormaBuscarLibro
             Dim unRegistro As System.Windows.Forms.DataGridViewRow = dgvLibros.CurrentRow
             If Not unRegistro Is Nothing Then
                 nuli = unRegistro.Cells(0).Value
-                If tipodePantalla = 4 Then
+                If tipodePantalla = tipoPantalla.reporte Then
                     reporteHistoricoLibros()
                 Else
                     Dim FormaLibros = New FormaLibros
@@ -162,7 +162,7 @@ Public Class FormaBuscarLibro
 #Region "PROPIEDADES" ' ------------------------------------------------------------
 
 #Region "TIPOS DE USUARIO" ' --------------------------------------------
-    Public Property tipodePantalla As Integer = 1
+    Public Property tipodePantalla As Integer = tipoPantalla.consulta
 
 #End Region ' TIPOS DE USUARIO -----------------------------------------
 

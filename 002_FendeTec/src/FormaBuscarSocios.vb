@@ -20,7 +20,7 @@ Public Class FormaBuscarSocios
     ''' 1 returns the choice to the caller, 4 shows the loan history, 5 shows letters, 6 opens the
     ''' loan screen, 7 shows books still to return, and any other value opens the member record.
     ''' </summary>
-    Public Property tipodePantalla As Integer = 1
+    Public Property tipodePantalla As Integer = tipoPantalla.consulta
     Private lsocios As IEnumerable(Of VSocios)
 
 
@@ -103,16 +103,16 @@ Public Class FormaBuscarSocios
                 NOMB = CStr(CURRENT.Cells(1).Value)
 
             End If
-            If tipodePantalla = 1 Then
+            If tipodePantalla = tipoPantalla.consulta Then
                 Close()
                 Exit Sub
             End If
 
 
-            If tipodePantalla = 4 Then 'historico de un socio
+            If tipodePantalla = tipoPantalla.reporte Then 'historico de un socio
                 reporteHistoricoSocios()
 
-            ElseIf tipodePantalla = 5 Then
+            ElseIf tipodePantalla = tipoPantalla.reclamacion Then
                 If tienePrestamo(NUSO) Then
                     Dim forma As New FormaCorrespondencia
                     ' CInt rounds a fractional value and throws OverflowException outside the
@@ -124,14 +124,14 @@ Public Class FormaBuscarSocios
                 Else
                     MessageBox.Show("Ese socio no tiene prestamo", "Mensaje", MessageBoxButtons.OK)
                 End If
-            ElseIf tipodePantalla = 6 Then
+            ElseIf tipodePantalla = tipoPantalla.prestamo Then
                 Dim forma As New FormaPrestamoSocio
                 ' NULI is never assigned in this form, so the caller must set it before type 6 is
                 ' used.
                 forma.NULI = NULI
                 forma.NUSO = NUSO
                 forma.ShowDialog()
-            ElseIf tipodePantalla = 7 Then
+            ElseIf tipodePantalla = tipoPantalla.librospendientes Then
 
                 reportelibrosPendientes()
             Else

@@ -278,9 +278,9 @@ Partial Public Class FormaMenuPrincipal
 
     Private Sub ModificaciónDatosASociosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificaciónDatosASociosToolStripMenuItem.Click
         Dim forma As New FormaBuscarSocios
-        ' FormaBuscarSocios serves several menu entries (tipodePantalla 2, 4, 5 and 7 in this
-        ' form). Only that number differs between them.
-        forma.tipodePantalla = 2
+        ' FormaBuscarSocios serves several menu entries (tipodePantalla modificacion, reporte,
+        ' reclamacion and librospendientes in this form). Only that value differs between them.
+        forma.tipodePantalla = tipoPantalla.modificacion
         forma.ShowDialog()
     End Sub
     Private Sub AñadirModelosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AñadirModelosToolStripMenuItem.Click
@@ -339,7 +339,7 @@ Partial Public Class FormaMenuPrincipal
 
     Private Sub HistóricoDeUnSocioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HistóricoDeUnSocioToolStripMenuItem.Click
         Dim forma As New FormaBuscarSocios
-        forma.tipodePantalla = 4
+        forma.tipodePantalla = tipoPantalla.reporte
         forma.ShowDialog()
 
 
@@ -347,13 +347,13 @@ Partial Public Class FormaMenuPrincipal
 
     Private Sub HistóricoDeUnDocumentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HistóricoDeUnDocumentoToolStripMenuItem.Click
         Dim forma As New FormaBuscarLibro
-        forma.tipodePantalla = 4
+        forma.tipodePantalla = tipoPantalla.reporte
         forma.ShowDialog()
     End Sub
 
     Private Sub UnSocioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UnSocioToolStripMenuItem.Click
         Dim forma As New FormaBuscarSocios
-        forma.tipodePantalla = 5
+        forma.tipodePantalla = tipoPantalla.reclamacion
         forma.ShowDialog()
     End Sub
 
@@ -505,7 +505,7 @@ Partial Public Class FormaMenuPrincipal
 
     Private Sub PrestamosAUnSocioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrestamosAUnSocioToolStripMenuItem.Click
         Dim forma As New FormaBuscarSocios
-        forma.tipodePantalla = 7
+        forma.tipodePantalla = tipoPantalla.librospendientes
         forma.ShowDialog()
     End Sub
 
@@ -524,7 +524,7 @@ Partial Public Class FormaMenuPrincipal
 
     Private Sub ModificarUsuariosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificarUsuariosToolStripMenuItem.Click
         Dim forma As New FormaBuscarUsuarios
-        forma.tipodePantalla = 2
+        forma.tipodePantalla = tipoPantalla.modificacion
         forma.ShowDialog()
     End Sub
 

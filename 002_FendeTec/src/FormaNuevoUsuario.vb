@@ -5,7 +5,7 @@ Public Class FormaNuevoUsuario
     ''' The value 2 makes the form show the user's stored permissions, lock the tree until Modificar
     ''' is pressed, and close after a save. Any other value keeps the form open for more entries.
     ''' </summary>
-    Public tipodepantalla As Integer = 3
+    Public tipodepantalla As Integer = tipoPantalla.nuevoregistro
     Public Property nombreUsuario As String = String.Empty
     ''' <summary>
     ''' A non-empty nombreUsuario opens an existing user with the name and password boxes locked. An
@@ -44,7 +44,7 @@ Public Class FormaNuevoUsuario
             ' every menu would appear twice.
             TreeViewMenu.Nodes.Clear()
             llenarTreeView()
-            If tipodepantalla = 2 Then
+            If tipodepantalla = tipoPantalla.modificacion Then
                 MessageBox.Show("Registro modificado con exito")
                 Me.Close()
             Else
@@ -86,7 +86,7 @@ Public Class FormaNuevoUsuario
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim forma As New FormaBuscarUsuarios
-        forma.tipodePantalla = 2
+        forma.tipodePantalla = tipoPantalla.modificacion
         forma.ShowDialog()
     End Sub
     Private Sub limpiarTextos()
@@ -113,7 +113,7 @@ Public Class FormaNuevoUsuario
         ' empty string to modificar, which then keeps the stored password.
         Me.txtClave.Enabled = False
         Me.txtConfirmacionClave.Enabled = False
-        If tipodepantalla = 2 Then
+        If tipodepantalla = tipoPantalla.modificacion Then
             llenarTreeView(nombreUsuario)
             Me.TreeViewMenu.Enabled = False
         Else
