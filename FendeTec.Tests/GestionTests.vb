@@ -202,7 +202,7 @@ Public Class GestionTests
                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
                                                 Dim grid = CType(control(f, "DataGridView1"), DataGridView)
                                                 encontrados.AddRange(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
-                                                llamar(f, "dgvLibros_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, 0))
+                                                llamar(f, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, 0))
                                                 f.Close()
                                             End Sub
         acciones("FormaConsultarFichas") = Sub(f)
@@ -265,15 +265,15 @@ Public Class GestionTests
                                       CType(control(f, "Rater1"), FendeTec.Rater).CurrentRating = 4
                                       llamar(f, "Rater1_Click", f, EventArgs.Empty)
                                       elegirArchivo(f, "Button1_Click_1")
-                                      llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnAceptar1_Click", f, EventArgs.Empty)
                                       nuevos.Add(CDbl(control(f, "txtNuli").Text))
                                       llamar(f, "Button2_Click_1", f, EventArgs.Empty)
                                       Dim refes = CType(control(f, "dtgReferencias"), DataGridView)
                                       CType(control(f, "tabLibros"), TabControl).SelectedIndex = 3
                                       refes.CurrentCell = refes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("REFE").Value) = "Aventuras").Cells(1)
-                                      llamar(f, "Button1_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnAddRef_Click", f, EventArgs.Empty)
                                       llamar(f, "btnOtro_Click", f, EventArgs.Empty)
-                                      llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                      llamar(f, "btnAceptar1_Click", f, EventArgs.Empty)
                                       nuevos.Add(CDbl(control(f, "txtNuli").Text))
                                       f.Close()
                                   End Sub
@@ -301,7 +301,7 @@ Public Class GestionTests
                                           llamar(f, manejador, f, EventArgs.Empty)
                                           control(f, "txtTITU").Text = "ZZGT CON PORTADA"
                                           elegirArchivo(f, "Button1_Click_1")
-                                          llamar(f, "Button5_Click", f, EventArgs.Empty)
+                                          llamar(f, "btnAceptar1_Click", f, EventArgs.Empty)
                                           nuevos.Add(CDbl(control(f, "txtNuli").Text))
                                       Next
                                       f.Close()
@@ -403,7 +403,7 @@ Public Class GestionTests
                            f.btnAceptar_Click(f, EventArgs.Empty)
                            control(f, "txtNuli").Text = ""
                            llamar(f, "btnBuscar_Click", f, EventArgs.Empty)
-                           llamar(f, "Button2_Click", f, EventArgs.Empty)
+                           llamar(f, "btnLast_Click", f, EventArgs.Empty)
                            f.btnModificar_Click(f, EventArgs.Empty)
                            control(f, "txtTITU").Text = "ZZGT OTRO EDITADO"
                            f.btnAceptar_Click(f, EventArgs.Empty)
@@ -568,7 +568,7 @@ Public Class GestionTests
                                       alta = control(f, "txtALTA").Text
                                       control(f, "txtNOMB").Text = "ZZGT NUEVA"
                                       control(f, "txtAPEL").Text = "ZZGT SOCIA"
-                                      elegirArchivo(f, "Button1_Click")
+                                      elegirArchivo(f, "btnSubirFoto_Click")
                                       CType(f, FendeTec.FormaSocios).btnAceptar_Click(f, EventArgs.Empty)
                                       f.Close()
                                   End Sub
@@ -671,7 +671,7 @@ Public Class GestionTests
                             CType(control(forma, "btnLimpiar"), Button).PerformClick()
                             control(forma, "txtNOMB").Text = "ZZGT NUEVA"
                             control(forma, "txtAPEL").Text = "ZZGT LIMPIO"
-                            elegirArchivo(forma, "Button1_Click")
+                            elegirArchivo(forma, "btnSubirFoto_Click")
                             forma.btnAceptar_Click(forma, EventArgs.Empty)
                         End Using
                     End Sub)

@@ -183,7 +183,7 @@ Public Class ListadosTests
                  Sub(f)
                      control(f, "txtSocio").Text = socio
                      llamar(f, "btnBuscar_Click")
-                     f.GetType().GetMethod("DataGridView1_CellDoubleClick", privado).Invoke(f, New Object() {f, New DataGridViewCellEventArgs(0, 0)})
+                     f.GetType().GetMethod("dgvSocios_CellDoubleClick", privado).Invoke(f, New Object() {f, New DataGridViewCellEventArgs(0, 0)})
                  End Sub)
         Next
         Assert.StartsWith("hissocio.rpt", informes.Single())

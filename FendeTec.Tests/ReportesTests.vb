@@ -432,7 +432,7 @@ Public Class ReportesTests
 
     <Fact>
     Public Sub J143_EstadisticaAnualSocios()
-        Dim doc = estadistica("estadisticaanual", "Button1_Click")
+        Dim doc = estadistica("estadisticaanual", "btnSocios_Click")
         comprobar(doc, "E_MENSO.rpt", "Estadistica del año: 1998", "Adultos", "Hombre")
         Assert.Matches(New Regex("^1 +Enero +2 +0 +0 +0 +0 +2 ", RegexOptions.Multiline), doc.ToString())
     End Sub

@@ -490,7 +490,7 @@ Public Class FormaBuscarEnCatalogo
 #End Region
 
 
-    Private Sub dgvLibros_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentDoubleClick
+    Private Sub DataGridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentDoubleClick
         Try
             Dim row As DataGridViewRow = DataGridView1.CurrentRow
             If Not row Is Nothing Then
@@ -504,7 +504,7 @@ Public Class FormaBuscarEnCatalogo
         End Try
     End Sub
 
-    Private Sub dgvLibros_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
+    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Try
             Dim row As DataGridViewRow = DataGridView1.CurrentRow
             If Not row Is Nothing Then

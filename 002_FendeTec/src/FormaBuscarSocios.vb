@@ -77,7 +77,7 @@ Public Class FormaBuscarSocios
         cargarDatos(txtSocio.Text)
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSocios.CellDoubleClick
+    Private Sub dgvSocios_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSocios.CellDoubleClick
 
         seleccionarSocio()
 
@@ -285,7 +285,7 @@ Public Class FormaBuscarSocios
 
     End Sub
 
-    Private Sub DataGridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSocios.CellContentDoubleClick
+    Private Sub dgvSocios_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSocios.CellContentDoubleClick
 
         seleccionarSocio()
     End Sub

@@ -89,7 +89,7 @@ Public Class FormaImprimirCarnets
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
+    Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
         Dim impresora As String = seleccionarImpresoraporDefecto()
         ' An empty name keeps the printer already shown.
         If impresora.Length > 0 Then

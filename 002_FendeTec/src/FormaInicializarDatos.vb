@@ -171,7 +171,7 @@ Public Class FormaInicializarDatos
         End Try
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles btnProbar.Click
+    Private Sub btnProbar_Click(sender As Object, e As EventArgs) Handles btnProbar.Click
         Dim W As Boolean
         If cmbServers.Text.Length = 0 Then
             MessageBox.Show("Debe seleccionar un servidor", "Advertencia", MessageBoxButtons.OK)
@@ -203,7 +203,7 @@ Public Class FormaInicializarDatos
         End If
     End Sub
 
-    Private Sub CheckBox2_Click(sender As Object, e As EventArgs) Handles chkSufijo.Click
+    Private Sub chkSufijo_Click(sender As Object, e As EventArgs) Handles chkSufijo.Click
         If chkSufijo.Checked Then
             ' Appends to whatever is in the box. Choosing another server unchecks the box in code,
             ' which raises no Click, so nothing is appended then.
@@ -280,7 +280,7 @@ Public Class FormaInicializarDatos
     ''' Checked drops and recreates the database. Unchecked keeps it and reruns the delete and init
     ''' scripts on it.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles btnInicializar.Click
+    Private Sub btnInicializar_Click(sender As Object, e As EventArgs) Handles btnInicializar.Click
         If chkInicializar.Checked Then
             inicializarBD()
         Else

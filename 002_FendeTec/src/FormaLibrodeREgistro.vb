@@ -6,7 +6,7 @@ Public Class FormaLibrodeREgistro
     Dim tipoOrdenamiento As rutinasComunes.ordenamiento
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
+    Private Sub btnSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalir.Click
         Me.Close()
 
 

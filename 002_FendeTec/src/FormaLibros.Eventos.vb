@@ -90,7 +90,7 @@ Partial Public Class FormaLibros
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnLast.Click
+    Private Sub btnLast_Click(sender As Object, e As EventArgs) Handles btnLast.Click
         Try
 
 
@@ -114,7 +114,7 @@ Partial Public Class FormaLibros
         End Try
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles btnFirst.Click
+    Private Sub btnFirst_Click(sender As Object, e As EventArgs) Handles btnFirst.Click
         Try
 
 
@@ -335,7 +335,7 @@ Partial Public Class FormaLibros
         Me.Close()
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles btnAceptar1.Click
+    Private Sub btnAceptar1_Click(sender As Object, e As EventArgs) Handles btnAceptar1.Click
         Dim pregunta As DialogResult
         pregunta = MessageBox.Show("Está seguro de añadir registro a la biblioteca", "Mensaje", MessageBoxButtons.YesNo)
         If pregunta = Windows.Forms.DialogResult.No Then

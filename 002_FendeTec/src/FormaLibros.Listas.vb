@@ -737,7 +737,7 @@ Partial Public Class FormaLibros
     ''' Attaches the reference in the grid's current row to the shown record, then refreshes its
     ''' list. The first cell must hold the reference number. Errors are discarded.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnAddRef.Click
+    Private Sub btnAddRef_Click(sender As Object, e As EventArgs) Handles btnAddRef.Click
         Try
             Dim RefSel As DataGridViewRow
             Dim nuli As Double

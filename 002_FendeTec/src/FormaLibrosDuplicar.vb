@@ -384,7 +384,7 @@ Public Class FormaLibrosDuplicar
         Next
     End Sub
 
-    Private Sub btnBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOtro.Click
+    Private Sub btnOtro_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOtro.Click
         If txtNuli.TextLength > 0 Then
             CargarDatos(txtNuli.Text)
         End If
@@ -785,7 +785,7 @@ Public Class FormaLibrosDuplicar
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRef.Click
+    Private Sub btnAddRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRef.Click
         Try
 
             Dim numero As Double
@@ -853,7 +853,7 @@ Public Class FormaLibrosDuplicar
     ''' <summary>
     ''' Handles btnReferenciar and asks for confirmation before reserving a new number.
     ''' </summary>
-    Private Sub btnDuplicar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReferenciar.Click
+    Private Sub btnReferenciar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReferenciar.Click
         If MessageBox.Show("Está seguro de duplicar registro", "Mensaje", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
             duplicarRegistro()
         End If

@@ -68,7 +68,7 @@ Public Class FormaLogin
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfiguracion.Click
+    Private Sub btnConfiguracion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConfiguracion.Click
         Dim forma As New FormaConfigurarConexion
 
         forma.ShowDialog()

@@ -233,7 +233,7 @@ Public Class FormaNuevoUsuario
         End If
         Return False
     End Function
-    Private Sub treeView_AfterCheck(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeViewMenu.AfterCheck
+    Private Sub TreeViewMenu_AfterCheck(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeViewMenu.AfterCheck
         Try
             e.Node.TreeView.BeginUpdate()
             If e.Node.Nodes.Count > 0 Then

@@ -255,7 +255,7 @@ Public Class FormaParametrosConexion
         Return cadenaConexion
     End Function
 
-    Private Sub CheckBox2_Click(sender As Object, e As EventArgs) Handles chkSufijo.Click
+    Private Sub chkSufijo_Click(sender As Object, e As EventArgs) Handles chkSufijo.Click
         If chkSufijo.Checked Then
             ' Each check appends the suffix again, for example HOST becomes HOST\sqlexpress.
             ' Unchecking does not remove it. Choosing another server unchecks the box.

@@ -7,7 +7,7 @@ Public Class FormaRegistrarProducto
     Private lk As New LicKey
 
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
+    Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
         Me.Close()
     End Sub
 

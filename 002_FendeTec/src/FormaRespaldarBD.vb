@@ -172,7 +172,7 @@ Public Class FormaRespaldarBD
         Return strConexion
     End Function
 
-    Private Sub CheckBox2_Click(sender As System.Object, e As System.EventArgs) Handles chkSufijo.Click
+    Private Sub chkSufijo_Click(sender As System.Object, e As System.EventArgs) Handles chkSufijo.Click
         If chkSufijo.Checked Then
             ' This appends the suffix each time the box is checked, e.g. PC01 becomes
             ' PC01\sqlexpress. Changing the server unchecks the box again.

@@ -581,7 +581,7 @@ Public Class FormaSocios
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnSubirFoto.Click
+    Private Sub btnSubirFoto_Click(sender As Object, e As EventArgs) Handles btnSubirFoto.Click
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             If File.Exists(OpenFileDialog1.FileName) Then
                 Dim nombre As String = Path.GetFileName(OpenFileDialog1.FileName)

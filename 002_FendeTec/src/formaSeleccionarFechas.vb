@@ -308,7 +308,7 @@ Public Class FormaSeleccionarFechas
     ''' <summary>
     ''' btnSocios also has DialogResult OK, so the dialog closes once this report window is closed.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnSocios.Click
+    Private Sub btnSocios_Click(sender As Object, e As EventArgs) Handles btnSocios.Click
         If reporteSolicitado = "estadisticaanual" Then
             'Reporte de prestamos
             reporteEstadisticaAnualSocios(reporteSolicitado)
