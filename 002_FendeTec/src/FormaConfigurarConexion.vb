@@ -285,6 +285,7 @@ Public Class FormaConfigurarConexion
             btnSalir.Enabled = False
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Throw
         End Try
     End Sub
 
@@ -394,7 +395,7 @@ Public Class FormaConfigurarConexion
 
     ''' <summary>
     ''' MariaDB keeps its files where the server says, so pathMDF and pathLDF are not used. Errors
-    ''' are shown but not rethrown, so the wizard carries on.
+    ''' are shown and rethrown, so the wizard stays on its page.
     ''' </summary>
     Private Sub crearBaseDeDatos(ByVal servername As String, ByVal bdName As String, ByVal pathMDF As String, ByVal pathLDF As String)
         Dim conn As New MySqlConnection(rutinasComunes.stringDeConexion(servername, "mysql", True, Nothing, Nothing))
@@ -407,6 +408,7 @@ Public Class FormaConfigurarConexion
             RichTextBox1.Text &= ". Se creó la base de datos " & bdName & vbCrLf
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
+            Throw
         Finally
 
             If conn.State = ConnectionState.Open Then
