@@ -61,8 +61,6 @@ Public Class FormaCumpleanerosMes
             forma = New FormaReporte(reporteDoc)
             forma.ShowDialog()
             forma.Dispose()
-            reporteDoc.Close()
-            reporteDoc.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -81,8 +81,6 @@ Public Class FormaGeneros : Inherits FormaBaseCRUD
         myForm = New FormaReporte(myReportDocument)
         myForm.ShowDialog()
         myForm.Dispose()
-        myReportDocument.Close()
-        myReportDocument.Dispose()
 
     End Sub
 

@@ -119,8 +119,6 @@ Public Class FormaMaestroReferencias
 
         forma_reporte = New FormaReporte(cr)
         forma_reporte.ShowDialog()
-        cr.Close()
-        cr.Dispose()
 
     End Sub
 
