@@ -741,6 +741,27 @@ Public Class GestionTests
         Assert.Equal(1, visibles.Where(Function(v) Not v.StartsWith("Ayuda")).Count())
     End Sub
 
+    ' J167: two different passwords, and Aceptar clicked from the confirmation box: the mismatch is
+    ' shown once and no user is saved with the cleared (empty) password.
+    <Fact>
+    Public Sub J167_ClavesDistintasNoGuardanElUsuario()
+        conDialogos(Sub()
+                        Using forma As New FendeTec.FormaNuevoUsuario()
+                            forma.Show()
+                            control(forma, "txtUsuario").Text = "zzgt"
+                            control(forma, "txtClave").Text = "clave"
+                            control(forma, "txtConfirmacionClave").Text = "otra"
+                            control(forma, "txtConfirmacionClave").Focus()
+                            ' As a mouse click: focus moves to the button first, and the click
+                            ' follows only if it got there.
+                            Dim boton = CType(control(forma, "btnAceptar"), Button)
+                            If boton.Focus() Then boton.PerformClick()
+                        End Using
+                    End Sub)
+        Assert.Equal(New String() {"Clave y confirmación son diferentes"}, mensajes.ToArray())
+        Assert.False((New Servicios.dataAccessHandler.DALUSUARIO).existe("zzgt"))
+    End Sub
+
     ' J169: Eliminar in the user form deletes the user and its permissions.
     <Fact>
     Public Sub J169_EliminarUsuario()

@@ -28,7 +28,7 @@ Public Class FormaNuevoUsuario
     End Sub
     Private Sub aceptar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            ' This repeats the Validated check, because that event runs only after focus has left
+            ' This repeats the Validating check, because that event runs only after focus has left
             ' the confirmation box.
             If txtClave.Text <> txtConfirmacionClave.Text Then
                 MessageBox.Show("Clave y confirmación son diferentes", "Mensaje", MessageBoxButtons.OK)
@@ -261,13 +261,15 @@ Public Class FormaNuevoUsuario
     End Sub
 
     ''' <summary>
-    ''' Both boxes are cleared on a mismatch, so the password has to be typed again.
+    ''' Both boxes are cleared on a mismatch, so the password has to be typed again, and focus stays
+    ''' in the box: a click on Aceptar that moved focus here does not run with the cleared boxes.
     ''' </summary>
-    Private Sub txtConfirmacionClave_Validated(sender As Object, e As EventArgs) Handles txtConfirmacionClave.Validated
+    Private Sub txtConfirmacionClave_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtConfirmacionClave.Validating
         If txtClave.Text <> txtConfirmacionClave.Text Then
             MessageBox.Show("Clave y confirmación son diferentes", "Mensaje", MessageBoxButtons.OK)
             txtClave.Text = ""
             txtConfirmacionClave.Text = ""
+            e.Cancel = True
         End If
     End Sub
 End Class
