@@ -414,13 +414,22 @@ Public Class GestionTests
         End Using
     End Sub
 
-    ' J56, J66: a book opened for editing keeps its third author when saved.
+    ' J56, J66: a book opened for editing keeps its third author when saved, and when its type is
+    ' changed to Música (whose layout names that box Orquesta) and saved.
     <Fact>
     Public Sub J56_AceptarConservaElTercerAutor()
         ejecutar("UPDATE LIBROS SET AUT2 = 'ZZGT TERCERO' WHERE NULI = 970001")
         editar(970001, "btnAceptar_Click")
         Using db As New syverexEntities
             Assert.Equal("ZZGT TERCERO", db.LIBROS.Find(970001.0).AUT2)
+        End Using
+        editar(970001, Sub(f)
+                           llamar(f, "cmbTipo_DropDown", f, EventArgs.Empty)
+                           elegir(f, control(f, "cmbTipo"), 3S, "cmbTipo_SelectionChangeCommitted")
+                           f.btnAceptar_Click(f, EventArgs.Empty)
+                       End Sub)
+        Using db As New syverexEntities
+            Assert.Equal({"ZZGT TERCERO", "3"}, {db.LIBROS.Find(970001.0).AUT2, CStr(db.LIBROS.Find(970001.0).TIPO)})
         End Using
     End Sub
 

@@ -363,7 +363,7 @@ Partial Public Class FormaLibros
             Me.cmbForm.Visible = True
             lblAUT2.Visible = True
             txtAUT2.Visible = True
-            txtAUT2.Text = "Orquesta"
+            lblAUT2.Text = "Orquesta"
             ps.X = 295
             ps.Y = 29
             txtTITU.Location = ps
@@ -405,7 +405,7 @@ Partial Public Class FormaLibros
             Me.cmbForm.Visible = True
             lblAUT2.Visible = True
             txtAUT2.Visible = True
-            txtAUT2.Text = "Tercer Autor"
+            lblAUT2.Text = "Tercer Autor"
             ps.X = 295
             ps.Y = 29
             txtTITU.Location = ps
@@ -447,7 +447,7 @@ Partial Public Class FormaLibros
             Me.cmbForm.Visible = False
             lblAUT2.Visible = True
             txtAUT2.Visible = True
-            txtAUT2.Text = "Tercer Autor"
+            lblAUT2.Text = "Tercer Autor"
             ps = Me.cmbForm.Location
             txtTITU.Location = ps
             txtTITU.Width = 424

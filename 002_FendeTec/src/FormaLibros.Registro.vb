@@ -386,8 +386,8 @@ Partial Public Class FormaLibros
             Me.Nuli = nuli
             'recorremos la tabla y sus registros e iremos poniendo valores a las componentes
             llenarControles(dt)
-            ' Filling txtTipo runs adecuarPlantilla, which writes into txtAUT2: the record's own third
-            ' author goes back in.
+            ' Filling txtTipo runs adecuarPlantilla, which empties txtAUT2 for a book: the record's own
+            ' third author goes back in.
             txtAUT2.Text = registro(0).AUT2
 
             traerContenido(nuli)
