@@ -157,6 +157,22 @@ Public Class CorrespondenciaTests
         Assert.Contains("LA ISLA DEL TESORO", carta)
     End Sub
 
+    ' J156 by e-mail: each member with an overdue loan is mailed the letter, and the run ends with one
+    ' message; a member with nothing overdue (luis, in the seed) is passed over without a message.
+    <Fact>
+    Public Sub TodosLosSociosPorCorreoAvisaUnaVezAlTerminar()
+        acciones("FormaCorrespondencia") = Sub(f) aceptarCarta(f, True)
+        Dim ana As String = Buzones & "ana@localhost/new"
+        Dim antes As String() = If(IO.Directory.Exists(ana), IO.Directory.GetFiles(ana), New String() {})
+        menu("TodosLosSociosToolStripMenuItem_Click")
+        Assert.Equal(New String() {"Correos enviados con éxito"}, mensajes.ToArray())
+        Assert.Single(recibidos(Direccion))
+        Assert.Empty(recibidos("luis@localhost"))
+        For Each a In IO.Directory.GetFiles(ana).Except(antes)
+            IO.File.Delete(a)
+        Next
+    End Sub
+
     ' J157: Reclamaciones › Un Curso: the course picked (course, group, shift) gives the course
     ' letter with that course's overdue loans only.
     <Fact>

@@ -137,6 +137,7 @@ Public Class FormaCorrespondencia
         Dim det As List(Of spreclamacion_Result)
         det = lista.listar_reclamacion(nuso, numo, Me.dtpHasta.Value.ToShortDateString).ToList
 
+        ' In the all-members loop a member with nothing overdue is passed over without a message.
         If det.Count <> 0 Then
             dt = ConvertToDataTable(Of spreclamacion_Result)(det)
             reporte.Load(reporte.FileName)
@@ -150,7 +151,7 @@ Public Class FormaCorrespondencia
 
             reporte.DataDefinition.FormulaFields("xfirma").Text = """La biblioteca"""
         Else
-            MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
+            If Me.tipodeReporte = "unsocio" Then MessageBox.Show("No existen datos para generar reporte", "Mensaje", MessageBoxButtons.OK)
             Exit Sub
         End If
 
