@@ -157,6 +157,18 @@ Public Class CorrespondenciaTests
         Assert.Contains("LA ISLA DEL TESORO", carta)
     End Sub
 
+    ' J156 with no template chosen (none in the list): Aceptar says what failed instead of nothing.
+    <Fact>
+    Public Sub SinModeloElegidoSeMuestraElError()
+        acciones("FormaCorrespondencia") = Sub(f)
+                                               CType(control(f, "DataGridView1"), DataGridView).CurrentCell = Nothing
+                                               aceptarCarta(f, False)
+                                           End Sub
+        menu("TodosLosSociosToolStripMenuItem_Click")
+        Assert.StartsWith("Error:", Assert.Single(mensajes))
+        Assert.Empty(reportes)
+    End Sub
+
     ' J156 by e-mail: each member with an overdue loan is mailed the letter, and the run ends with one
     ' message; a member with nothing overdue (luis, in the seed) is passed over without a message.
     <Fact>

@@ -78,7 +78,7 @@ Public Class FormaCorrespondencia
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error:" + ex.Message)
         End Try
 
     End Sub
