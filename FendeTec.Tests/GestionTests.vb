@@ -81,6 +81,25 @@ Public Class GestionTests
         Assert.Equal("", filas.Single(Function(f) f.NULI = 970002).Prestado)
     End Sub
 
+    ' J26, J27: a search by Signatura takes its three parts (siglas, número, letras) from the one
+    ' box, separated by spaces.
+    <Fact>
+    Public Sub J26_J27_BusquedaPorSignatura()
+        Dim encontrados As New List(Of Double)
+        acciones("FormaBuscarEnCatalogo") = Sub(f)
+                                                Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
+                                                elegir(f, panel.Controls(0), "sigl=? and nuco=# and leti=!", "ComboBox_SelectionChangeCommitted")
+                                                panel.Controls(1).Text = "ZZG 82 ISL"
+                                                llamar(f, "TextBox_KeyDown", panel.Controls(1), New KeyEventArgs(Keys.Enter))
+                                                CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                encontrados.AddRange(CType(control(f, "DataGridView1"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
+                                                f.Close()
+                                            End Sub
+        menu("BuscarElCatalogoToolStripMenuItem_Click")
+        Assert.Empty(mensajes)
+        Assert.Equal(New Double() {970001}, encontrados.ToArray())
+    End Sub
+
     ' J15, J17, J18: Consultar Ficheros finds the documents by a word of the title; a double click
     ' opens the record card with its details, contents, references and loan state, and Siguiente
     ' steps to the next document found.

@@ -229,7 +229,7 @@ Public Class FormaBuscarEnCatalogo
                 ultimoOperando = "LIKE"
                 combo.Name = combo.SelectedValue
             End If
-            If UCase(combo.SelectedText) = "SIGNAT" Then
+            If UCase(combo.GetItemText(combo.SelectedItem)) Like "SIGNAT*" Then
                 combo.Name = "SIGNATURA"
             End If
             textoCriterios.Text &= ultimoTextoCriterio & vbCrLf
