@@ -81,6 +81,21 @@ Public Class GestionTests
         Assert.Equal("", filas.Single(Function(f) f.NULI = 970002).Prestado)
     End Sub
 
+    ' J26, J27: Buscar with a criterion left unfinished (a field and an operator, no value) says that
+    ' the search failed.
+    <Fact>
+    Public Sub J26_J27_UnCriterioIncompletoMuestraElError()
+        acciones("FormaBuscarEnCatalogo") = Sub(f)
+                                                Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
+                                                elegir(f, panel.Controls(0), "TITU", "ComboBox_SelectionChangeCommitted")
+                                                elegir(f, panel.Controls(1), "LIKE", "ComboBoxOperadores_SelectionChangeCommitted")
+                                                CType(control(f, "btnBuscar"), Button).PerformClick()
+                                                f.Close()
+                                            End Sub
+        menu("BuscarElCatalogoToolStripMenuItem_Click")
+        Assert.Contains("error", Assert.Single(mensajes))
+    End Sub
+
     ' J26, J27: a search by Signatura takes its three parts (siglas, número, letras) from the one
     ' box, separated by spaces.
     <Fact>

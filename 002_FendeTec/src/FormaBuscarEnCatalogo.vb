@@ -406,6 +406,7 @@ Public Class FormaBuscarEnCatalogo
             DataGridView1.DataSource = query
             DataGridView1.Columns(0).Visible = False
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
