@@ -219,18 +219,23 @@ Public Class GestionTests
         Assert.Equal(New String() {"970001", "ZZGT NOMBRE, ZZGT APELLIDO", "ZZGT 1"}, datosVistos)
     End Sub
 
-    ' J26, J27, J28: Buscar en el catálogo builds "Título que contenga ISLA", finds the document
-    ' and opens its card on a double click.
+    ' J26, J27, J28: Buscar en el catálogo builds "Título que contenga ISLA" (typed letter by letter,
+    ' which adds one list of AND/OR under the box), finds the document and opens its card on a double
+    ' click.
     <Fact>
     Public Sub J26_J27_J28_BusquedaAvanzadaEncuentraYAbreLaFicha()
         Dim criterio As String = Nothing
         Dim encontrados As New List(Of Double)
         Dim ficha As Double
+        Dim controles As Integer
         acciones("FormaBuscarEnCatalogo") = Sub(f)
                                                 Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
                                                 elegir(f, panel.Controls(0), "TITU", "ComboBox_SelectionChangeCommitted")
                                                 elegir(f, panel.Controls(1), "LIKE", "ComboBoxOperadores_SelectionChangeCommitted")
-                                                panel.Controls(2).Text = "ZZGT IS"
+                                                For Each letra In "ZZGT IS"
+                                                    panel.Controls(2).Text &= letra
+                                                Next
+                                                controles = panel.Controls.Count
                                                 llamar(f, "TextBox_KeyDown", panel.Controls(2), New KeyEventArgs(Keys.Enter))
                                                 criterio = control(f, "lblCriterios").Text
                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
@@ -246,6 +251,7 @@ Public Class GestionTests
         menu("BuscarElCatalogoToolStripMenuItem_Click")
         Assert.Empty(mensajes)
         Assert.Equal("TITU LIKE '%ZZGT IS%'", criterio)
+        Assert.Equal(4, controles)
         Assert.Equal(New Double() {970001}, encontrados.ToArray())
         Assert.Equal(970001, ficha)
     End Sub

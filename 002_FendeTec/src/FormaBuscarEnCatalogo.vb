@@ -306,6 +306,8 @@ Public Class FormaBuscarEnCatalogo
         Dim txt As TextBox = CType(sender, TextBox)
         If txt.TextLength > 0 Then
             crearComboOperandos(txt)
+            ' One operand list per box, however many letters are typed.
+            RemoveHandler txt.TextChanged, AddressOf TextBox_TextChanged
         End If
     End Sub
 
