@@ -116,15 +116,15 @@ Public Class GestionTests
     End Sub
 
     ' J15, J17, J18: Consultar Ficheros finds the documents by a word of the title; a double click
-    ' opens the record card with its details, contents, references and loan state, and Siguiente
-    ' steps to the next document found.
+    ' on a title opens the record card, once, with its details, contents, references and loan
+    ' state, and Siguiente steps to the next document found.
     <Fact>
     Public Sub J15_J17_J18_LaFichaMuestraElDocumentoYPasaAlSiguiente()
         Dim vistos As New List(Of String)
         acciones("FormaConsultarFicheros") = Sub(f)
                                                  control(f, "txtBusqueda").Text = "ZZGT"
                                                  CType(control(f, "btnBuscar"), Button).PerformClick()
-                                                 llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 0))
+                                                 dobleClicEnElTexto(control(f, "dgvLibros"), 1, 0)
                                                  f.Close()
                                              End Sub
         acciones("FormaConsultarFichas") = Sub(f)
@@ -220,13 +220,13 @@ Public Class GestionTests
     End Sub
 
     ' J26, J27, J28: Buscar en el catálogo builds "Título que contenga ISLA" (typed letter by letter,
-    ' which adds one list of AND/OR under the box), finds the document and opens its card on a double
-    ' click.
+    ' which adds one list of AND/OR under the box), finds the document and opens its card, once, on
+    ' a double click on its title.
     <Fact>
     Public Sub J26_J27_J28_BusquedaAvanzadaEncuentraYAbreLaFicha()
         Dim criterio As String = Nothing
         Dim encontrados As New List(Of Double)
-        Dim ficha As Double
+        Dim fichas As New List(Of Double)
         Dim controles As Integer
         acciones("FormaBuscarEnCatalogo") = Sub(f)
                                                 Dim panel = CType(control(f, "SplitContainer2"), SplitContainer).Panel1
@@ -241,11 +241,11 @@ Public Class GestionTests
                                                 CType(control(f, "btnBuscar"), Button).PerformClick()
                                                 Dim grid = CType(control(f, "DataGridView1"), DataGridView)
                                                 encontrados.AddRange(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells(0).Value)))
-                                                llamar(f, "DataGridView1_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, 0))
+                                                dobleClicEnElTexto(grid, 1, 0)
                                                 f.Close()
                                             End Sub
         acciones("FormaConsultarFichas") = Sub(f)
-                                               ficha = CType(f, FendeTec.FormaConsultarFichas).Nuli
+                                               fichas.Add(CType(f, FendeTec.FormaConsultarFichas).Nuli)
                                                f.Close()
                                            End Sub
         menu("BuscarElCatalogoToolStripMenuItem_Click")
@@ -253,7 +253,7 @@ Public Class GestionTests
         Assert.Equal("TITU LIKE '%ZZGT IS%'", criterio)
         Assert.Equal(4, controles)
         Assert.Equal(New Double() {970001}, encontrados.ToArray())
-        Assert.Equal(970001, ficha)
+        Assert.Equal(New Double() {970001}, fichas.ToArray())
     End Sub
 
     ' J27: criteria on look-ups (Idioma = Español y Adecuado para = Juvenil) list the documents
@@ -355,8 +355,8 @@ Public Class GestionTests
     End Sub
 
     ' J64–J66, J54–J56, J59: Modificar Catálogo finds the documents by a word of the title and a
-    ' double click opens the first for editing; Aceptar saves the change, Siguiente loads the
-    ' next one found, and Buscar by number loads that document again.
+    ' double click on a title opens the first, once, for editing; Aceptar saves the change,
+    ' Siguiente loads the next one found, and Buscar by number loads that document again.
     <Fact>
     Public Sub J64_J66_ModificarCatalogoEditaYRecorreLoEncontrado()
         Dim pasos As New List(Of String)
@@ -364,7 +364,7 @@ Public Class GestionTests
                                            CType(control(f, "cmbCategorias"), ComboBox).SelectedValue = "TITU"
                                            control(f, "txtBusqueda").Text = "ZZGT"
                                            CType(control(f, "BarradeBusquedaLibros1").Controls.Find("btnBuscar", True)(0), Button).PerformClick()
-                                           llamar(f, "dgvLibros_CellDoubleClick", f, New DataGridViewCellEventArgs(1, 0))
+                                           dobleClicEnElTexto(control(f, "dgvLibros"), 1, 0)
                                            f.Close()
                                        End Sub
         acciones("FormaLibros") = Sub(f)

@@ -175,7 +175,7 @@ Public Class ListadosTests
     End Sub
 
     ' J145: Estadísticas > Histórico de un Socio: the member found by number and double-clicked gets
-    ' the report of every loan they had, returned or not; one who never borrowed, the message.
+    ' the report of every loan they had, returned or not, once; one who never borrowed, the message.
     <Fact>
     Public Sub HistoricoDeUnSocio()
         For Each socio In {"970001", "970002"}
@@ -183,7 +183,7 @@ Public Class ListadosTests
                  Sub(f)
                      control(f, "txtSocio").Text = socio
                      llamar(f, "btnBuscar_Click")
-                     f.GetType().GetMethod("dgvSocios_CellDoubleClick", privado).Invoke(f, New Object() {f, New DataGridViewCellEventArgs(0, 0)})
+                     dobleClicEnElTexto(control(f, "dgvSocios"), 0, 0)
                  End Sub)
         Next
         Assert.StartsWith("hissocio.rpt", informes.Single())

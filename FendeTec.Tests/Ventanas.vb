@@ -25,6 +25,13 @@ Module Ventanas
         Return f.Controls.Find(nombre, True).First()
     End Function
 
+    ' A double click on the text of a grid's cell, as Windows Forms raises it: CellContentDoubleClick
+    ' and CellDoubleClick both.
+    Sub dobleClicEnElTexto(grid As Control, columna As Integer, fila As Integer)
+        llamar(grid, "OnCellContentDoubleClick", New DataGridViewCellEventArgs(columna, fila))
+        llamar(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(columna, fila))
+    End Sub
+
     ' Runs the body on an STA thread; each message box it opens is answered with respuesta and its
     ' text added to mensajes; a print dialog gets OK.
     Sub enHilo(cuerpo As Action, mensajes As List(Of String), Optional respuesta As DialogResult = DialogResult.OK)

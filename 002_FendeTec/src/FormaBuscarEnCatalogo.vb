@@ -493,7 +493,9 @@ Public Class FormaBuscarEnCatalogo
 #End Region
 
 
-    Private Sub DataGridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentDoubleClick
+    ' Not wired to the grid: a double click on a cell's text raises CellDoubleClick as well, and that
+    ' handler already does this.
+    Private Sub DataGridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
         Try
             Dim row As DataGridViewRow = DataGridView1.CurrentRow
             If Not row Is Nothing Then

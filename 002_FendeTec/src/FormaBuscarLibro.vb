@@ -107,7 +107,9 @@ Public Class FormaBuscarLibro
 
     End Sub
 
-    Private Sub dgvLibros_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLibros.CellContentDoubleClick
+    ' Not wired to the grid: a double click on a cell's text raises CellDoubleClick as well, and that
+    ' handler already does this.
+    Private Sub dgvLibros_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
         Try
 
             Dim unRegistro As System.Windows.Forms.DataGridViewRow = dgvLibros.CurrentRow

@@ -285,7 +285,9 @@ Public Class FormaBuscarSocios
 
     End Sub
 
-    Private Sub dgvSocios_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSocios.CellContentDoubleClick
+    ' Not wired to the grid: a double click on a cell's text raises CellDoubleClick as well, and that
+    ' handler already does this.
+    Private Sub dgvSocios_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
 
         seleccionarSocio()
     End Sub

@@ -44,7 +44,9 @@ Public Class FormaConsultarFicheros
 
 
 
-    Private Sub dgvLibros_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvLibros.CellContentDoubleClick
+    ' Not wired to the grid: a double click on a cell's text raises CellDoubleClick as well, and that
+    ' handler already does this.
+    Private Sub dgvLibros_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try
             Dim filaActual = dgvLibros.CurrentRow
 
