@@ -28,7 +28,7 @@ Partial Public Class dataAccessHandler
                                                                          (q.FEDE >= fdesde And q.FEDE <= fhasta) Order By q.NOMB Select q).ToList
                 Else
                     Return (From q In dbE.vprestamosalumnos Where _
-                                                                         (q.FEDE >= fdesde And q.FEDE <= fhasta) Order By q.NOMB Select q).ToList
+                                                                         (q.FEPE >= fdesde And q.FEPE <= fhasta) Order By q.NOMB Select q).ToList
 
                 End If
 
