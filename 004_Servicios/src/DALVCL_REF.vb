@@ -134,7 +134,7 @@ Partial Public Class dataAccessHandler
             End Using
         End Function
 
-        Public Function listar(ByVal filtro As String) As IEnumerable(Of CALIFICACION)
+        Public Function listar(ByVal filtro As String) As IEnumerable(Of ALUMNOS)
             Using db As New syverexEntities
 
                 Return (From q In db.ALUMNOS Where q.LIBROS.TITU.Contains(filtro) Order By q.LIBROS.TITU Select q).ToList
