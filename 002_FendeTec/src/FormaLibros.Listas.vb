@@ -10,31 +10,31 @@ Partial Public Class FormaLibros
             For Each ctl As Control In tb.Controls()
                 If TypeOf ctl Is TextBox AndAlso ctl.Tag <> "" Then
 
-                    If CType(ctl, TextBox).DataBindings.Count = 0 Then
+                    If CType(ctl, TextBox).DataBindings.Count <> 0 Then
                         CType(ctl, TextBox).DataBindings.Clear()
                     End If
                 End If
                 If TypeOf ctl Is Label AndAlso ctl.Tag <> "" Then
 
-                    If CType(ctl, Label).DataBindings.Count = 0 Then
+                    If CType(ctl, Label).DataBindings.Count <> 0 Then
                         CType(ctl, Label).DataBindings.Clear()
                     End If
                 End If
                 If TypeOf ctl Is ComboBox AndAlso ctl.Tag <> "" Then
 
-                    If CType(ctl, ComboBox).DataBindings.Count = 0 Then
+                    If CType(ctl, ComboBox).DataBindings.Count <> 0 Then
                         CType(ctl, ComboBox).DataBindings.Clear()
                     End If
                 End If
                 If TypeOf ctl Is NumericUpDown AndAlso ctl.Tag <> "" Then
 
-                    If CType(ctl, NumericUpDown).DataBindings.Count = 0 Then
+                    If CType(ctl, NumericUpDown).DataBindings.Count <> 0 Then
                         CType(ctl, NumericUpDown).DataBindings.Clear()
                     End If
                 End If
                 If TypeOf ctl Is DateTimePicker AndAlso ctl.Tag <> "" Then
 
-                    If CType(ctl, DateTimePicker).DataBindings.Count = 0 Then
+                    If CType(ctl, DateTimePicker).DataBindings.Count <> 0 Then
                         CType(ctl, DateTimePicker).DataBindings.Clear()
                     End If
                 End If

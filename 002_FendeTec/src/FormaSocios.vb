@@ -214,35 +214,35 @@ Public Class FormaSocios
             If TypeOf ctrl Is TextBox AndAlso ctrl.Tag <> "" Then
                 Dim texto As TextBox
                 texto = ctrl
-                If texto.DataBindings.Count = 0 Then
+                If texto.DataBindings.Count <> 0 Then
                     texto.DataBindings.Clear()
                 End If
             End If
             If TypeOf ctrl Is Label AndAlso ctrl.Tag <> "" Then
                 Dim lbl As Label
                 lbl = ctrl
-                If lbl.DataBindings.Count = 0 Then
+                If lbl.DataBindings.Count <> 0 Then
                     lbl.DataBindings.Clear()
                 End If
             End If
             If TypeOf ctrl Is ComboBox AndAlso ctrl.Tag <> "" Then
                 Dim cmb As ComboBox
                 cmb = ctrl
-                If cmb.DataBindings.Count = 0 Then
+                If cmb.DataBindings.Count <> 0 Then
                     cmb.DataBindings.Clear()
                 End If
             End If
             If TypeOf ctrl Is NumericUpDown AndAlso ctrl.Tag <> "" Then
                 Dim nud As NumericUpDown
                 nud = ctrl
-                If nud.DataBindings.Count = 0 Then
+                If nud.DataBindings.Count <> 0 Then
                     nud.DataBindings.Clear()
                 End If
             End If
             If TypeOf ctrl Is DateTimePicker AndAlso ctrl.Tag <> "" Then
                 Dim dtp As DateTimePicker
                 dtp = ctrl
-                If dtp.DataBindings.Count = 0 Then
+                If dtp.DataBindings.Count <> 0 Then
                     dtp.DataBindings.Clear()
                 End If
             End If
