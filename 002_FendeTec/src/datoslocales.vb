@@ -35,9 +35,9 @@ Public Class datosLocales
             End If
         End Function
         Public Function buscarClase(ByVal clase As String) As TIPOCLASE
-            ' This is a substring match that returns the first entry in list order, or Nothing if
-            ' none matches. For example, "M" finds "MC" (20) before "M" (40).
-            Return ListaTipoClase.Find(Function(x) x.CLASE.Contains(clase))
+            ' The entry whose code is exactly clase, or Nothing if none is. For example, "M" finds 40,
+            ' not "MC" (20).
+            Return ListaTipoClase.Find(Function(x) x.CLASE = clase)
         End Function
     End Class
 End Class
