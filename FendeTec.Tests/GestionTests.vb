@@ -1018,11 +1018,14 @@ Public Class GestionTests
     End Sub
 
     ' Runs the button that opens the file chooser, which the watcher answers with the test picture.
-    ' The chooser starts in an empty folder (Mono's file view makes thumbnails of the pictures it
-    ' shows on a thread of its own, which fails once the chooser has closed).
+    ' The chooser starts in an empty folder, with no file name left from a previous choice to take
+    ' it back to the picture's folder (Mono's file view makes thumbnails of the pictures it shows on
+    ' a thread of its own, which fails once the chooser has closed).
     Private Sub elegirArchivo(f As Form, manejador As String)
         archivoElegido = imagen
-        CType(f.GetType().GetProperty("OpenFileDialog1", privado).GetValue(f), FileDialog).InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "vacia")).FullName
+        Dim dialogo = CType(f.GetType().GetProperty("OpenFileDialog1", privado).GetValue(f), FileDialog)
+        dialogo.InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "vacia")).FullName
+        dialogo.FileName = ""
         llamar(f, manejador, f, EventArgs.Empty)
     End Sub
 
