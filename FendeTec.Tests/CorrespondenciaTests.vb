@@ -176,13 +176,18 @@ Public Class CorrespondenciaTests
         acciones("FormaCorrespondencia") = Sub(f) aceptarCarta(f, True)
         Dim ana As String = Buzones & "ana@localhost/new"
         Dim antes As String() = If(IO.Directory.Exists(ana), IO.Directory.GetFiles(ana), New String() {})
-        menu("TodosLosSociosToolStripMenuItem_Click")
-        Assert.Equal(New String() {"Correos enviados con éxito"}, mensajes.ToArray())
-        Assert.Single(recibidos(Direccion))
-        Assert.Empty(recibidos("luis@localhost"))
-        For Each a In IO.Directory.GetFiles(ana).Except(antes)
-            IO.File.Delete(a)
-        Next
+        Try
+            menu("TodosLosSociosToolStripMenuItem_Click")
+            Assert.Equal(New String() {"Correos enviados con éxito"}, mensajes.ToArray())
+            Assert.Single(recibidos(Direccion))
+            Assert.Empty(recibidos("luis@localhost"))
+        Finally
+            If IO.Directory.Exists(ana) Then
+                For Each a In IO.Directory.GetFiles(ana).Except(antes)
+                    IO.File.Delete(a)
+                Next
+            End If
+        End Try
     End Sub
 
     ' J157: Reclamaciones › Un Curso: the course picked (course, group, shift) gives the course
